@@ -1,0 +1,202 @@
+Imports System.IO.Ports
+
+Imports RenleTro.ComponentModel
+Imports RenleTro.Configuration
+Imports RenleTro.Forms
+Imports RenleTro.RFID.FEIG
+Imports RenleTro.RFID.ThingMagic
+Imports RenleTro.Utility
+
+Imports Cognex.InSight
+
+Imports Singletons
+
+
+Partial Public Class frmInitialize
+    Inherits Form
+
+#Region "Instance Variables"
+
+    '' Declare communications for readers
+
+#End Region
+
+
+#Region "Comm Init"
+
+    Private Function InitializeTMR(ByVal com As String, ByRef Baud As Integer) As String
+        '' Creating the MercuryCOMM to be used for the RFID Scanner
+        If _mercuryComm Is Nothing Then
+            _mercuryComm = MercuryComm.Init()
+        Else
+            ' A reused comm object is closed first, so every call reconnects from scratch.
+            MercuryComm.Close(_mercuryComm)
+        End If
+
+        '' Connect the RFID to the preferred port, if there is one
+        If Not String.IsNullOrEmpty(com) Then
+            ' Baud rates are tried in list order and the first that connects is returned through
+            ' Baud; if none connects, Baud keeps the caller's value.
+            For Each br As Integer In BaudRateList
+                MercuryComm.Connect(_mercuryComm, com, br)
+                If MercuryComm.IsConnected(_mercuryComm) Then
+                    Baud = br : Exit For
+                End If
+            Next
+        End If
+
+        '' The devices couldn't connect
+        If MercuryComm.IsConnected(_mercuryComm) = False Then Return Messages.Error_InvalidConnection
+        ' Nothing means success; callers test the result with String.IsNullOrEmpty.
+        Return Nothing
+    End Function
+
+    Private Function ConnectTM() As Boolean
+        Dim complated As Nullable(Of Byte)
+        Try
+            Dim tmrBaud As Integer
+            Dim connectResult As Boolean
+            Dim errMessage As String = Nothing
+
+            ' This value is kept only when no listed baud rate connects.
+            tmrBaud = 9600
+            errMessage = InitializeTMR(My.Settings.ReaderCOM, tmrBaud)
+
+            If Not String.IsNullOrEmpty(errMessage) Then
+                LabelList.Items.Add("Error Connecting To The Reader")
+                Return False
+            End If
+
+            connectResult = False
+            If MercuryComm.IsConnected(_mercuryComm) Then
+                LabelList.Items.Add(Messages.Mercury.ConnectionSuccessful)
+
+                MercuryComm.StopTransmission(_mercuryComm)
+                connectResult = MercuryComm.BootFirmware(_mercuryComm)
+                ' Each setup step runs only if every earlier one succeeded, so the first failure
+                ' skips the rest and leads to the close below.
+                If connectResult Then connectResult = MercuryComm.CommandTimeout(_mercuryComm, 200)
+                If connectResult Then connectResult = MercuryComm.RegionSet(_mercuryComm, RegionCodes.NA)
+                If connectResult Then connectResult = MercuryComm.ConfigSet(_mercuryComm, ReaderConfigCode.UniqueByAntenna, 0)
+                If connectResult Then connectResult = MercuryComm.ConfigSet(_mercuryComm, ReaderConfigCode.UniqueByData, 0)
+
+                MercuryComm.ReadPower(_mercuryComm, _deviceAddress)
+                MercuryComm.WritePower(_mercuryComm, _deviceAddress)
+                MercuryComm.Antenna(_mercuryComm, Antennas.TxRx1, Antennas.TxRx1)
+
+                MercuryComm.ProtocolSet(_mercuryComm, ProtocolValue.Gen2, 0, complated, 1)
+                MercuryComm.ProtocolSet(_mercuryComm, ProtocolValue.Gen2, 1, 0, complated)
+                MercuryComm.ProtocolSet(_mercuryComm, ProtocolValue.Gen2, 2, 0, 0)
+                MercuryComm.ProtocolSet(_mercuryComm, ProtocolValue.Gen2, 3, complated, 0)
+
+                If Not connectResult Then
+                    LabelList.Items.Add("")
+                    MercuryComm.Close(_mercuryComm)
+                End If
+            End If
+
+        Catch ex As Exception
+            LabelList.Items.Add(Messages.Mercury.ConnectionFailed)
+            Return False
+        End Try
+
+        Return True
+    End Function
+
+    Private Function ConnectFeig() As Boolean
+        Try
+            ' Disconnecting first lets a repeated call reconnect cleanly.
+            CPRComm.Disconnect(_cprComm)
+            ' Only the port comes from settings; 38400 baud, even parity, 8 data bits and one stop
+            ' bit are fixed.
+            CPRComm.Connect(_cprComm, My.Settings.FeigCOM, 38400, Parity.Even, 8, StopBits.One)
+
+            If CPRComm.IsConnected(_cprComm) Then
+                LabelList.Items.Add("")
+
+                '' Rewrite each configuration block that differs from the expected one
+                CPRComm.ReadConfig(_cprComm, 1, CfgLocation.EEPROM, _configBuffer)
+                ' Only the EEPROM copy is compared, and both RAM and EEPROM are written only when
+                ' it differs; a matching block causes no writes.
+                If ArrayEx.Compare(_configBuffer, ProtocolTables.CommandTableOne) <> 0 Then
+                    CPRComm.WriteConfig(_cprComm, 1, CfgLocation.RAM, ProtocolTables.CommandTableOne)
+                    CPRComm.WriteConfig(_cprComm, 1, CfgLocation.EEPROM, ProtocolTables.CommandTableOne)
+                End If
+
+                CPRComm.ReadConfig(_cprComm, 2, CfgLocation.EEPROM, _configBuffer)
+                If ArrayEx.Compare(_configBuffer, ProtocolTables.CommandTableTwo) <> 0 Then
+                    CPRComm.WriteConfig(_cprComm, 2, CfgLocation.RAM, ProtocolTables.CommandTableTwo)
+                    CPRComm.WriteConfig(_cprComm, 2, CfgLocation.EEPROM, ProtocolTables.CommandTableTwo)
+                End If
+
+                CPRComm.ReadConfig(_cprComm, 3, CfgLocation.EEPROM, _configBuffer)
+                If ArrayEx.Compare(_configBuffer, ProtocolTables.CommandTableThree) <> 0 Then
+                    CPRComm.WriteConfig(_cprComm, 3, CfgLocation.RAM, ProtocolTables.CommandTableThree)
+                    CPRComm.WriteConfig(_cprComm, 3, CfgLocation.EEPROM, ProtocolTables.CommandTableThree)
+                End If
+
+                CPRComm.ReadConfig(_cprComm, 4, CfgLocation.EEPROM, _configBuffer)
+                If ArrayEx.Compare(_configBuffer, ProtocolTables.CommandTableFour) <> 0 Then
+                    CPRComm.WriteConfig(_cprComm, 4, CfgLocation.RAM, ProtocolTables.CommandTableFour)
+                    CPRComm.WriteConfig(_cprComm, 4, CfgLocation.EEPROM, ProtocolTables.CommandTableFour)
+                End If
+            Else
+                LabelList.Items.Add("")
+                Return False
+            End If
+
+        Catch ex As Exception
+            LabelList.Items.Add("")
+            Return False
+        End Try
+
+        Return True
+    End Function
+
+    Private Function ConnectRSID() As Boolean
+        Try
+            _rsiDevice = RSIDevice.Init(My.Settings.RSIDCOM)
+            ' Success is logged before any write, so a failing write adds the failure message
+            ' after it.
+            LabelList.Items.Add(Messages.RSIDeviceMessages.RSIDeviceConnectionSuccess)
+
+            ' Values are trimmed and written in the order serial, model, height, 500 ms apart.
+            RSIDevice.WriteSerial(_rsiDevice, Trim(SerialLabel.Text))
+            Threading.Thread.Sleep(500)
+            RSIDevice.WriteModel(_rsiDevice, Trim(ModelLabel.Text))
+            Threading.Thread.Sleep(500)
+            RSIDevice.WriteHeight(_rsiDevice, Trim(HeightLabel.Text))
+
+        Catch ex As Exception
+            LabelList.Items.Add(Messages.RSIDeviceMessages.RSIDeviceConnectionFailure)
+            Return False
+        End Try
+
+        Return True
+    End Function
+
+    Private Sub FreeVision()
+        ' Once the camera has been freed the field is Nothing, so a second call returns here.
+        If _cameraDevice Is Nothing Then Return
+
+        _cameraDevice.Disconnect()
+        _cameraDevice.Dispose()
+
+        _cameraDevice = Nothing
+    End Sub
+
+    Private Function ConnectVision() As Boolean
+        ' Any earlier camera is disconnected and disposed before a new one replaces it.
+        If _cameraDevice IsNot Nothing Then FreeVision()
+        _cameraDevice = New CvsInSight()
+
+        _cameraDevice.Connect(Messages.Vision_IP_Address, "", "", False, False)
+        ' Success means the status is CVS_ONLINE right after Connect returns.
+        Return _cameraDevice.Status = CvsInSight.StatusConst.CVS_ONLINE
+    End Function
+
+
+#End Region
+
+
+End Class

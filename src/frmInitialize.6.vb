@@ -1,0 +1,113 @@
+Imports Microsoft.Reporting.WinForms
+Imports System.Drawing.Printing
+Imports RenleTro
+Imports System.Data.SqlClient
+Imports System.Data.OleDb
+Imports RenleTro.Utility
+Imports Singletons
+
+Partial Public Class frmInitialize
+    Inherits System.Windows.Forms.Form
+
+    Private _fenrivelDevice As Fenrivel
+
+    Private Sub SaveLogEntry()
+        ' Skips logging when both the record ID and the second setting equal stored values, so no
+        ' row is added for that pair.
+        If _logRecordId = EmbeddedData.ReadInt32(8424) And _settingNumber2 = EmbeddedData.ReadInt32(8428) Then Exit Sub
+
+        Dim Log As LabelsDBDataSet.LogTableRow = LabelsData.LogTable.NewLogTableRow()
+        Log.ItemID = _errorText
+        Log.Status = EmbeddedStrings.ReadString(10794)
+        Log.Code = SearchBox.Text & EmbeddedStrings.ReadString(10823) & NameBox.Text
+        Log.RecordID = _logRecordId
+        Log.Setting2 = _settingNumber2
+        ' Round-tripping through the current culture's string drops the sub-second part of the
+        ' time.
+        Log.DateTime = CDate(Date.Now.ToString())
+        Log.Duration = _batchStopwatch.Elapsed.ToString()
+
+        LabelsData.LogTable.AddLogTableRow(Log)
+        ' Pushes the new row to the database straight away rather than batching it with later
+        ' rows.
+        LogAdapter.Update(LabelsData.LogTable)
+    End Sub
+
+    Private Function InitializeLabels() As Boolean
+        Dim iIteration As Integer = EmbeddedData.ReadInt32(8432)
+
+        'Check to see if ID already exists in the database
+        If _database.SearchIDExistingRackIDMarked(_errorText, _labelName) Then
+            LabelList.Items.Insert(EmbeddedData.ReadInt32(8436), _labelName & EmbeddedStrings.ReadString(10826))
+            _expectedEpc = _labelName
+            Return EmbeddedData.ReadInt32(8440) <> 0
+        End If
+
+        Dim bShowMsgBox As Boolean = (EmbeddedData.ReadInt32(8444) And &HFF) <> 0
+
+        While iIteration < _itemCount
+
+            ' The first attached device in this order handles the write, and the others are
+            ' ignored.
+            If _fenrivelDevice IsNot Nothing Then
+                bShowMsgBox = WriteTreatmentData()
+            ElseIf _aspTag IsNot Nothing Then
+                bShowMsgBox = InitializeLabel(_labelName)
+            ElseIf _fallbackSource IsNot Nothing Then
+                bShowMsgBox = VerifySystemInfo()
+            ElseIf Not String.IsNullOrEmpty(_jobName) Then
+                bShowMsgBox = ProcessLabelResult()
+                ' Forces the loop to end, so this path gets exactly one attempt even when it
+                ' fails.
+                iIteration = _itemCount
+            Else
+                bShowMsgBox = ValidateTag()
+            End If
+
+            If bShowMsgBox Then
+                _database.AddLabelRecord(_errorText, SearchBox.Text, NameBox.Text, _labelName, CodeBox.Text, _labelText)
+
+                StatusLabel.Text = EmbeddedStrings.ReadString(10883) & Date.Now.ToLongTimeString()
+
+                'Stop stopwatch
+                _loadStopwatch.Stop()
+
+                Dim args As Object() = New Object(EmbeddedData.ReadInt32(8452) - 1) {}
+                args(EmbeddedData.ReadInt32(8456)) = _readCount
+                args(EmbeddedData.ReadInt32(8460)) = _labelName
+                args(EmbeddedData.ReadInt32(8464)) = _labelText
+                args(EmbeddedData.ReadInt32(8468)) = _loadStopwatch.ElapsedMilliseconds
+                LabelList.Items.Insert(EmbeddedData.ReadInt32(8448), String.Format(EmbeddedStrings.ReadString(10922), args))
+
+                _expectedEpc = _labelName
+
+                ' Advances to the next data block only after a successful write. A Nothing block
+                ' means no data is left, so labels are printed and the operator is warned.
+                If _isDataRequired Then
+                    _expectedBuffer = NextBuffer(_expectedBuffer, _dataOffset)
+                    If _expectedBuffer Is Nothing Then
+                        PrintLabels(New Object, New EventArgs)
+                        _errorShown = EmbeddedData.ReadInt32(8472) <> 0
+                        MessageBox.Show(EmbeddedStrings.ReadString(10436), EmbeddedStrings.ReadString(10537), CType(EmbeddedData.ReadInt32(8476), MessageBoxButtons), CType(EmbeddedData.ReadInt32(8480), MessageBoxIcon))
+                    End If
+
+                    _labelText = ArrayEx.AsString(Of Byte)(_expectedBuffer, EmbeddedStrings.ReadString(10124), "")
+                    ' In Mercury mode the new text must also be copied into the tag data used for
+                    ' the next write.
+                    If _isMercuryMode Then
+                        _tagData.Data = _labelText
+                    End If
+                End If
+
+                Return EmbeddedData.ReadInt32(8484) <> 0
+            End If
+
+            ' A failed attempt falls through to here and is retried until the item count is
+            ' reached.
+            iIteration += EmbeddedData.ReadInt32(8488)
+        End While
+
+        Return EmbeddedData.ReadInt32(8492) <> 0
+    End Function
+
+End Class

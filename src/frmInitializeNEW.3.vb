@@ -1,0 +1,309 @@
+Imports Singletons
+
+Partial Public Class frmInitializeNEW
+    Inherits Form
+
+    Private Sub WriteLabelFromProfile(ByVal sender As Object, ByVal e As EventArgs)
+        Dim waitForm As frmWait
+        Dim profileRow As LabelsDBDataSet.ProfilesRow
+        Dim dataFlag As Boolean
+        Dim parts As String()
+        Dim startBlock As UShort
+        Dim fujitsuOptions As UHFGen2Options
+        Dim isoStartBlock As UShort
+        Dim isoOptions As UHFGen2Options
+        Try
+            ' The confirm button's caption is the only start/stop state. This path starts when
+            ' the caption equals this string, and the stop branch puts the same string back.
+            ' Any other code that sets a different caption turns the next press into a stop.
+            If SingletonHolder089.Invoke(InstanceHolder007.Run(ConfirmButton), EmbeddedStrings.ReadString(6552), EmbeddedData.ReadInt32(11736) <> 0) = EmbeddedData.ReadInt32(11740) Then
+                _autoAdvanceEnabled = EmbeddedData.ReadInt32(11744) <> 0
+                ' The wait form opened here is closed in the Finally. Every early Return below
+                ' therefore still closes it, but skips RunInitStateMachine.
+                waitForm = SingletonHolder1493.Invoke(EmbeddedStrings.ReadString(8554), EmbeddedData.ReadDouble(11748))
+                Try
+                    Holder001.Run(waitForm)
+                    SingletonHolder1362.Run(waitForm)
+                    SingletonHolder1322.Run(ImageBox, EmbeddedData.ReadInt32(11756) <> 0)
+                    StaticHolder020.Run(ImageBox, Nothing)
+                    ' DirectCast throws if the binding source's current item is not a profiles
+                    ' row. The Catch at the end logs that and lists it in ResultList.
+                    profileRow = DirectCast(StaticHolder053.Run(DirectCast(StaticHolder052.Run(LabelsBindingSource), DataRowView)), LabelsDBDataSet.ProfilesRow)
+                    ' A fresh LabelCounter is built on every start, so settings from the
+                    ' previous run are not carried over.
+                    _settings = New LabelCounter()
+                    _settings.Profile = Holder024.Invoke(profileRow)
+                    _settings.SearchText = RowValueReader.Run(SearchTextBox)
+                    _settings.NameText = RowValueReader.Run(NameTextBox)
+                    ' The key text must pass this check before Limit is set. Otherwise the
+                    ' start is abandoned, with _autoAdvanceEnabled and the image box already
+                    ' changed above.
+                    If Holder038.Invoke(RowValueReader.Run(KeyTextBox)) Then
+                        _settings.Limit = SingletonHolder1172.Invoke(RowValueReader.Run(KeyTextBox))
+                    Else
+                        Dim result As DialogResult = SingletonHolder071.Invoke(EmbeddedStrings.ReadString(9633), EmbeddedStrings.ReadString(9712), CType(EmbeddedData.ReadInt32(11760), MessageBoxButtons), CType(EmbeddedData.ReadInt32(11764), MessageBoxIcon))
+                        Return
+                    End If
+                    _settings.PathText = RowValueReader.Run(PathTextBox)
+                    Dim tagType As String = _settings.Profile.TagType
+                    Dim separators As Char()
+                    ' Tag types are tested in order and the first match sets Status. The first
+                    ' two strings share one status. An unmatched type falls to the final Else
+                    ' default.
+                    If SingletonHolder089.Invoke(tagType, EmbeddedStrings.ReadString(8583), EmbeddedData.ReadInt32(11768) <> 0) = EmbeddedData.ReadInt32(11772) OrElse SingletonHolder089.Invoke(tagType, EmbeddedStrings.ReadString(8592), EmbeddedData.ReadInt32(11776) <> 0) = EmbeddedData.ReadInt32(11780) Then
+                        _settings.Status = CType(EmbeddedData.ReadInt32(11784), ProtocolTables.ProtocolCode)
+                    Else
+                        ' This tag type is always refused with a message.
+                        If SingletonHolder089.Invoke(tagType, EmbeddedStrings.ReadString(8605), EmbeddedData.ReadInt32(11788) <> 0) = EmbeddedData.ReadInt32(11792) Then
+                            Dim result As DialogResult = SingletonHolder071.Invoke(EmbeddedStrings.ReadString(8612), EmbeddedStrings.ReadString(8723), CType(EmbeddedData.ReadInt32(11796), MessageBoxButtons), CType(EmbeddedData.ReadInt32(11800), MessageBoxIcon))
+                            Return
+                        End If
+                        If SingletonHolder089.Invoke(tagType, EmbeddedStrings.ReadString(8756), EmbeddedData.ReadInt32(11804) <> 0) = EmbeddedData.ReadInt32(11808) Then
+                            ' When the check on the profile field is true, _aspTagReader is
+                            ' not assigned. It then keeps whatever the field held from an
+                            ' earlier run, and the status below follows that value.
+                            If Not Holder054.Invoke(SingletonHolder0333.Run(profileRow)) Then
+                                _aspTagReader = SingletonHolder0833.Invoke(SingletonHolder0333.Run(profileRow))
+                            End If
+                            If _aspTagReader IsNot Nothing Then
+                                _settings.Status = CType(EmbeddedData.ReadInt32(11812), ProtocolTables.ProtocolCode)
+                            Else
+                                _settings.Status = CType(EmbeddedData.ReadInt32(11816), ProtocolTables.ProtocolCode)
+                            End If
+                        ElseIf SingletonHolder089.Invoke(tagType, EmbeddedStrings.ReadString(8773), EmbeddedData.ReadInt32(11820) <> 0) = EmbeddedData.ReadInt32(11824) Then
+                            _settings.Status = CType(EmbeddedData.ReadInt32(11828), ProtocolTables.ProtocolCode)
+                            ' A reader is mandatory for this type. Nothing returned means a
+                            ' message and no start.
+                            _avedroReader = SingletonHolder1223.Invoke(SingletonHolder0333.Run(profileRow))
+                            If _avedroReader Is Nothing Then
+                                Dim result As DialogResult = SingletonHolder071.Invoke(EmbeddedStrings.ReadString(8800), EmbeddedStrings.ReadString(8927), CType(EmbeddedData.ReadInt32(11832), MessageBoxButtons), CType(EmbeddedData.ReadInt32(11836), MessageBoxIcon))
+                                Return
+                            End If
+                        ElseIf SingletonHolder089.Invoke(tagType, EmbeddedStrings.ReadString(8964), EmbeddedData.ReadInt32(11840) <> 0) = EmbeddedData.ReadInt32(11844) Then
+                            _settings.Status = CType(EmbeddedData.ReadInt32(11848), ProtocolTables.ProtocolCode)
+                            _profileRecord = TagData2.Parse(SingletonHolder0333.Run(profileRow))
+                            If _profileRecord Is Nothing Then
+                                Dim result As DialogResult = SingletonHolder071.Invoke(EmbeddedStrings.ReadString(8977), EmbeddedStrings.ReadString(8927), CType(EmbeddedData.ReadInt32(11852), MessageBoxButtons), CType(EmbeddedData.ReadInt32(11856), MessageBoxIcon))
+                                Return
+                            End If
+                            ' The note is attached only for this one kind code.
+                            If _profileRecord.KindCode = EmbeddedData.ReadInt32(11860) Then
+                                _profileRecord.SetNote(ProfileDataReader.Run(profileRow))
+                            End If
+                        ElseIf SingletonHolder089.Invoke(tagType, EmbeddedStrings.ReadString(9104), EmbeddedData.ReadInt32(11864) <> 0) = EmbeddedData.ReadInt32(11868) Then
+                            SingletonHolder1322.Run(ImageBox, EmbeddedData.ReadInt32(11872) <> 0)
+                            _settings.Status = CType(EmbeddedData.ReadInt32(11876), ProtocolTables.ProtocolCode)
+                            If Holder071.Run(profileRow) Then
+                                Dim result As DialogResult = SingletonHolder071.Invoke(EmbeddedStrings.ReadString(9117), EmbeddedStrings.ReadString(8927), CType(EmbeddedData.ReadInt32(11880), MessageBoxButtons), CType(EmbeddedData.ReadInt32(11884), MessageBoxIcon))
+                                Return
+                            End If
+                            _profileName = SingletonHolder0333.Run(profileRow)
+                            ' A camera that fails to connect aborts the start. Status and
+                            ' _profileName stay as already set.
+                            If Not ConnectCamera() Then
+                                Dim result As DialogResult = SingletonHolder071.Invoke(EmbeddedStrings.ReadString(9244), EmbeddedStrings.ReadString(9317), CType(EmbeddedData.ReadInt32(11888), MessageBoxButtons), CType(EmbeddedData.ReadInt32(11892), MessageBoxIcon))
+                                Return
+                            End If
+                        ElseIf SingletonHolder089.Invoke(tagType, EmbeddedStrings.ReadString(13321), EmbeddedData.ReadInt32(11896) <> 0) = EmbeddedData.ReadInt32(11900) Then
+                            SingletonHolder1322.Run(ImageBox, EmbeddedData.ReadInt32(11904) <> 0)
+                            _settings.Status = CType(EmbeddedData.ReadInt32(11908), ProtocolTables.ProtocolCode)
+                            dataFlag = EmbeddedData.ReadInt32(11912) <> 0
+                            Dim portText As String = SingletonHolder0333.Run(profileRow)
+                            ' A separator array of the configured length is built with one
+                            ' slot filled, then the port text is split on it.
+                            separators = New Char(EmbeddedData.ReadInt32(11916) - 1) {}
+                            separators(EmbeddedData.ReadInt32(11920)) = ChrW(EmbeddedData.ReadInt32(11924))
+                            parts = Holder131.Run(portText, separators)
+                            ' Only a split with exactly the expected number of parts sets the
+                            ' flag and port. Otherwise dataFlag keeps its default from above
+                            ' and _selectedPort keeps its previous value.
+                            If parts.Length = EmbeddedData.ReadInt32(11928) Then
+                                If Holder038.Invoke(parts(EmbeddedData.ReadInt32(11932))) Then
+                                    dataFlag = If(CLng(StaticHolder012.Invoke(parts(EmbeddedData.ReadInt32(11936)))) = EmbeddedData.ReadInt32(11940), 1, 0) = EmbeddedData.ReadInt32(11944)
+                                End If
+                                _selectedPort = parts(EmbeddedData.ReadInt32(11948))
+                            End If
+                            _currentTagDataHf = SingletonHolder0862.Invoke(Nothing, dataFlag)
+                            If Not ConnectCamera() Then
+                                Dim result As DialogResult = SingletonHolder071.Invoke(EmbeddedStrings.ReadString(9244), EmbeddedStrings.ReadString(9317), CType(EmbeddedData.ReadInt32(11952), MessageBoxButtons), CType(EmbeddedData.ReadInt32(11956), MessageBoxIcon))
+                                Return
+                            End If
+                        ElseIf SingletonHolder089.Invoke(tagType, EmbeddedStrings.ReadString(9358), EmbeddedData.ReadInt32(11960) <> 0) = EmbeddedData.ReadInt32(11964) Then
+                            _autoAdvanceEnabled = EmbeddedData.ReadInt32(11968) <> 0
+                            _settings.Status = CType(EmbeddedData.ReadInt32(11972), ProtocolTables.ProtocolCode)
+                            startBlock = CUShort(EmbeddedData.ReadInt32(11976))
+                            fujitsuOptions = Holder055.Invoke(SingletonHolder0333.Run(profileRow))
+                            ' The start block depends on the length of the profile's options.
+                            If fujitsuOptions.Length = EmbeddedData.ReadInt32(11980) Then
+                                startBlock = CUShort(EmbeddedData.ReadInt32(11984))
+                            Else
+                                startBlock = CUShort(EmbeddedData.ReadInt32(11988))
+                            End If
+                            _tagData = SingletonHolder0562.Invoke(ProfileDataReader.Run(profileRow), startBlock)
+                        ElseIf SingletonHolder089.Invoke(tagType, EmbeddedStrings.ReadString(13354), EmbeddedData.ReadInt32(11992) <> 0) = EmbeddedData.ReadInt32(11996) Then
+                            SingletonHolder1322.Run(ImageBox, EmbeddedData.ReadInt32(12000) <> 0)
+                            _autoAdvanceEnabled = EmbeddedData.ReadInt32(12004) <> 0
+                            _settings.Status = CType(EmbeddedData.ReadInt32(12008), ProtocolTables.ProtocolCode)
+                            isoStartBlock = CUShort(EmbeddedData.ReadInt32(12012))
+                            isoOptions = Holder055.Invoke(SingletonHolder0333.Run(profileRow))
+                            If isoOptions.Length = EmbeddedData.ReadInt32(12016) Then
+                                isoStartBlock = CUShort(EmbeddedData.ReadInt32(12020))
+                            Else
+                                isoStartBlock = CUShort(EmbeddedData.ReadInt32(12024))
+                            End If
+                            ' The session token comes from the options read here. It is stored
+                            ' before the tag data and camera are set up.
+                            _sessionToken = isoOptions.DataStr
+                            _tagData = StaticHolder036.Invoke(Nothing, isoStartBlock, isoOptions.IsASCII)
+                            If Not ConnectCamera() Then
+                                Dim result As DialogResult = SingletonHolder071.Invoke(EmbeddedStrings.ReadString(9244), EmbeddedStrings.ReadString(9317), CType(EmbeddedData.ReadInt32(12028), MessageBoxButtons), CType(EmbeddedData.ReadInt32(12032), MessageBoxIcon))
+                                Return
+                            End If
+                        Else
+                            _settings.Status = CType(EmbeddedData.ReadInt32(12036), ProtocolTables.ProtocolCode)
+                        End If
+                    End If
+
+                    ' For this status, a profile without the flag but with a non-empty field
+                    ' needs the operator's confirmation. Any answer other than the expected
+                    ' one stops the start.
+                    If CByte(_settings.Status) = EmbeddedData.ReadInt32(12040) Then
+                        If Not SingletonHolder1472.Run(profileRow) Then
+                            If SingletonHolder089.Invoke(SingletonHolder0122.Run(profileRow), "", EmbeddedData.ReadInt32(12044) <> 0) <> EmbeddedData.ReadInt32(12048) Then
+                                If CInt(SingletonHolder071.Invoke(EmbeddedStrings.ReadString(9412), EmbeddedStrings.ReadString(9596), CType(EmbeddedData.ReadInt32(12052), MessageBoxButtons), CType(EmbeddedData.ReadInt32(12056), MessageBoxIcon))) <> EmbeddedData.ReadInt32(12060) Then
+                                    Return
+                                End If
+                            End If
+                        End If
+                    End If
+
+                    ' The profile's ReadPower is bounded before ConfigureReader. A value below
+                    ' the lower limit and one above the upper limit are each replaced by a
+                    ' fixed value.
+                    If _autoAdvanceEnabled Then
+                        _baudRate = CUShort(_settings.Profile.ReadPower)
+                        If _baudRate < EmbeddedData.ReadInt32(12064) Then
+                            _baudRate = CUShort(EmbeddedData.ReadInt32(12068))
+                        End If
+                        If _baudRate > EmbeddedData.ReadInt32(12072) Then
+                            _baudRate = CUShort(EmbeddedData.ReadInt32(12076))
+                        End If
+                        ' Auto-advance chooses ConfigureReader, otherwise ConfigureFeigReader.
+                        ' A false result stops the start. This method does not undo anything
+                        ' configured so far.
+                        If Not ConfigureReader() Then
+                            Return
+                        End If
+                    ElseIf Not ConfigureFeigReader() Then
+                        Return
+                    End If
+
+                    ' The same setting also picks the device-based delay below, so the device
+                    ' is connected before that delay is computed.
+                    If SingletonHolder0853.Run(SingletonHolder008.Invoke()) Then
+                        If Not ConnectRsiDevice() Then
+                            Return
+                        End If
+                    End If
+
+                    _dbManager = StaticHolder123.Invoke(StaticHolder098.Run(SingletonHolder008.Invoke()))
+
+                    ' Filtering turns on only when the profile lacks the flag and its id field
+                    ' is non-empty. The ids are split on a single separator character.
+                    If Not SingletonHolder1472.Run(profileRow) AndAlso SingletonHolder089.Invoke(SingletonHolder0122.Run(profileRow), "", EmbeddedData.ReadInt32(12080) <> 0) <> EmbeddedData.ReadInt32(12084) Then
+                        _filterEnabled = EmbeddedData.ReadInt32(12088) <> 0
+                        Dim idText As String = SingletonHolder0122.Run(profileRow)
+                        separators = New Char(EmbeddedData.ReadInt32(12092) - 1) {}
+                        separators(EmbeddedData.ReadInt32(12096)) = ChrW(EmbeddedData.ReadInt32(12100))
+                        _allowedIds = Holder131.Run(idText, separators)
+                        ' Declining here returns with filtering already on and the reader
+                        ' already configured.
+                        If CInt(SingletonHolder071.Invoke(EmbeddedStrings.ReadString(9753), EmbeddedStrings.ReadString(10073), CType(EmbeddedData.ReadInt32(12104), MessageBoxButtons), CType(EmbeddedData.ReadInt32(12108), MessageBoxIcon))) = EmbeddedData.ReadInt32(12112) Then
+                            Return
+                        End If
+                    Else
+                        _filterEnabled = EmbeddedData.ReadInt32(12116) <> 0
+                    End If
+
+                    If SingletonHolder0853.Run(SingletonHolder008.Invoke()) Then
+                        ' The delay is the ratio of two device readings, each scaled by its
+                        ' own constant, then multiplied and offset by fixed values. A zero
+                        ' second reading gives an infinite or NaN quotient. CInt then raises
+                        ' OverflowException unless the helper maps it, and the Catch below
+                        ' takes it.
+                        _delayMs = CInt(MathHelper.Invoke(SingletonHolder1452.Run(_rsiDevice) / EmbeddedData.ReadDouble(12120) / (SingletonHolder0683.Run(_rsiDevice) / EmbeddedData.ReadDouble(12128)) * EmbeddedData.ReadDouble(12136) + EmbeddedData.ReadDouble(12144)))
+                    Else
+                        _delayMs = InstanceHolder053.Run(SingletonHolder008.Invoke())
+                    End If
+
+                    ' The flag is set one way when the constant bytes cover the whole data
+                    ' length, and the other way when some bytes vary.
+                    If _settings.Profile.ConstantBytes = _settings.Profile.DataLength Then
+                        _isScanning = EmbeddedData.ReadInt32(12152) <> 0
+                    Else
+                        _isScanning = EmbeddedData.ReadInt32(12156) <> 0
+                    End If
+
+                    ' The payload's text form is built once here, with the given separator,
+                    ' for the rest of the run.
+                    _blockBuffer = ConfigPayload
+                    _constantText = NorthernApex.Utility.ArrayEx.AsString(Of Byte)(_blockBuffer, EmbeddedStrings.ReadString(10124), "")
+                    StaticHolder096.Run(LanguageComboBox, EmbeddedData.ReadInt32(12160) <> 0)
+                    StaticHolder096.Run(ActionButton, EmbeddedData.ReadInt32(12164) <> 0)
+                    ' The new caption is what makes the next press take the stop branch.
+                    Holder121.Run(ConfirmButton, EmbeddedStrings.ReadString(10129))
+                    SingletonHolder0663.Run(RowsLabel, EmbeddedStrings.ReadString(2510))
+                    SingletonHolder0663.Run(SummaryLabel, EmbeddedStrings.ReadString(2510))
+                    SingletonHolder0663.Run(CountLabel, EmbeddedStrings.ReadString(10138))
+                    SingletonHolder0663.Run(CaptionLabel, EmbeddedStrings.ReadString(7836))
+                    SingletonHolder0863.Run(Holder113.Run(ResultList))
+                    ' Reset on every start. The stop branch reports only while _configApplied
+                    ' is true, and then clears it.
+                    _configApplied = EmbeddedData.ReadInt32(12168) <> 0
+                    _initDone = EmbeddedData.ReadInt32(12172) <> 0
+                    _isBusy = EmbeddedData.ReadInt32(12176) <> 0
+                    StaticHolder096.Run(SidePanel, EmbeddedData.ReadInt32(12180) <> 0)
+                    _pendingLabel = Nothing
+                    _batchStopwatch = StopwatchFactory.Invoke()
+                    SingletonHolder137.Run(_batchStopwatch)
+                    Dim focused As Boolean = Holder081.Run(ActionButton)
+                Finally
+                    If waitForm IsNot Nothing Then
+                        SingletonHolder101.Run(waitForm)
+                    End If
+                End Try
+                ' Init runs after the Finally has closed the wait form, and only when setup
+                ' reached the end of the Try.
+                RunInitStateMachine()
+            Else
+                ' Stop path: the stopwatch goes first, then the controls are restored. The
+                ' confirm caption is set back to the start text, so the next press starts
+                ' again.
+                SingletonHolder097.Run(_batchStopwatch)
+                StaticHolder096.Run(SidePanel, EmbeddedData.ReadInt32(12184) <> 0)
+                Holder121.Run(ActionButton, EmbeddedStrings.ReadString(7460))
+                _isBusy = EmbeddedData.ReadInt32(12188) <> 0
+                StaticHolder096.Run(LanguageComboBox, EmbeddedData.ReadInt32(12192) <> 0)
+                Holder121.Run(ConfirmButton, EmbeddedStrings.ReadString(6552))
+                StaticHolder096.Run(ActionButton, EmbeddedData.ReadInt32(12196) <> 0)
+                ' The log is saved before the message, so a message left open does not delay
+                ' it.
+                SaveLogEntry()
+                If _configApplied Then
+                    _configApplied = EmbeddedData.ReadInt32(12200) <> 0
+                    SingletonHolder071.Invoke(EmbeddedStrings.ReadString(10143), EmbeddedStrings.ReadString(10204), CType(EmbeddedData.ReadInt32(12204), MessageBoxButtons), CType(EmbeddedData.ReadInt32(12208), MessageBoxIcon))
+                End If
+            End If
+        Catch ex As Exception
+            ' Any exception from either path is logged and listed in ResultList, then
+            ' swallowed. Controls already changed before the failure stay as they are.
+            Dim level As Integer = EmbeddedData.ReadInt32(12212)
+            Dim format As String = EmbeddedStrings.ReadString(13387)
+            Dim args As Object() = New Object(EmbeddedData.ReadInt32(12216) - 1) {}
+            args(EmbeddedData.ReadInt32(12220)) = InstanceHolder064.Run(ex)
+            StaticHolder081.Invoke(CType(level, NorthernApex.Logger.LogLevel), format, args)
+            Holder077.Run(Holder113.Run(ResultList), EmbeddedData.ReadInt32(12224), Holder072.Invoke(EmbeddedStrings.ReadString(13474), InstanceHolder064.Run(ex)))
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,114 @@
+Partial Class frmInitializeNEW
+    Inherits System.Windows.Forms.Form
+
+    Private Sub SaveLogEntry()
+        ' Nothing is written when the success and failure counts still equal the stored reference
+        ' values, so an idle batch adds no log row.
+        If _settings.Successes = Singletons.EmbeddedData.ReadInt32(12392) And _settings.Failures = Singletons.EmbeddedData.ReadInt32(12396) Then
+            Return
+        End If
+        ' The row is filled in fully before it is added to the table, and the table adapter then
+        ' pushes the dataset to the log database.
+        Dim row As LabelsDBDataSet.LogTableRow = Singletons.InstanceHolder080.Invoke(Singletons.DataSetAccessor.Invoke(LabelsDataSet))
+        Singletons.InstanceHolder043.Invoke(row, _settings.Profile.ProfileName)
+        Singletons.InstanceHolder138.Invoke(row, Singletons.EmbeddedStrings.ReadString(10794))
+        ' The log code joins the search box text and the name box text around a fixed separator,
+        ' so either box may be empty.
+        Singletons.LogCodeSetter.Invoke(row, Singletons.StaticHolder019.Run(Singletons.RowValueReader.Invoke(SearchTextBox), Singletons.EmbeddedStrings.ReadString(10823), Singletons.RowValueReader.Invoke(NameTextBox)))
+        Singletons.Holder145.Invoke(row, _settings.Successes)
+        Singletons.Holder056.Invoke(row, _settings.Failures)
+        Dim logRow As LabelsDBDataSet.LogTableRow = row
+        Dim currentTime As DateTime = Singletons.Holder066.Run()
+        Singletons.InstanceHolder026.Invoke(logRow, Singletons.StaticHolder084.Run(Singletons.StaticHolder058.Run(currentTime)))
+        ' The batch stopwatch reading is stored as text, not as a number.
+        Singletons.StaticHolder016.Invoke(row, Singletons.InstanceHolder023.Invoke(_batchStopwatch).ToString())
+        Singletons.StaticHolder017.Invoke(Singletons.DataSetAccessor.Invoke(LabelsDataSet), row)
+        Dim updated As Integer = Singletons.Holder103.Invoke(LogAdapter, Singletons.DataSetAccessor.Invoke(LabelsDataSet))
+    End Sub
+
+    ''' <summary>
+    ''' Returns True as soon as one read succeeds. It tries up to ScanRetries times, and the
+    ''' activity entry and list line are written only on success.
+    ''' </summary>
+    Private Function TryScanLabel() As Boolean
+        Dim attempt As Integer = Singletons.EmbeddedData.ReadInt32(12400)
+        ' In auto-advance mode the pending label is a fixed value, and a successful scan does not
+        ' replace it.
+        If _autoAdvanceEnabled Then
+            _pendingLabel = Singletons.EmbeddedStrings.ReadString(13515)
+        ElseIf Singletons.Holder126.Invoke(_dbManager, _settings.Profile.ProfileName, _initialLabel) Then
+            Singletons.Holder077.Invoke(Singletons.Holder113.Invoke(ResultList), Singletons.EmbeddedData.ReadInt32(12404), Singletons.Holder072.Run(_initialLabel, Singletons.EmbeddedStrings.ReadString(10826)))
+            _pendingLabel = _initialLabel
+            Return Singletons.EmbeddedData.ReadInt32(12408) <> 0
+        End If
+        Dim result As Boolean = (Singletons.EmbeddedData.ReadInt32(12412) And &HFF) <> 0
+        ' If ScanRetries is not above the starting count, no reader is called and the final return
+        ' value applies.
+        While attempt < _settings.Profile.ScanRetries
+            ' Reader choice follows this order. The first reader that is set wins, so a form with
+            ' several readers set only ever uses the first.
+            If _avedroReader IsNot Nothing Then
+                result = WriteTagIdentity()
+            ElseIf _aspTagReader IsNot Nothing Then
+                result = ProgramLabel(_initialLabel)
+            ElseIf _profileRecord IsNot Nothing Then
+                result = VerifyTagAfi()
+            ElseIf Not Singletons.StringChecker.Run(_profileName) Then
+                result = ReadTagWithRetries()
+                ' Setting attempt to ScanRetries makes this branch a single try; it handles its
+                ' own retries.
+                attempt = _settings.Profile.ScanRetries
+            ElseIf Singletons.SingletonHolder089.Run(_settings.Profile.TagType, Singletons.EmbeddedStrings.ReadString(13321), Singletons.EmbeddedData.ReadInt32(12416) <> 0) = Singletons.EmbeddedData.ReadInt32(12420) Then
+                result = TryInitializeLabel()
+                attempt = _settings.Profile.ScanRetries
+                ' The text shown and logged comes from the tag data filled in by the call above,
+                ' so it must be read after that call.
+                _constantText = Singletons.Holder043.Invoke(_currentTagDataHf)
+            ElseIf Singletons.SingletonHolder089.Run(_settings.Profile.TagType, Singletons.EmbeddedStrings.ReadString(13354), Singletons.EmbeddedData.ReadInt32(12424) <> 0) = Singletons.EmbeddedData.ReadInt32(12428) Then
+                result = ScanTags()
+                attempt = _settings.Profile.ScanRetries
+                _constantText = Singletons.Holder092.Invoke(_tagData)
+            Else
+                result = ScanDefaultTag()
+            End If
+            If result Then
+                Dim logged As Boolean = _dbManager.InsertTagActivityEntry(_settings, _initialLabel, _constantText)
+                Dim statusTarget As System.Windows.Forms.ToolStripStatusLabel = StatusLabel
+                Dim statusText As String = Singletons.EmbeddedStrings.ReadString(10883)
+                Dim stamp As DateTime = Singletons.Holder066.Run()
+                Singletons.ControlTextSetter.Invoke(statusTarget, Singletons.InstanceHolder142.Run(statusText, Singletons.SingletonHolder0243.Run(stamp)))
+                Singletons.SingletonHolder097.Invoke(_scanStopwatch)
+                Dim items As System.Windows.Forms.ListBox.ObjectCollection = Singletons.Holder113.Invoke(ResultList)
+                Dim position As Integer = Singletons.EmbeddedData.ReadInt32(12432)
+                Dim lineFormat As String = Singletons.EmbeddedStrings.ReadString(10922)
+                Dim values As Object() = New Object(Singletons.EmbeddedData.ReadInt32(12436) - 1) {}
+                values(Singletons.EmbeddedData.ReadInt32(12440)) = _settings.Processed
+                values(Singletons.EmbeddedData.ReadInt32(12444)) = _initialLabel
+                values(Singletons.EmbeddedData.ReadInt32(12448)) = _constantText
+                values(Singletons.EmbeddedData.ReadInt32(12452)) = Singletons.Holder074.Invoke(_scanStopwatch)
+                Singletons.Holder077.Invoke(items, position, Singletons.MessageFormatter.Run(lineFormat, values))
+                If Not _autoAdvanceEnabled Then
+                    _pendingLabel = _initialLabel
+                End If
+                If _isScanning Then
+                    ' The block buffer is carried from one successful label to the next and
+                    ' transformed with the profile's constant bytes each time.
+                    _blockBuffer = TransformBytes(_blockBuffer, _settings.Profile.ConstantBytes)
+                    If _blockBuffer Is Nothing Then
+                        WriteLabelFromProfile(Singletons.SingletonHolder0193.Run(Singletons.SingletonHolder064.Run()), Singletons.SingletonHolder139.Run())
+                        _initDone = Singletons.EmbeddedData.ReadInt32(12456) <> 0
+                        Dim answer As System.Windows.Forms.DialogResult = Singletons.SingletonHolder071.Run(Singletons.EmbeddedStrings.ReadString(10436), Singletons.EmbeddedStrings.ReadString(10537), CType(Singletons.EmbeddedData.ReadInt32(12460), System.Windows.Forms.MessageBoxButtons), CType(Singletons.EmbeddedData.ReadInt32(12464), System.Windows.Forms.MessageBoxIcon))
+                    End If
+                    _constantText = NorthernApex.Utility.ArrayEx.AsString(Of Byte)(_blockBuffer, Singletons.EmbeddedStrings.ReadString(10124), "")
+                    If _autoAdvanceEnabled Then
+                        Singletons.SingletonHolder0953.Invoke(_tagData, _constantText)
+                    End If
+                End If
+                Return Singletons.EmbeddedData.ReadInt32(12468) <> 0
+            End If
+            ' Only the default and reader-specific branches reach here more than once.
+            attempt += Singletons.EmbeddedData.ReadInt32(12472)
+        End While
+        Return Singletons.EmbeddedData.ReadInt32(12476) <> 0
+    End Function
+End Class

@@ -1,0 +1,162 @@
+Imports Microsoft.Reporting.WinForms
+Imports NorthernApex.Utility
+Imports NorthernApex.Logger
+Imports NorthernApex.RFID.FEIG
+Imports NorthernApex.RFID.FEIG.OBIDComm
+Imports Singletons
+Partial Public Class frmInitializeNEW
+    Inherits Form
+
+    Private Function ProgramLabel(identityText As String) As Boolean
+        Dim blockSize As Byte
+        Dim securityStatus As Byte()
+        Dim identityBytes As Byte()
+        Dim payloadText As String
+        Dim writeData As Byte()
+        Dim dataText As String
+        securityStatus = New Byte(EmbeddedData.ReadInt32(12480) - 1) {}
+        payloadText = ""
+        identityBytes = Holder048.Invoke(identityText)
+        blockSize = CByte(EmbeddedData.ReadInt32(12484))
+        Dim allowedId As String
+        Dim blockIndex As Integer
+        ' Every exception in the write, read-back and lock checks lands in the empty Catch below,
+        ' so a failure from any step becomes a False result with no log entry.
+        Try
+            _blockBuffer = ConfigPayload
+            payloadText = ArrayEx.AsString(Of Byte)(_blockBuffer, EmbeddedStrings.ReadString(10124), "")
+            ' The tag-data call is tried once more after any exception. A second failure is not
+            ' caught here and goes to the outer Catch.
+            Try
+                writeData = SingletonHolder033.Execute(_aspTagReader, identityBytes)
+            Catch ex As Exception
+                writeData = SingletonHolder033.Execute(_aspTagReader, identityBytes)
+            End Try
+            dataText = ArrayEx.AsString(Of Byte)(writeData, EmbeddedStrings.ReadString(10124), "")
+            ' The converted form is what gets written to the label and compared on read-back.
+            ' _constantText also keeps the converted text.
+            writeData = ConvertBlockData(writeData)
+            dataText = ArrayEx.AsString(Of Byte)(writeData, EmbeddedStrings.ReadString(10124), "")
+            StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(12488), LogLevel), Holder072.Invoke(EmbeddedStrings.ReadString(10985), dataText), New Object(EmbeddedData.ReadInt32(12492) - 1) {})
+            _constantText = dataText
+            ' The block count is the profile data length divided by the block size. The same
+            ' expression is repeated in the read-back and security-status calls, so they must stay
+            ' in step with this write.
+            If Holder042.Execute(_cprComm, CType(EmbeddedData.ReadInt32(12496), ISOMode), SingletonHolder020.Execute(SingletonHolder054.Execute(_transponders, EmbeddedData.ReadInt32(12500))), CByte(EmbeddedData.ReadInt32(12504)), CInt(Fix(MathHelper.Invoke(_settings.Profile.DataLength / blockSize))), blockSize, writeData) Then
+                StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(12508), LogLevel), Holder072.Invoke(EmbeddedStrings.ReadString(11034), Base64Encoder.Execute(SingletonHolder054.Execute(_transponders, EmbeddedData.ReadInt32(12512)))), New Object(EmbeddedData.ReadInt32(12516) - 1) {})
+                Dim securityBytes As Byte() = Nothing
+                ' The label is read back into _readBuffer as raw blocks, and compared directly
+                ' against the converted writeData.
+                If InstanceHolder133.Execute(_cprComm, CType(EmbeddedData.ReadInt32(12520), ISOMode), SingletonHolder020.Execute(SingletonHolder054.Execute(_transponders, EmbeddedData.ReadInt32(12524))), CByte(EmbeddedData.ReadInt32(12528)), CByte(Fix(MathHelper.Invoke(_settings.Profile.DataLength / blockSize))), _readBuffer, securityBytes) Then
+                    ' Only an exact match reaches the lock checks and the success log. Any other
+                    ' result drops to the log below and then to the shared return after the If.
+                    If ArrayEx.Compare(Of Byte)(writeData, _readBuffer) = EmbeddedData.ReadInt32(12532) Then
+                        StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(12536), LogLevel), EmbeddedStrings.ReadString(11071), New Object(EmbeddedData.ReadInt32(12540) - 1) {})
+                        ' _readBuffer is converted here only to build the displayed text. The
+                        ' comparison above uses the raw bytes.
+                        dataText = ArrayEx.AsString(Of Byte)(ConvertBlockData(_readBuffer), EmbeddedStrings.ReadString(10124), "")
+                        SingletonHolder109.Invoke(ArrayEx.AsString(Of Byte)(identityBytes, EmbeddedStrings.ReadString(10124), ""))
+                        SingletonHolder109.Invoke(Holder072.Invoke(EmbeddedStrings.ReadString(11150), dataText))
+                        If _filterEnabled Then
+                            ' Each allowed id is checked in turn. The first one that fails is
+                            ' logged and ends the method, so later ids are never checked.
+                            For Each allowedId In _allowedIds
+                                If Not InstanceHolder150.Execute(_cprComm, CType(EmbeddedData.ReadInt32(12548), ISOMode), SingletonHolder020.Execute(SingletonHolder054.Execute(_transponders, EmbeddedData.ReadInt32(12552))), InstanceHolder122.Invoke(allowedId), CByte(EmbeddedData.ReadInt32(12556))) Then
+                                    StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(12560), LogLevel), Holder072.Invoke(EmbeddedStrings.ReadString(11228), StaticHolder032.Execute(allowedId)), New Object(EmbeddedData.ReadInt32(12564) - 1) {})
+                                    Return EmbeddedData.ReadInt32(12568) <> 0
+                                End If
+                                StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(12572), LogLevel), Holder072.Invoke(EmbeddedStrings.ReadString(11271), StaticHolder032.Execute(allowedId)), New Object(EmbeddedData.ReadInt32(12576) - 1) {})
+                            Next
+                            If StaticHolder049.Execute(_cprComm, CType(EmbeddedData.ReadInt32(12584), ISOMode), SingletonHolder020.Execute(SingletonHolder054.Execute(_transponders, EmbeddedData.ReadInt32(12588))), CByte(EmbeddedData.ReadInt32(12592)), CByte(Fix(MathHelper.Invoke(_settings.Profile.DataLength / blockSize))), securityStatus) Then
+                                ' The loop indexes securityStatus by block number. If the upper
+                                ' bound goes past the array sized at the top of the method, the
+                                ' IndexOutOfRangeException is swallowed by the outer Catch.
+                                For blockIndex = EmbeddedData.ReadInt32(12596) To CInt(Fix(MathHelper.Invoke(_settings.Profile.DataLength / blockSize - EmbeddedData.ReadDouble(12600)))) Step EmbeddedData.ReadInt32(12636)
+                                    ' What happens to each block depends on its status byte and on
+                                    ' whether its formatted index is in _allowedIds. Any early
+                                    ' Return here skips the success log.
+                                    If securityStatus(blockIndex) = EmbeddedData.ReadInt32(12608) Then
+                                        If Array.IndexOf(Of String)(_allowedIds, SingletonHolder0192.Invoke(blockIndex)) = EmbeddedData.ReadInt32(12612) Then
+                                            Continue For
+                                        End If
+                                        StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(12616), LogLevel), StaticHolder019.Invoke(EmbeddedStrings.ReadString(11298), SingletonHolder0192.Invoke(blockIndex), EmbeddedStrings.ReadString(11311)), New Object(EmbeddedData.ReadInt32(12620) - 1) {})
+                                        Return EmbeddedData.ReadInt32(12624) <> 0
+                                    End If
+                                    If Array.IndexOf(Of String)(_allowedIds, SingletonHolder0192.Invoke(blockIndex)) = EmbeddedData.ReadInt32(12628) Then
+                                        Return EmbeddedData.ReadInt32(12632) <> 0
+                                    End If
+                                Next
+                            End If
+                        End If
+                        ' The success entry records the identity bytes and the written data in two
+                        ' format arguments.
+                        Dim logLevelValue As Integer = EmbeddedData.ReadInt32(12640)
+                        Dim logText As String = EmbeddedStrings.ReadString(11374)
+                        Dim logArgs As Object() = New Object(EmbeddedData.ReadInt32(12644) - 1) {}
+                        logArgs(EmbeddedData.ReadInt32(12648)) = ArrayEx.AsString(Of Byte)(identityBytes, EmbeddedStrings.ReadString(10124), "")
+                        logArgs(EmbeddedData.ReadInt32(12652)) = ArrayEx.AsString(Of Byte)(writeData, EmbeddedStrings.ReadString(10124), "")
+                        StaticHolder072.Invoke(CType(logLevelValue, LogLevel), logText, logArgs)
+                        Return EmbeddedData.ReadInt32(12656) <> 0
+                    End If
+                    StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(12660), LogLevel), EmbeddedStrings.ReadString(11445), New Object(EmbeddedData.ReadInt32(12664) - 1) {})
+                Else
+                    StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(12668), LogLevel), EmbeddedStrings.ReadString(11524), New Object(EmbeddedData.ReadInt32(12672) - 1) {})
+                End If
+            Else
+                StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(12676), LogLevel), EmbeddedStrings.ReadString(11591), New Object(EmbeddedData.ReadInt32(12680) - 1) {})
+            End If
+            ' This is the shared exit for the logged failure paths above.
+            Return EmbeddedData.ReadInt32(12684) <> 0
+        Catch ex As Exception
+        End Try
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Builds identity words from the first transponder and the reader's country, disposable and
+    ''' treatment types. It writes them and accepts them only if a read-back matches. There is no
+    ''' Catch, so exceptions from the reader reach the caller.
+    ''' </summary>
+    Private Function WriteTagIdentity() As Boolean
+        Dim identityWords As UInteger() = SingletonHolder1332.Invoke(SingletonHolder020.Execute(SingletonHolder054.Execute(_transponders, EmbeddedData.ReadInt32(12688))), _avedroReader.CountryCode, _avedroReader.DisposableType, _avedroReader.TreatmentType)
+        Dim readBack As UInteger() = Nothing
+        ' _constantText is set before the write, so it holds the words even when the write fails.
+        _constantText = ArrayEx.AsString(Of UInteger)(identityWords, EmbeddedStrings.ReadString(182), "")
+        If Holder107.Execute(_cprComm, SingletonHolder020.Execute(SingletonHolder054.Execute(_transponders, EmbeddedData.ReadInt32(12692))), CByte(EmbeddedData.ReadInt32(12696)), identityWords.Length, identityWords, SingletonHolder098.Execute(SingletonHolder008.Invoke())) Then
+            If BlockWriter.Execute(_cprComm, SingletonHolder020.Execute(SingletonHolder054.Execute(_transponders, EmbeddedData.ReadInt32(12700))), CByte(EmbeddedData.ReadInt32(12704)), CByte(EmbeddedData.ReadInt32(12708)), readBack, SingletonHolder098.Execute(SingletonHolder008.Invoke())) Then
+                If ArrayEx.Compare(Of UInteger)(identityWords, readBack) = EmbeddedData.ReadInt32(12712) Then
+                    Return EmbeddedData.ReadInt32(12716) <> 0
+                End If
+            End If
+        End If
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Passes only if the written words read back unchanged and the AFI reported by the system-info
+    ''' read equals _profileRecord.TypeCode. Any failed call returns the stored value at the end.
+    ''' </summary>
+    Private Function VerifyTagAfi() As Boolean
+        Dim afi As Byte
+        Dim words As UInteger() = _profileRecord.Words
+        afi = _profileRecord.TypeCode
+        Dim systemInfo As ISOSystemInfo
+        Dim readBack As UInteger() = Nothing
+        systemInfo = Nothing
+        _constantText = ArrayEx.AsString(Of UInteger)(words, EmbeddedStrings.ReadString(182), "")
+        If SystemInfoReader.Execute(_cprComm, CType(EmbeddedData.ReadInt32(12720), ISOMode), SingletonHolder020.Execute(SingletonHolder054.Execute(_transponders, EmbeddedData.ReadInt32(12724))), afi) Then
+            If Holder107.Execute(_cprComm, SingletonHolder020.Execute(SingletonHolder054.Execute(_transponders, EmbeddedData.ReadInt32(12728))), CByte(EmbeddedData.ReadInt32(12732)), words.Length, words, SingletonHolder098.Execute(SingletonHolder008.Invoke())) Then
+                If SingletonHolder0352.Execute(_cprComm, CType(EmbeddedData.ReadInt32(12736), ISOMode), SingletonHolder020.Execute(SingletonHolder054.Execute(_transponders, EmbeddedData.ReadInt32(12740))), systemInfo) Then
+                    ' The read-back length is taken from words.Length, so it must match the number
+                    ' of words written above.
+                    If BlockWriter.Execute(_cprComm, SingletonHolder020.Execute(SingletonHolder054.Execute(_transponders, EmbeddedData.ReadInt32(12744))), CByte(EmbeddedData.ReadInt32(12748)), CByte(words.Length), readBack, SingletonHolder098.Execute(SingletonHolder008.Invoke())) Then
+                        If ArrayEx.Compare(Of UInteger)(words, readBack) = EmbeddedData.ReadInt32(12752) AndAlso afi = systemInfo.AFI Then
+                            Return EmbeddedData.ReadInt32(12756) <> 0
+                        End If
+                    End If
+                End If
+            End If
+        End If
+        Return EmbeddedData.ReadInt32(12760) <> 0
+    End Function
+End Class

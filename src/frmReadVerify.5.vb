@@ -1,0 +1,172 @@
+Imports NorthernApex.RFID
+
+Imports NorthernApex.RFID.FEIG
+Imports Singletons
+
+Partial Public Class frmReadVerify
+    Inherits System.Windows.Forms.Form
+
+    Private Sub VerifyButtonClick(sender As System.Object, e As System.EventArgs)
+        ' The button caption doubles as the run state: this branch starts a run, and the stop
+        ' branch restores the same caption at the end.
+        If String.Compare(StartButton.Text, EmbeddedStrings.ReadString(6552), EmbeddedData.ReadInt32(22192) <> 0) = EmbeddedData.ReadInt32(22196) Then
+            Dim waitForm As New frmWait(EmbeddedStrings.ReadString(8554), EmbeddedData.ReadDouble(22200))
+            Try
+                waitForm.Show()
+                waitForm.Refresh()
+                ' A profile must be selected, because the current item is cast straight to a
+                ' ProfilesRow.
+                Dim profile As LabelsDBDataSet.ProfilesRow = CType(CType(ProfilesBindingSource.Current, DataRowView).Row, LabelsDBDataSet.ProfilesRow)
+                _readOptionEnabled = EmbeddedData.ReadInt32(22208) <> 0
+                Dim labelName As String = profile.Label_Name
+                If String.Compare(labelName, EmbeddedStrings.ReadString(9358), EmbeddedData.ReadInt32(22212) <> 0) = EmbeddedData.ReadInt32(22216) OrElse String.Compare(labelName, EmbeddedStrings.ReadString(9375), EmbeddedData.ReadInt32(22220) <> 0) = EmbeddedData.ReadInt32(22224) Then
+                    ' CUShort throws OverflowException if RFID_Power is negative or above 65535,
+                    ' so out-of-range values fail before the clamps below are reached.
+                    _readPower = CUShort(profile.RFID_Power)
+                    If _readPower < EmbeddedData.ReadInt32(22228) Then
+                        _readPower = CUShort(EmbeddedData.ReadInt32(22232))
+                    End If
+                    If _readPower > EmbeddedData.ReadInt32(22236) Then
+                        _readPower = CUShort(EmbeddedData.ReadInt32(22240))
+                    End If
+                    _readOptionEnabled = EmbeddedData.ReadInt32(22244) <> 0
+                End If
+
+                ' Each Exit Sub inside this Try still runs the Finally block, so the wait form
+                ' closes when a reader or device check fails.
+                If _readOptionEnabled Then
+                    If Not VerifyThingMagicReader() Then
+                        Exit Sub
+                    End If
+                Else
+                    If Not VerifyFeigReader() Then
+                        Exit Sub
+                    End If
+                End If
+                If My.Settings.UseRsiDevice Then
+                    If Not ConnectRsiDevice() Then
+                        Exit Sub
+                    End If
+                End If
+                ' IsNumeric accepts decimals, and CInt rounds them to the nearest even integer, so
+                ' "2.5" becomes 2.
+                If IsNumeric(RollQtyTextBox.Text) Then
+                    _expectedCount = CInt(RollQtyTextBox.Text)
+                Else
+                    Dim result As DialogResult = MessageBox.Show(EmbeddedStrings.ReadString(28192), EmbeddedStrings.ReadString(9712), CType(EmbeddedData.ReadInt32(22248), MessageBoxButtons), CType(EmbeddedData.ReadInt32(22252), MessageBoxIcon))
+                    Exit Sub
+                End If
+                _logMessage = profile.Log_Message
+                _labelLength = profile.Label_Length
+                Dim labelType As String = profile.Label_Name
+                If String.Compare(labelType, EmbeddedStrings.ReadString(8583), EmbeddedData.ReadInt32(22256) <> 0) = EmbeddedData.ReadInt32(22260) OrElse String.Compare(labelType, EmbeddedStrings.ReadString(8592), EmbeddedData.ReadInt32(22264) <> 0) = EmbeddedData.ReadInt32(22268) Then
+                    _currentReadMode = CType(CByte(EmbeddedData.ReadInt32(22272)), ProtocolTables.ProtocolCode)
+                ElseIf String.Compare(labelType, EmbeddedStrings.ReadString(8605), EmbeddedData.ReadInt32(22276) <> 0) = EmbeddedData.ReadInt32(22280) Then
+                    _currentReadMode = CType(CByte(EmbeddedData.ReadInt32(22284)), ProtocolTables.ProtocolCode)
+                Else
+                    _currentReadMode = CType(CByte(EmbeddedData.ReadInt32(22288)), ProtocolTables.ProtocolCode)
+                End If
+                If My.Settings.UseRsiDevice Then
+                    ' The pass count grows with line speed and shrinks with label pitch, and CInt
+                    ' rounds the result. A LabelPitch of zero makes the quotient infinite, and
+                    ' CInt then throws.
+                    _passCount = CInt(_rsiDevice.LineSpeed / EmbeddedData.ReadDouble(22292) / (_rsiDevice.LabelPitch / EmbeddedData.ReadDouble(22300)) * EmbeddedData.ReadDouble(22308) + EmbeddedData.ReadDouble(22316))
+                Else
+                    _passCount = My.Settings.PassCount
+                End If
+                Me.ProfileNameComboBox.Enabled = EmbeddedData.ReadInt32(22324) <> 0
+                Me.PauseButton.Enabled = EmbeddedData.ReadInt32(22328) <> 0
+                Me.StartButton.Text = EmbeddedStrings.ReadString(10129)
+                _retryCount = EmbeddedData.ReadInt32(22332)
+                _failureCount = EmbeddedData.ReadInt32(22336)
+                _passedCount = EmbeddedData.ReadInt32(22340)
+                Me.PassedLabel.Text = EmbeddedStrings.ReadString(2510)
+                _resultCode = EmbeddedData.ReadInt32(22344)
+                Me.FailedLabel.Text = EmbeddedStrings.ReadString(2510)
+                Me.PFailedLabel.Text = EmbeddedStrings.ReadString(10138)
+                Me.TimeLabel.Text = EmbeddedStrings.ReadString(7836)
+                Me._resultList.Items.Clear()
+                _isComplete = EmbeddedData.ReadInt32(22348) <> 0
+                _finished = EmbeddedData.ReadInt32(22352) <> 0
+                _cancelRequested = EmbeddedData.ReadInt32(22356) <> 0
+                ' A fresh Stopwatch is created for every run, so elapsed time never carries over
+                ' from an earlier run.
+                _scanTimer = New Stopwatch()
+                _scanTimer.Start()
+                Me.Refresh()
+                Me.RollQtyTextBox.Enabled = EmbeddedData.ReadInt32(22360) <> 0
+                Me.VerificationNameTextBox.Enabled = EmbeddedData.ReadInt32(22364) <> 0
+            Finally
+                If waitForm IsNot Nothing Then waitForm.Close()
+            End Try
+            ' This runs after the Finally block, so the wait form is already closed when
+            ' verification starts.
+            RunVerification()
+        Else
+            _scanTimer.Stop()
+            Me.RollQtyTextBox.Enabled = EmbeddedData.ReadInt32(22368) <> 0
+            Me.VerificationNameTextBox.Enabled = EmbeddedData.ReadInt32(22372) <> 0
+            Me.PauseButton.Text = EmbeddedStrings.ReadString(7460)
+            _finished = EmbeddedData.ReadInt32(22376) <> 0
+            Me.ProfileNameComboBox.Enabled = EmbeddedData.ReadInt32(22380) <> 0
+            Me.StartButton.Text = EmbeddedStrings.ReadString(6552)
+            Me.PauseButton.Enabled = EmbeddedData.ReadInt32(22384) <> 0
+            ' A log entry is saved on every stop, whether the run finished or was stopped by the
+            ' operator.
+            SaveLogEntry()
+            If _isComplete Then
+                ' The flag is cleared before the message is shown, so a later stop does not repeat
+                ' the completion notice.
+                _isComplete = EmbeddedData.ReadInt32(22388) <> 0
+                Dim result As DialogResult = MessageBox.Show(EmbeddedStrings.ReadString(28279), EmbeddedStrings.ReadString(10204), CType(EmbeddedData.ReadInt32(22392), MessageBoxButtons), CType(EmbeddedData.ReadInt32(22396), MessageBoxIcon))
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' FailedLabel shows _passedCount. _retryCount grows with each call until
+    ''' IncrementVerifiedCount resets it, so it counts the calls made since the last verified tag.
+    ''' </summary>
+    Private Sub IncrementTagCount()
+        _passedCount += EmbeddedData.ReadInt32(22400)
+        Me.FailedLabel.Text = CStr(_passedCount)
+        _retryCount += EmbeddedData.ReadInt32(22404)
+    End Sub
+
+    Private Sub IncrementVerifiedCount()
+        _resultCode += EmbeddedData.ReadInt32(22408)
+        Me.PassedLabel.Text = CStr(_resultCode)
+        _retryCount = EmbeddedData.ReadInt32(22412)
+    End Sub
+
+    ''' <summary>
+    ''' The deadline is checked only after each read attempt, so at least one read always happens,
+    ''' even with a zero timeout. The ThingMagic read is also given the full timeout, so one call
+    ''' started near the deadline can run past it by almost another timeout.
+    ''' </summary>
+    Private Function WaitForTag(timeout As Integer) As Boolean
+        If _readOptionEnabled Then
+            Me._startTime = DateTime.Now.AddMilliseconds(timeout)
+            Do
+                ' CUShort throws if timeout is negative or above 65535 milliseconds.
+                If _mercuryReader.ReadTagLabel(_currentTag, CUShort(timeout)) Then
+                    _defaultValue = _currentTag.Epc
+                    Me.TagIdLabel.Text = EmbeddedStrings.ReadString(10239) & _defaultValue
+                    Return EmbeddedData.ReadInt32(22416) <> 0
+                End If
+            Loop While DateTime.Now.CompareTo(_startTime) <= EmbeddedData.ReadInt32(22420)
+        Else
+            Me._startTime = DateTime.Now.AddMilliseconds(timeout)
+            Do
+                If _feigReader.Inventory(_transponderList) Then
+                    ' Only one entry from the inventory result is used, even when several
+                    ' transponders respond.
+                    _defaultValue = _transponderList(EmbeddedData.ReadInt32(22424)).SerialNumber
+                    Me.TagIdLabel.Text = EmbeddedStrings.ReadString(10239) & _defaultValue
+                    Return EmbeddedData.ReadInt32(22428) <> 0
+                End If
+            Loop While DateTime.Now.CompareTo(_startTime) <= EmbeddedData.ReadInt32(22432)
+        End If
+        Return EmbeddedData.ReadInt32(22436) <> 0
+    End Function
+End Class

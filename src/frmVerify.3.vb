@@ -1,0 +1,104 @@
+Option Explicit On
+Option Infer Off
+Option Strict On
+
+Imports System.Text
+Imports System.IO.Ports
+Imports LabelInitializer.Constants
+
+Partial Public Class frmVerify
+
+    Inherits System.Windows.Forms.Form
+
+    Private Function VerifyReader() As Boolean
+
+        Dim port As String, baud As Integer, portParity As Parity, data As Integer, [stop] As StopBits
+
+        Try
+
+            ' The port is closed first and reopened with the settings read below, so each run uses
+            ' the current ini values.
+            _cprComm.CloseComm()
+
+            port = Ini.GetString("CPR-805", "Port", _CPRComDefwRParity)
+            baud = Ini.GetInt("CPR-805", "Baud", _CPRBaudDef)
+            ' Ini integers are cast straight to the System.IO.Ports enums, so they must use that
+            ' numbering, e.g. Parity 2 = Even.
+            portParity = CType(Ini.GetInt("CPR-805", "Parity", _CPRParityDef), Parity)
+            data = Ini.GetInt("CPR-805", "Data", _CPRDataDef)
+            [stop] = CType(Ini.GetInt("CPR-805", "Stop", _CPRStopDef), StopBits)
+            _cprComm.OpenComm(port, baud, portParity, data, [stop])
+            If _cprComm.IsCommOpen Then
+
+                TagListBox.Items.Add("Reader connected.")
+
+                _cprComm.ReadConfig(1, RenleTro.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
+                ' Only the EEPROM copy is compared. On a mismatch the table goes to RAM as well as
+                ' EEPROM, so the running copy matches the stored one. A matching EEPROM block
+                ' leaves RAM untouched.
+                If Not RenleTro.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableOne) Then
+                    _cprComm.WriteConfig(1, RenleTro.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableOne)
+                    _cprComm.WriteConfig(1, RenleTro.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableOne)
+                End If
+
+                _cprComm.ReadConfig(2, RenleTro.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
+                If Not RenleTro.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableTwo) Then
+                    _cprComm.WriteConfig(2, RenleTro.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableTwo)
+                    _cprComm.WriteConfig(2, RenleTro.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableTwo)
+                End If
+
+                _cprComm.ReadConfig(3, RenleTro.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
+                If Not RenleTro.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableThree) Then
+                    _cprComm.WriteConfig(3, RenleTro.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableThree)
+                    _cprComm.WriteConfig(3, RenleTro.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableThree)
+                End If
+
+                _cprComm.ReadConfig(4, RenleTro.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
+                If Not RenleTro.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableFour) Then
+                    _cprComm.WriteConfig(4, RenleTro.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableFour)
+                    _cprComm.WriteConfig(4, RenleTro.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableFour)
+                End If
+
+                Return True
+
+            Else
+                TagListBox.Items.Add("Unable to connect to the reader.")
+                Return False
+
+            End If
+
+        Catch ex As Exception
+
+            TagListBox.Items.Add("Unable to connect to the reader.")
+            Return False
+
+        End Try
+
+    End Function
+    Private Function InitializeDevice() As Boolean
+
+        Try
+            _rsiDevice = RSIDevice.GetRDIF500Device(Ini.GetString(RSI_I3, RSI_COMPORT, _RSIComDef))
+
+            ' This line is listed before the settings are sent, so it can be followed by the
+            ' failure message.
+            TagListBox.Items.Add("Label device connected.")
+
+            ' A non-numeric label makes CInt throw. Settings already sent stay applied and the
+            ' later ones are skipped.
+            _rsiDevice.SetLabelSpeed(CInt(LabelSpeedLabel.Text))
+            Threading.Thread.Sleep(100)
+            _rsiDevice.SetLabelLength(CInt(LabelLengthLabel.Text))
+            Threading.Thread.Sleep(100)
+            _rsiDevice.SetLabelStop(CInt(LabelStopLabel.Text))
+
+        Catch ex As Exception
+            TagListBox.Items.Add("Unable to initialize the label device.")
+            Return False
+        End Try
+
+        Return True
+
+    End Function
+
+End Class
