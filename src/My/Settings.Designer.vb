@@ -136,7 +136,143 @@ Namespace My
 				Me("RFIDReaderPort") = value
 			End Set
 		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("True")>  _
+		Public Property SEARCH_FOR_COMMS_PORT() As Boolean
+			Get
+				Return CType(Me("SEARCH_FOR_COMMS_PORT"),Boolean)
+			End Get
+			Set
+				Me("SEARCH_FOR_COMMS_PORT") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("3")>  _
+		Public Property MaxRetries() As Integer
+			Get
+				Return CType(Me("MaxRetries"),Integer)
+			End Get
+			Set
+				Me("MaxRetries") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+		Public Property CountCarriers() As Boolean
+			Get
+				Return CType(Me("CountCarriers"),Boolean)
+			End Get
+			Set
+				Me("CountCarriers") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+		Public Property CountEmptyCarriers() As Boolean
+			Get
+				Return CType(Me("CountEmptyCarriers"),Boolean)
+			End Get
+			Set
+				Me("CountEmptyCarriers") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+		Public Property CountLabels() As Boolean
+			Get
+				Return CType(Me("CountLabels"),Boolean)
+			End Get
+			Set
+				Me("CountLabels") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+		Public Property CountMisreads() As Boolean
+			Get
+				Return CType(Me("CountMisreads"),Boolean)
+			End Get
+			Set
+				Me("CountMisreads") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+		Public Property CountSkips() As Boolean
+			Get
+				Return CType(Me("CountSkips"),Boolean)
+			End Get
+			Set
+				Me("CountSkips") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+		Public Property CountVerifies() As Boolean
+			Get
+				Return CType(Me("CountVerifies"),Boolean)
+			End Get
+			Set
+				Me("CountVerifies") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+		Public Property CountPasses() As Boolean
+			Get
+				Return CType(Me("CountPasses"),Boolean)
+			End Get
+			Set
+				Me("CountPasses") = value
+			End Set
+		End Property
+		
+		<Global.System.Configuration.UserScopedSettingAttribute(),  _
+		 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+		 Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+		Public Property CountFails() As Boolean
+			Get
+				Return CType(Me("CountFails"),Boolean)
+			End Get
+			Set
+				Me("CountFails") = value
+			End Set
+		End Property
 	End Class
+End Namespace
+
+Namespace My
+	
+	<Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+	 Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+	 Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+	Friend Module MySettingsProperty
+		
+		<Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+		Friend ReadOnly Property Settings() As Global.LabelInitializer.My.MySettings
+			Get
+				Return Global.LabelInitializer.My.MySettings.Default
+			End Get
+		End Property
+	End Module
 End Namespace
 
 Namespace Global.Singletons
