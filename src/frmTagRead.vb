@@ -132,7 +132,7 @@ Public Class frmTagRead
     End Sub
 
     Private Sub ReadButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadButton.Click
-        Dim pf As frmWait = frmWait.Instance("Please wait...", 0.9)
+        Dim pf As frmWait = New frmWait("Please wait...", 0.9)
 
         Try
             pf.Show()
