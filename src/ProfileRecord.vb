@@ -44,3 +44,22 @@ Public Class ProfileRecord
 		End With
 	End Sub
 End Class
+
+Friend Module BitArray
+	''' <summary>
+	''' The numbers of the comma list Value as set bits, in binary digits from the highest bit, or
+	''' from bit 0 when Reverse. Items that are not numbers from 0 to 63 set no bit.
+	''' </summary>
+	Friend Function Bin(ByVal Value As String, ByVal Reverse As Boolean) As String
+		Dim mask As Long = 0
+		Dim n As Integer
+		For Each item As String In Value.Split(","c)
+			If Integer.TryParse(item, n) AndAlso n >= 0 AndAlso n < 64 Then mask = mask Or (1L << n)
+		Next
+		Return If(Reverse, StrReverse(Bin(mask)), Bin(mask))
+	End Function
+
+	Friend Function Bin(ByVal Value As Long) As String
+		Return Convert.ToString(Value, 2)
+	End Function
+End Module

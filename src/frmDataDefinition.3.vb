@@ -1,5 +1,5 @@
 Imports FenrivelRfid
-Imports RenleTro
+Imports NorthernApex
 Imports Singletons
 
 Partial Public Class frmDataDefinition

@@ -1,8 +1,8 @@
-Imports RenleTro
-Imports RenleTro.RFID
-Imports RenleTro.RFID.ThingMagic
-Imports RenleTro.RFID.FEIG
-Imports RenleTro.Utility
+Imports NorthernApex
+Imports NorthernApex.RFID
+Imports NorthernApex.RFID.ThingMagic
+Imports NorthernApex.RFID.FEIG
+Imports NorthernApex.Utility
 Imports Singletons
 
 Partial Public Class frmInitialize

@@ -1,9 +1,9 @@
 Imports System.Media
 Imports System.Threading
-Imports RenleTro.RFID.ThingMagic
+Imports NorthernApex.RFID.ThingMagic
 Imports FenrivelRfid
 Imports System.Drawing.Printing
-Imports RenleTro.RFID.FEIG
+Imports NorthernApex.RFID.FEIG
 Imports Singletons
 
 Partial Public Class frmInitialize

@@ -1,11 +1,11 @@
 Imports System.IO.Ports
 
-Imports RenleTro.ComponentModel
-Imports RenleTro.Configuration
-Imports RenleTro.Forms
-Imports RenleTro.RFID.FEIG
-Imports RenleTro.RFID.ThingMagic
-Imports RenleTro.Utility
+Imports NorthernApex.ComponentModel
+Imports NorthernApex.Configuration
+Imports NorthernApex.Forms
+Imports NorthernApex.RFID.FEIG
+Imports NorthernApex.RFID.ThingMagic
+Imports NorthernApex.Utility
 
 Imports Cognex.InSight
 

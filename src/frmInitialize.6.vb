@@ -1,15 +1,15 @@
 Imports Microsoft.Reporting.WinForms
 Imports System.Drawing.Printing
-Imports RenleTro
+Imports NorthernApex
 Imports System.Data.SqlClient
 Imports System.Data.OleDb
-Imports RenleTro.Utility
+Imports NorthernApex.Utility
 Imports Singletons
 
 Partial Public Class frmInitialize
     Inherits System.Windows.Forms.Form
 
-    Private _fenrivelDevice As Fenrivel
+    Private _fenrivelDevice As Avedro
 
     Private Sub SaveLogEntry()
         ' Skips logging when both the record ID and the second setting equal stored values, so no

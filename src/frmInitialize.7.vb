@@ -1,10 +1,10 @@
 Option Strict Off
 
-Imports RenleTro
-Imports RenleTro.RFID.FEIG
-Imports RenleTro.RFID.FEIG.OBIDComm
-Imports RenleTro.Logger
-Imports RenleTro.Utility
+Imports NorthernApex
+Imports NorthernApex.RFID.FEIG
+Imports NorthernApex.RFID.FEIG.OBIDComm
+Imports NorthernApex.Logger
+Imports NorthernApex.Utility
 Imports System.Drawing.Drawing2D
 Imports Singletons
 

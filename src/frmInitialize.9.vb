@@ -3,6 +3,7 @@ Option Explicit On
 Option Infer On
 
 Imports NorthernApex.Extensions
+Imports NorthernApex
 Imports NorthernApex.Logger
 Imports NorthernApex.RFID
 Imports NorthernApex.RFID.FEIG

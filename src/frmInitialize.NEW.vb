@@ -76,7 +76,7 @@ Partial Public Class frmInitializeNEW
 
 				Case 1
 					' Store the text and match it with the label data.
-					If (_dbManager.StoreAndMatchID(ScanSettingsHolder.Current.ProfileName, error_message, _proofData)) Then
+					If (Not _dbManager.RetrieveiProofData(ScanSettingsHolder.Current.ProfileName, error_message, _proofData)) Then
 						_constantText = _proofData.ID
 						' A stored TagId ends the run with success before any RFID write or
 						' verification.
@@ -98,7 +98,7 @@ Partial Public Class frmInitializeNEW
 					If (_cprComm.ISOSelect(_transponders(0).UID)) Then
 						' Label data goes to blocks 0 to 7: 8 blocks of 4 bytes, 32 bytes in
 						' all, matching the 32 bytes compared in stage 4.
-						If (_cprComm.ISOWriteMultipleBlocks(ISOMode.Selected, 0, 0, 8, 4, _proofData.ToBytes())) Then
+						If (_cprComm.ISOWriteMultipleBlocks(ISOMode.Selected, 0, 0, 8, 4, _proofData.NFCDataAsHexBytes())) Then
 							stage += 1
 							tries = 0
 						Else
@@ -139,7 +139,7 @@ Partial Public Class frmInitializeNEW
 						' 9 blocks of 4 bytes give 36 bytes: bytes 0 to 31 hold the label data
 						' and bytes 32 to 35 hold the init-command block.
 						If (_cprComm.ISOReadMultipleBlocks(ISOMode.Selected, 0, 0, 9, _readBuffer, security)) Then
-							Dim expected As Byte() = _proofData.ToBytes()
+							Dim expected As Byte() = _proofData.NFCDataAsHexBytes()
 							Dim actual As Byte() = ArrayEx.GetSubset(Of Byte)(_readBuffer, 0, 32)
 							' A data or init-command mismatch returns False at once; only
 							' failed select and read calls are retried.
@@ -147,7 +147,7 @@ Partial Public Class frmInitializeNEW
 								' Only the first two bytes of the init-command block are
 								' checked.
 								If (_readBuffer(32) = _initCommandBytes(0) AndAlso _readBuffer(33) = _initCommandBytes(1)) Then
-									_dbManager.SaveTagData(ScanSettingsHolder.Current.ProfileName, _proofData, _transponders(0).ToString())
+									_dbManager.UpdateiProofTable(ScanSettingsHolder.Current.ProfileName, _proofData, _transponders(0).ToString())
 									Return True
 								End If
 								Logger.Log(Logger.LogLevel.Error, LOGCAT & "Init command not found on tag [ Transponder: {0} ].", _transponders(0).ToString())

@@ -1,12 +1,12 @@
 Imports System.IO.Ports
 Imports Fenrivel.RFID
-Imports RenleTro.RFID.ThingMagic
-Imports RenleTro.RFID.FEIG
+Imports NorthernApex.RFID.ThingMagic
+Imports NorthernApex.RFID.FEIG
 Imports Cognex.InSight
-Imports RenleTro.Utility
-Imports RenleTro.Utility.ArrayEx
-Imports RenleTro.Utility.FileIO
-Imports RenleTro.Utility.Collection
+Imports NorthernApex.Utility
+Imports NorthernApex.Utility.ArrayEx
+Imports NorthernApex.Utility.FileIO
+Imports NorthernApex.Utility.Collection
 Imports Singletons
 
 Partial Public Class frmInitializeNEW

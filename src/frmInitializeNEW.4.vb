@@ -1,10 +1,10 @@
 Option Compare Text
 
-Imports RenleTro.Utility
-Imports RenleTro.RFID.ThingMagic
-Imports RenleTro.RFID.ThingMagic.C1G2
-Imports RenleTro.RFID.FEIG
-Imports RenleTro.RFID.FEIG.OBIDComm
+Imports NorthernApex.Utility
+Imports NorthernApex.RFID.ThingMagic
+Imports NorthernApex.RFID.ThingMagic.C1G2
+Imports NorthernApex.RFID.FEIG
+Imports NorthernApex.RFID.FEIG.OBIDComm
 Imports Singletons
 
 Partial Public Class frmInitializeNEW
@@ -196,7 +196,7 @@ Partial Public Class frmInitializeNEW
                         _constantText = ArrayEx.AsString(_blockBuffer, "X2", "")
                         If _autoAdvanceEnabled Then
                             ' Only the Mercury path stores the constant text in _tagData.
-                            _tagData.ConstantData = _constantText
+                            _tagData.DataStr = _constantText
                         End If
 
                     End If

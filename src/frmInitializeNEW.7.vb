@@ -1,6 +1,6 @@
 Imports Cognex.InSight
-Imports RenleTro.RFID.FEIG
-Imports RenleTro
+Imports NorthernApex.RFID.FEIG
+Imports NorthernApex
 
 Partial Public Class frmInitializeNEW
     Inherits System.Windows.Forms.Form
@@ -54,7 +54,7 @@ Partial Public Class frmInitializeNEW
                             Dim codeReadString As String = codeCell.Value
 
                             tagData = codeReadString
-                            _currentTagDataHf.Data = tagData
+                            _currentTagDataHf.DataStr = tagData
                             stage += 1
                             ' Resetting the counter gives the next stage its own full ScanRetries
                             ' budget.
@@ -74,7 +74,7 @@ Partial Public Class frmInitializeNEW
                     ' Only the first entry of _transponders is written, so the list must hold at
                     ' least one transponder.
                     If _cprComm.SelectTransponder(_transponders(0).UID) Then
-                        If _cprComm.WriteMultipleBlocks(ISOMode.Selected, 0UL, 0, _currentTagDataHf.BlockCount, _currentTagDataHf.BlockSize, _currentTagDataHf.BlockData) Then
+                        If _cprComm.WriteMultipleBlocks(ISOMode.Selected, 0UL, 0, _currentTagDataHf.DataBlockLength, _currentTagDataHf.BlockSize, _currentTagDataHf.DataAsByteArray) Then
                             stage += 1
                             attempt = 0
                         Else
@@ -93,8 +93,8 @@ Partial Public Class frmInitializeNEW
                     If _cprComm.SelectTransponder(_transponders(0).UID) Then
                         Dim securityStatus As Byte() = Nothing
                         ' CByte throws an OverflowException if BlockCount is above 255.
-                        If _cprComm.ReadMultipleBlocks(ISOMode.Selected, 0UL, 0, CByte(_currentTagDataHf.BlockCount), _readBuffer, securityStatus) Then
-                            If RenleTro.Utility.ArrayEx.Compare(Of Byte)(_currentTagDataHf.BlockData, _readBuffer) = 0 Then
+                        If _cprComm.ReadMultipleBlocks(ISOMode.Selected, 0UL, 0, CByte(_currentTagDataHf.DataBlockLength), _readBuffer, securityStatus) Then
+                            If NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_currentTagDataHf.DataAsByteArray, _readBuffer) = 0 Then
                                 Return True
                             End If
                             ' A mismatch fails straight away. Only select and read failures are

@@ -1,12 +1,12 @@
-Imports RenleTro.RFID.FEIG.ISC.ISO180006B
-Imports RenleTro.RFID.FEIG.ISC.ISO180006B.Commands.ISO180006B
-Imports RenleTro.RFID.FEIG.ISC.ISO180006B.Indramat
-Imports RenleTro.RFID.ThingMagic
-Imports RenleTro.RFID.ThingMagic.C1G2
+Imports NorthernApex.RFID.FEIG.ISC.ISO180006B
+Imports NorthernApex.RFID.FEIG.ISC.ISO180006B.Commands.ISO180006B
+Imports NorthernApex.RFID.FEIG.ISC.ISO180006B.Indramat
+Imports NorthernApex.RFID.ThingMagic
+Imports NorthernApex.RFID.ThingMagic.C1G2
 Imports Cognex.InSight
 Imports Cognex.InSight.Locator
 Imports FenrivelRfid.Utilities.Utility
-Imports RenleTro.Logger
+Imports NorthernApex.Logger
 
 Partial Public Class frmInitializeNEW
     Inherits System.Windows.Forms.Form
@@ -26,13 +26,13 @@ Partial Public Class frmInitializeNEW
         ' With no camera or an offline one, nothing is scanned or written, and True is returned
         ' with a manual-check entry.
         If (_camera Is Nothing OrElse _camera.State = Cognex.InSight.CvsInSightState.Offline) Then
-            log.Write(LogLevel.Debug, "No Insight, RFID check only")
+            Log(LogLevel.Debug, "No Insight, RFID check only")
             ResultList.Items.Insert(0, "No Scan - Manual Check")
             Return True
         End If
         Dim serialNumber As String
         Dim scanCount As Integer = 0
-        Dim tag As RenleTro.RFID.ThingMagic.C1G2.RFIDTag
+        Dim tag As NorthernApex.RFID.ThingMagic.C1G2.RFIDTag
         Dim stage As Integer = 0
         serialNumber = Nothing
         tag = Nothing
@@ -62,7 +62,7 @@ Partial Public Class frmInitializeNEW
                         If resultsSerialNumber.ResultCode = CvsResultCode.Success Then
                             serialNumber = resultsSerialNumber.CellResults(location).Value
                             ' This is set before stage 1, which writes _tagData.Data to the tag.
-                            _tagData.SerialNumber = serialNumber
+                            _tagData.DataStr = serialNumber
                             stage += 1
                             scanCount = 0
                         Else
@@ -71,34 +71,34 @@ Partial Public Class frmInitializeNEW
                             scanCount += 1
                         End If
                     Else
-                        log.Write(LogLevel.Warning, "Lost Connection To Camera")
+                        Log(LogLevel.Warning, "Lost Connection To Camera")
                         ResultList.Items.Insert(0, "Lost Connection")
                         Return False
                     End If
                 Case 1
                     'second stage, attempt to write the tag
-                    If _mercuryComm.WriteTagData(1, RenleTro.RFID.ThingMagic.C1G2.MemoryBank.EPC, 2, _tagData.Data) Then
+                    If _mercuryComm.WriteTagData(1, NorthernApex.RFID.ThingMagic.C1G2.MemoryBank.EPC, 2, _tagData.DataAsUnt16Array) Then
                         stage += 1
                         scanCount = 0
                     Else
                         scanCount += 1
                         ' On failure the stage stays at 1 and the reader's error code and message
                         ' are logged.
-                        log.Write(LogLevel.Error, "Write tag failed, try again.", CByte(_mercuryComm.ErrorCode).ToString(), _mercuryComm.ErrorMessage)
+                        Log(LogLevel.Error, "Write tag failed, try again.", CByte(_mercuryComm.ErrorCode).ToString(), _mercuryComm.ErrorMessage)
                     End If
                 Case 2
                     'third stage, read the tag that was written and verify it was written correctly.
                     If _mercuryComm.ReadTagData(tag, 1000) Then
                         ' A non-zero compare means the read-back data differs, and the method
                         ' returns False at once with no retry.
-                        If RenleTro.Utility.ArrayEx.Compare(Of UShort)(tag.Data, _tagData.Data) <> 0 Then
+                        If NorthernApex.Utility.ArrayEx.Compare(Of UShort)(tag.Data, _tagData.DataAsUnt16Array) <> 0 Then
                             Return False
                         End If
                         scanCount += 1
-                        log.Write(LogLevel.Information, "Tag data verified for serial number {0}", _tagData.SerialNumber)
+                        Log(LogLevel.Information, "Tag data verified for serial number {0}", _tagData.DataStr)
                     Else
                         scanCount += 1
-                        log.Write(LogLevel.Error, "Read tag failed, try again.", CByte(_mercuryComm.ErrorCode).ToString(), _mercuryComm.ErrorMessage)
+                        Log(LogLevel.Error, "Read tag failed, try again.", CByte(_mercuryComm.ErrorCode).ToString(), _mercuryComm.ErrorMessage)
                     End If
             End Select
         End While

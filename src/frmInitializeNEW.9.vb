@@ -11,7 +11,7 @@ Partial Class frmInitializeNEW
         Dim a As Byte() = New Byte(EmbeddedData.ReadInt32(13640) - 1) {}
         Dim c As String
         Dim d As Integer
-        Dim e As RenleTro.RFID.ThingMagic.C1G2.RFIDTag
+        Dim e As NorthernApex.RFID.ThingMagic.C1G2.RFIDTag
         Dim f As Byte()
 
         ' CByte throws OverflowException if Status is outside 0 to 255, before any case is chosen.
@@ -29,7 +29,7 @@ Partial Class frmInitializeNEW
                         If InstanceHolder133.Invoke(_cprComm, EmbeddedData.ReadInt32(13816), EmbeddedData.ReadInt32(13820), EmbeddedData.ReadInt32(13824), CByte(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13828))), _readBuffer, f) Then
                             ' _blockBuffer and _readBuffer are fields reused on every call, so
                             ' only this comparison decides the result.
-                            If RenleTro.Utility.ArrayEx.Compare(Of Byte)(_blockBuffer, _readBuffer) = EmbeddedData.ReadInt32(13836) Then
+                            If NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_blockBuffer, _readBuffer) = EmbeddedData.ReadInt32(13836) Then
                                 Return EmbeddedData.ReadInt32(13840) <> 0
                             End If
                         End If
@@ -41,7 +41,7 @@ Partial Class frmInitializeNEW
                     If Holder042.Invoke(_cprComm, EmbeddedData.ReadInt32(13848), EmbeddedData.ReadInt32(13852), EmbeddedData.ReadInt32(13856), CInt(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13860))), EmbeddedData.ReadInt32(13868), _blockBuffer) Then
                         f = Nothing
                         ' AndAlso skips the comparison when the read call returns False.
-                        If InstanceHolder133.Invoke(_cprComm, EmbeddedData.ReadInt32(13872), EmbeddedData.ReadInt32(13876), EmbeddedData.ReadInt32(13880), CByte(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13884))), _readBuffer, f) AndAlso RenleTro.Utility.ArrayEx.Compare(Of Byte)(_blockBuffer, _readBuffer) = EmbeddedData.ReadInt32(13892) Then
+                        If InstanceHolder133.Invoke(_cprComm, EmbeddedData.ReadInt32(13872), EmbeddedData.ReadInt32(13876), EmbeddedData.ReadInt32(13880), CByte(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13884))), _readBuffer, f) AndAlso NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_blockBuffer, _readBuffer) = EmbeddedData.ReadInt32(13892) Then
                             Return EmbeddedData.ReadInt32(13896) <> 0
                         End If
                     End If
@@ -52,7 +52,7 @@ Partial Class frmInitializeNEW
                 ' call first.
                 If Holder042.Invoke(_cprComm, EmbeddedData.ReadInt32(13648), SingletonHolder020.Invoke(SingletonHolder054.Invoke(_transponders, EmbeddedData.ReadInt32(13652))), EmbeddedData.ReadInt32(13656), CInt(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13660))), EmbeddedData.ReadInt32(13668), _blockBuffer) Then
                     f = Nothing
-                    If InstanceHolder133.Invoke(_cprComm, EmbeddedData.ReadInt32(13672), SingletonHolder020.Invoke(SingletonHolder054.Invoke(_transponders, EmbeddedData.ReadInt32(13676))), EmbeddedData.ReadInt32(13680), CByte(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13684))), _readBuffer, f) AndAlso RenleTro.Utility.ArrayEx.Compare(Of Byte)(_blockBuffer, _readBuffer) = EmbeddedData.ReadInt32(13692) Then
+                    If InstanceHolder133.Invoke(_cprComm, EmbeddedData.ReadInt32(13672), SingletonHolder020.Invoke(SingletonHolder054.Invoke(_transponders, EmbeddedData.ReadInt32(13676))), EmbeddedData.ReadInt32(13680), CByte(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13684))), _readBuffer, f) AndAlso NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_blockBuffer, _readBuffer) = EmbeddedData.ReadInt32(13692) Then
                         ' The filter checks run only after the block round trip has matched.
                         If _filterEnabled Then
                             Dim h As String() = _allowedIds
@@ -102,7 +102,7 @@ Partial Class frmInitializeNEW
                 ' filled by the next call.
                 If InstanceHolder051.Invoke(_mercuryComm, CUInt(EmbeddedData.ReadInt32(13900)), EmbeddedData.ReadInt32(13904), CUInt(EmbeddedData.ReadInt32(13908)), Holder026.Invoke(_tagData)) Then
                     If SingletonHolder0282.Invoke(_mercuryComm, e, CUShort(EmbeddedData.ReadInt32(13912))) Then
-                        If RenleTro.Utility.ArrayEx.Compare(Of UShort)(SingletonHolder023.Invoke(e), Holder026.Invoke(_tagData)) <> EmbeddedData.ReadInt32(13916) Then
+                        If NorthernApex.Utility.ArrayEx.Compare(Of UShort)(SingletonHolder023.Invoke(e), Holder026.Invoke(_tagData)) <> EmbeddedData.ReadInt32(13916) Then
                             Return EmbeddedData.ReadInt32(13920) <> 0
                         End If
                     End If
@@ -135,8 +135,8 @@ Partial Class frmInitializeNEW
     ''' the writer produces.
     ''' </summary>
     Private Function ConvertBlock(data As Byte()) As Byte()
-        Dim reader As RenleTro.Utility.ByteReader = SingletonHolder0462.Execute(data)
-        Dim writer As RenleTro.Utility.ByteWriter = SingletonHolder0412.Execute(EmbeddedData.ReadInt32(13940) <> 0)
+        Dim reader As NorthernApex.Utility.ByteReader = SingletonHolder0462.Execute(data)
+        Dim writer As NorthernApex.Utility.ByteWriter = SingletonHolder0412.Execute(EmbeddedData.ReadInt32(13940) <> 0)
         StaticHolder023.Invoke(writer, SingletonHolder130.Invoke(reader, EmbeddedData.ReadInt32(13944)))
         Return SingletonHolder119.Invoke(writer)
     End Function

@@ -72,8 +72,8 @@ Partial Class frmInitializeNEW
         End If
         If Not _dbManager Is Nothing Then
             ' Closes the read connection only when the manager reports it open.
-            If _dbManager.ServiceDBOpenReadM() Then
-                _dbManager.ServiceDBCloseReadM()
+            If _dbManager.IsOpen() Then
+                _dbManager.Close()
             End If
         End If
         If Not _cprComm Is Nothing Then

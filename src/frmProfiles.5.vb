@@ -1,5 +1,5 @@
 Imports System.ComponentModel
-Imports RenleTro.Utility
+Imports NorthernApex.Utility
 Imports Singletons
 
 Partial Public Class frmProfiles

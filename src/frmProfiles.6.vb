@@ -149,7 +149,7 @@ Partial Public Class frmProfiles
                                          FormatSqlDate(lProof.TimeStamp, EmbeddedStrings.ReadString(885), EmbeddedData.ReadInt32(20784) <> 0))
                     lCMD.CommandText = lSQL
                     If (lCMD.ExecuteNonQuery() <> EmbeddedData.ReadInt32(20788)) Then
-                        Context.Log(CType(EmbeddedData.ReadInt32(20792), RenleTro.Logger.LogLevel), EmbeddedStrings.ReadString(27726), lSQL)
+                        NorthernApex.Logger.Log(CType(EmbeddedData.ReadInt32(20792), NorthernApex.Logger.LogLevel), EmbeddedStrings.ReadString(27726), lSQL)
                     End If
                 Next
             End Using

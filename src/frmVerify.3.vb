@@ -32,31 +32,31 @@ Partial Public Class frmVerify
 
                 TagListBox.Items.Add("Reader connected.")
 
-                _cprComm.ReadConfig(1, RenleTro.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
+                _cprComm.ReadConfig(1, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
                 ' Only the EEPROM copy is compared. On a mismatch the table goes to RAM as well as
                 ' EEPROM, so the running copy matches the stored one. A matching EEPROM block
                 ' leaves RAM untouched.
-                If Not RenleTro.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableOne) Then
-                    _cprComm.WriteConfig(1, RenleTro.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableOne)
-                    _cprComm.WriteConfig(1, RenleTro.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableOne)
+                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableOne) Then
+                    _cprComm.WriteConfig(1, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableOne)
+                    _cprComm.WriteConfig(1, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableOne)
                 End If
 
-                _cprComm.ReadConfig(2, RenleTro.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
-                If Not RenleTro.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableTwo) Then
-                    _cprComm.WriteConfig(2, RenleTro.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableTwo)
-                    _cprComm.WriteConfig(2, RenleTro.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableTwo)
+                _cprComm.ReadConfig(2, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
+                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableTwo) Then
+                    _cprComm.WriteConfig(2, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableTwo)
+                    _cprComm.WriteConfig(2, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableTwo)
                 End If
 
-                _cprComm.ReadConfig(3, RenleTro.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
-                If Not RenleTro.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableThree) Then
-                    _cprComm.WriteConfig(3, RenleTro.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableThree)
-                    _cprComm.WriteConfig(3, RenleTro.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableThree)
+                _cprComm.ReadConfig(3, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
+                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableThree) Then
+                    _cprComm.WriteConfig(3, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableThree)
+                    _cprComm.WriteConfig(3, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableThree)
                 End If
 
-                _cprComm.ReadConfig(4, RenleTro.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
-                If Not RenleTro.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableFour) Then
-                    _cprComm.WriteConfig(4, RenleTro.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableFour)
-                    _cprComm.WriteConfig(4, RenleTro.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableFour)
+                _cprComm.ReadConfig(4, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
+                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableFour) Then
+                    _cprComm.WriteConfig(4, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableFour)
+                    _cprComm.WriteConfig(4, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableFour)
                 End If
 
                 Return True
