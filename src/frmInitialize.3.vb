@@ -30,7 +30,7 @@ Partial Public Class frmInitialize
             _mercuryComm = MercuryComm.Init()
         Else
             ' A reused comm object is closed first, so every call reconnects from scratch.
-            MercuryComm.Close(_mercuryComm)
+            _mercuryComm.Close()
         End If
 
         '' Connect the RFID to the preferred port, if there is one
@@ -38,15 +38,15 @@ Partial Public Class frmInitialize
             ' Baud rates are tried in list order and the first that connects is returned through
             ' Baud; if none connects, Baud keeps the caller's value.
             For Each br As Integer In BaudRateList
-                MercuryComm.Connect(_mercuryComm, com, br)
-                If MercuryComm.IsConnected(_mercuryComm) Then
+                _mercuryComm.Connect(com, br)
+                If _mercuryComm.IsConnected() Then
                     Baud = br : Exit For
                 End If
             Next
         End If
 
         '' The devices couldn't connect
-        If MercuryComm.IsConnected(_mercuryComm) = False Then Return Messages.Error_InvalidConnection
+        If _mercuryComm.IsConnected() = False Then Return Messages.Error_InvalidConnection
         ' Nothing means success; callers test the result with String.IsNullOrEmpty.
         Return Nothing
     End Function
@@ -68,21 +68,21 @@ Partial Public Class frmInitialize
             End If
 
             connectResult = False
-            If MercuryComm.IsConnected(_mercuryComm) Then
+            If _mercuryComm.IsConnected() Then
                 LabelList.Items.Add(Messages.Mercury.ConnectionSuccessful)
 
-                MercuryComm.StopTransmission(_mercuryComm)
-                connectResult = MercuryComm.BootFirmware(_mercuryComm)
+                _mercuryComm.Reset()
+                connectResult = _mercuryComm.BootFirmware()
                 ' Each setup step runs only if every earlier one succeeded, so the first failure
                 ' skips the rest and leads to the close below.
-                If connectResult Then connectResult = MercuryComm.CommandTimeout(_mercuryComm, 200)
-                If connectResult Then connectResult = MercuryComm.RegionSet(_mercuryComm, RegionCodes.NA)
-                If connectResult Then connectResult = MercuryComm.ConfigSet(_mercuryComm, ReaderConfigCode.UniqueByAntenna, 0)
-                If connectResult Then connectResult = MercuryComm.ConfigSet(_mercuryComm, ReaderConfigCode.UniqueByData, 0)
+                If connectResult Then connectResult = _mercuryComm.SetReadTimeout(200)
+                If connectResult Then connectResult = _mercuryComm.SetRegion(RegionCodes.NA)
+                If connectResult Then connectResult = _mercuryComm.SetReaderConfigurationByte(ReaderConfigCode.UniqueByAntenna, 0)
+                If connectResult Then connectResult = _mercuryComm.SetReaderConfigurationByte(ReaderConfigCode.UniqueByData, 0)
 
-                MercuryComm.ReadPower(_mercuryComm, _deviceAddress)
-                MercuryComm.WritePower(_mercuryComm, _deviceAddress)
-                MercuryComm.Antenna(_mercuryComm, Antennas.TxRx1, Antennas.TxRx1)
+                _mercuryComm.SetReadPower(_deviceAddress)
+                _mercuryComm.SetWritePower(_deviceAddress)
+                _mercuryComm.SetAntenna(Antennas.TxRx1, Antennas.TxRx1)
 
                 MercuryComm.ProtocolSet(_mercuryComm, ProtocolValue.Gen2, 0, complated, 1)
                 MercuryComm.ProtocolSet(_mercuryComm, ProtocolValue.Gen2, 1, 0, complated)
@@ -91,7 +91,7 @@ Partial Public Class frmInitialize
 
                 If Not connectResult Then
                     LabelList.Items.Add("")
-                    MercuryComm.Close(_mercuryComm)
+                    _mercuryComm.Close()
                 End If
             End If
 
@@ -106,12 +106,12 @@ Partial Public Class frmInitialize
     Private Function ConnectFeig() As Boolean
         Try
             ' Disconnecting first lets a repeated call reconnect cleanly.
-            CPRComm.Disconnect(_cprComm)
+            _cprComm.Disconnect()
             ' Only the port comes from settings; 38400 baud, even parity, 8 data bits and one stop
             ' bit are fixed.
-            CPRComm.Connect(_cprComm, My.Settings.FeigCOM, 38400, Parity.Even, 8, StopBits.One)
+            _cprComm.Connect(My.Settings.FeigCOM, 38400, Parity.Even, 8, StopBits.One)
 
-            If CPRComm.IsConnected(_cprComm) Then
+            If _cprComm.IsConnected() Then
                 LabelList.Items.Add("")
 
                 '' Rewrite each configuration block that differs from the expected one

@@ -46,10 +46,10 @@ Partial Public Class frmInitialize
 
                 ' The sync_comm result is overwritten at once; only the buffer depth call decides
                 ' whether tags are fetched.
-                ReadResult = _mercuryComm.sync_comm()
-                ReadResult = _mercuryComm.getReadBufferDepth(ParameterLength, CUShort(EmbeddedData.ReadInt32(8256)))
+                ReadResult = _mercuryComm.StartReading()
+                ReadResult = _mercuryComm.GetTagCount(ParameterLength, CUShort(EmbeddedData.ReadInt32(8256)))
                 If (ReadResult = True) AndAlso ParameterLength > EmbeddedData.ReadInt32(8260) Then
-                    ReadResult = _mercuryComm.getReadBufferTagMetaData(CType(EmbeddedData.ReadInt32(8264), MetaDataFlags), Tags)
+                    ReadResult = _mercuryComm.GetTagReads(CType(EmbeddedData.ReadInt32(8264), MetaDataFlags), Tags)
                     ' Only the first tag in the buffer is used, even when several are present.
                     _currentTag = Tags(0)
                     _labelName = _currentTag.epcString
@@ -63,9 +63,9 @@ Partial Public Class frmInitialize
             _lastReadTime = Now.AddMilliseconds(pComTimeout)
             Do
                 'Get the latest tags
-                If _cprComm.ReadTags(_transponders) Then
+                If _cprComm.Inventory(_transponders) Then
 
-                    _labelName = NorthernApex.RFID.FEIG.OBIDComm.HexConverter.ToString(CType(_transponders(0), NorthernApex.RFID.FEIG.OBIDComm.ISOTransponderData).UID)
+                    _labelName = CType(_transponders(0), NorthernApex.RFID.FEIG.OBIDComm.ISOTransponderData).UID
                     PriceLabel.Text = System.String.Format("{0}", _labelName)
                     Return True
                 End If

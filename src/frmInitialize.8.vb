@@ -15,7 +15,7 @@ Partial Public Class frmInitialize
     Private Function ProcessLabelResult() As Boolean
         ' Returns at once when there is no camera or it is already online, before any read or
         ' write.
-        If _cameraDevice Is Nothing OrElse _cameraDevice.State = Cognex.InSight.CvsInSightState.CvsInSightOnline Then
+        If _cameraDevice Is Nothing OrElse _cameraDevice.State = Cognex.InSight.CvsInSightState.Online Then
             L.W(LogLevel.Warning, "Label is already encoded and validated. Skipping.")
             Me.LabelList.Items.Insert(0, "Label is already encoded and validated. Skipping.")
             Return True
@@ -36,7 +36,7 @@ Partial Public Class frmInitialize
             Select Case cnt
                 Case 0
                     ' The camera is put online before its results are read.
-                    _cameraDevice.Online = True
+                    _cameraDevice.ManualAcquire(True)
                     result4Label = _cameraDevice.Results
 
                     If result4Label Is Nothing Then
@@ -59,7 +59,7 @@ Partial Public Class frmInitialize
                     End If
 
                     ' Only an OK overall status moves on. Any other status retries the read.
-                    If result4Label.OverallStatus = Cognex.InSight.CvsStatusLevel.CvsStatusLevelOK Then
+                    If result4Label.MostSevereStatus = Cognex.InSight.CvsStatusLevel.Ok Then
                         Dim tempResultsCell As Cognex.InSight.Cell.CvsCell = result4Label.Cells(cellToFind)
                         labelToCheck = tempResultsCell.Value
                         cnt += 1
@@ -97,8 +97,8 @@ Partial Public Class frmInitialize
                 Case 2
                     ' _transponders must hold at least one entry, since steps 2 to 4 index
                     ' _transponders(0).
-                    If _cprComm.ISOSelectTag(_transponders(0).SNR) Then
-                        If _cprComm.ISOWriteAddress(ISOMode.ISO18000_6A, 0, 32, 0, 8, ByteArray(_proofData)) Then
+                    If _cprComm.SelectTag(_transponders(0).ID) Then
+                        If _cprComm.WriteBlocks(ISOMode.ISO18000_6A, 0, 32, 0, 8, ByteArray(_proofData)) Then
                             cnt += 1
                             startCount = 0
                         Else
@@ -112,9 +112,9 @@ Partial Public Class frmInitialize
                     End If
 
                 Case 3
-                    If _cprComm.ISOSelectTag(_transponders(0).SNR) Then
+                    If _cprComm.SelectTag(_transponders(0).ID) Then
                         ' Uses the same address arguments as step 2, but writes _frameBuffer.
-                        If _cprComm.ISOWriteAddress(ISOMode.ISO18000_6A, 0, 32, 0, 8, _frameBuffer) Then
+                        If _cprComm.WriteBlocks(ISOMode.ISO18000_6A, 0, 32, 0, 8, _frameBuffer) Then
                             cnt += 1
                             startCount = 0
                         Else
@@ -130,8 +130,8 @@ Partial Public Class frmInitialize
 
                     'Validate FEIG Tag Data
                     'Confirm agreement between SerialNumber and Label's irecord specified
-                    If _cprComm.ISOSelectTag(_transponders(0).SNR) Then
-                        If _cprComm.ISOReadAddress(ISOMode.ISO18000_6A, 0, 32, 8, _responseBuffer, Nothing) Then
+                    If _cprComm.SelectTag(_transponders(0).ID) Then
+                        If _cprComm.ReadBlocks(ISOMode.ISO18000_6A, 0, 32, 8, _responseBuffer, Nothing) Then
                             Dim expectedData As Byte() = ByteArray(_proofData)
                             ' Only the first 8 bytes of the read are compared with the record's
                             ' bytes. A mismatch returns at once without a retry.

@@ -50,7 +50,7 @@ Partial Public Class frmInitialize
             ' 2 reads it back and verifies it.
             Select Case stage
                 Case 0
-                    _cameraDevice.WaitForReady(EmbeddedData.ReadInt32(9272) <> 0)
+                    _cameraDevice.ManualAcquire(EmbeddedData.ReadInt32(9272) <> 0)
                     resultSet = _cameraDevice.Results
                     If resultSet IsNot Nothing Then
                         ' The tag name is the job name plus a fixed suffix. If the loaded job has
@@ -58,7 +58,7 @@ Partial Public Class frmInitialize
                         tag = _cameraDevice.SymbolicTags(_jobName & EmbeddedStrings.ReadString(11784))
                         location = Nothing
                         If tag IsNot Nothing Then
-                            location = tag.Location
+                            location = tag.CellLocation
                         Else
                             LabelList.Items.Insert(EmbeddedData.ReadInt32(9276),
                                                    EmbeddedStrings.ReadString(11799) & _jobName)
@@ -69,7 +69,7 @@ Partial Public Class frmInitialize
                         ' Any other status clears cellText, counts an attempt and keeps the stage,
                         ' so the next pass waits for the camera again.
                         If CInt(resultSet.Status) = EmbeddedData.ReadInt32(9284) Then
-                            cellText = resultSet.Cells.GetCell(location).Text
+                            cellText = resultSet.Cells(location).Value
                             ' Moving to another stage resets the attempt count, so each stage gets
                             ' its own retry budget bounded by _itemCount.
                             stage = stage + EmbeddedData.ReadInt32(9288)
@@ -90,8 +90,8 @@ Partial Public Class frmInitialize
                 Case 1
                     ' The transponder is selected by serial number before every write and every
                     ' read. A failed select counts as an attempt, and the same stage runs again.
-                    If _cprComm.SelectTransponder(_transponders(EmbeddedData.ReadInt32(9320)).SerialNumber) Then
-                        If _cprComm.WriteMultipleBlocks(CType(EmbeddedData.ReadInt32(9324), ISOMode),
+                    If _cprComm.SelectTag(_transponders(EmbeddedData.ReadInt32(9320)).ID) Then
+                        If _cprComm.WriteBlocks(CType(EmbeddedData.ReadInt32(9324), ISOMode),
                                                         CULng(CLng(EmbeddedData.ReadInt32(9328))),
                                                         CByte(EmbeddedData.ReadInt32(9332)),
                                                         EmbeddedData.ReadInt32(9336),
@@ -124,9 +124,9 @@ Partial Public Class frmInitialize
                     End If
 
                 Case 2
-                    If _cprComm.SelectTransponder(_transponders(EmbeddedData.ReadInt32(9412)).SerialNumber) Then
+                    If _cprComm.SelectTag(_transponders(EmbeddedData.ReadInt32(9412)).ID) Then
                         Dim securityStatus As Byte() = Nothing
-                        If _cprComm.ReadMultipleBlocks(CType(EmbeddedData.ReadInt32(9416), ISOMode),
+                        If _cprComm.ReadBlocks(CType(EmbeddedData.ReadInt32(9416), ISOMode),
                                                        CULng(CLng(EmbeddedData.ReadInt32(9420))),
                                                        CByte(EmbeddedData.ReadInt32(9424)),
                                                        CByte(EmbeddedData.ReadInt32(9428)),

@@ -48,7 +48,7 @@ Partial Public Class frmInitializeNEW
 						Dim symbol As CvsSymbolicTag = _camera.SymbolicTags(_profileName & "VS_RF_Data")
 						Dim loc As CvsCellLocation = Nothing
 						If (symbol IsNot Nothing) Then
-							loc = symbol.Address
+							loc = symbol.CellLocation
 						Else
 							' A missing symbolic tag ends the run at once without using a
 							' retry.
@@ -59,7 +59,7 @@ Partial Public Class frmInitializeNEW
 							Dim cell As CvsCell = resultSet.Cells.Item(loc)
 							' error_message carries the OCR text into stage 1, where it is
 							' also logged if the match fails.
-							error_message = cell.Text
+							error_message = cell.Value
 							stage += 1
 							tries = 0
 						Else
@@ -95,10 +95,10 @@ Partial Public Class frmInitializeNEW
 
 				Case 2
 					' Write the label data to the RFID tag.
-					If (_cprComm.ISOSelect(_transponders(0).UID)) Then
+					If (_cprComm.SelectTag(_transponders(0).ID)) Then
 						' Label data goes to blocks 0 to 7: 8 blocks of 4 bytes, 32 bytes in
 						' all, matching the 32 bytes compared in stage 4.
-						If (_cprComm.ISOWriteMultipleBlocks(ISOMode.Selected, 0, 0, 8, 4, _proofData.NFCDataAsHexBytes())) Then
+						If (_cprComm.WriteBlocks(ISOMode.Selected, 0, 0, 8, 4, _proofData.NFCDataAsHexBytes())) Then
 							stage += 1
 							tries = 0
 						Else
@@ -115,10 +115,10 @@ Partial Public Class frmInitializeNEW
 
 				Case 3
 					' Write the initialization command to the RFID tag.
-					If (_cprComm.ISOSelect(_transponders(0).UID)) Then
+					If (_cprComm.SelectTag(_transponders(0).ID)) Then
 						' The init command goes to block 8, right after the label data, as 1
 						' block of 4 bytes.
-						If (_cprComm.ISOWriteMultipleBlocks(ISOMode.Selected, 0, 8, 1, 4, _initCommandBytes)) Then
+						If (_cprComm.WriteBlocks(ISOMode.Selected, 0, 8, 1, 4, _initCommandBytes)) Then
 							stage += 1
 							tries = 0
 						Else
@@ -134,11 +134,11 @@ Partial Public Class frmInitializeNEW
 
 				Case 4
 					' Read back and verify the RFID tag.
-					If (_cprComm.ISOSelect(_transponders(0).UID)) Then
+					If (_cprComm.SelectTag(_transponders(0).ID)) Then
 						Dim security As Byte() = Nothing
 						' 9 blocks of 4 bytes give 36 bytes: bytes 0 to 31 hold the label data
 						' and bytes 32 to 35 hold the init-command block.
-						If (_cprComm.ISOReadMultipleBlocks(ISOMode.Selected, 0, 0, 9, _readBuffer, security)) Then
+						If (_cprComm.ReadBlocks(ISOMode.Selected, 0, 0, 9, _readBuffer, security)) Then
 							Dim expected As Byte() = _proofData.NFCDataAsHexBytes()
 							Dim actual As Byte() = ArrayEx.GetSubset(Of Byte)(_readBuffer, 0, 32)
 							' A data or init-command mismatch returns False at once; only

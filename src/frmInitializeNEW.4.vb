@@ -51,7 +51,7 @@ Partial Public Class frmInitializeNEW
                     status = _mercuryComm.GetTagReads(MetaDataFlags.All, tags)
                     ' Only the first tag is used when several are read.
                     _currentTag = tags(0)
-                    _initialLabel = _currentTag.EPC
+                    _initialLabel = _currentTag.epcString
                     NoteLabel.Text = "Tag: " & _initialLabel
                     Return True
                 End If
@@ -60,7 +60,7 @@ Partial Public Class frmInitializeNEW
             _lastUpdateTime = Date.Now.AddMilliseconds(timeoutMs)
             Do
                 'look for a tag
-                If _cprComm.GetTransponderData(_transponders) Then
+                If _cprComm.Inventory(_transponders) Then
                     'got a tag
                     _initialLabel = _transponders(0).UID
                     NoteLabel.Text = "Tag: " & _initialLabel

@@ -30,7 +30,7 @@ Partial Public Class frmInitializeNEW
             Select Case stage
                 Case 0
                     _camera.ManualAcquire(True)
-                    Dim results As CvsResultSet = _camera.GetResults()
+                    Dim results As CvsResultSet = _camera.Results
 
                     If results IsNot Nothing Then
                         Dim newTag As CvsSymbolicTag = _camera.SymbolicTags(_selectedPort & ".LabelCode")
@@ -38,7 +38,7 @@ Partial Public Class frmInitializeNEW
                         Dim location As New CvsCellLocation
                         ' The image is shown before the tag check, so the operator sees the
                         ' picture even when the symbolic tag is missing.
-                        ImageBox.Image = results.Image.GetBitmap()
+                        ImageBox.Image = results.Image.ToBitmap()
 
                         If newTag IsNot Nothing Then
                             location = newTag.CellLocation
@@ -73,8 +73,8 @@ Partial Public Class frmInitializeNEW
                 Case 1
                     ' Only the first entry of _transponders is written, so the list must hold at
                     ' least one transponder.
-                    If _cprComm.SelectTransponder(_transponders(0).UID) Then
-                        If _cprComm.WriteMultipleBlocks(ISOMode.Selected, 0UL, 0, _currentTagDataHf.DataBlockLength, _currentTagDataHf.BlockSize, _currentTagDataHf.DataAsByteArray) Then
+                    If _cprComm.SelectTag(_transponders(0).ID) Then
+                        If _cprComm.WriteBlocks(ISOMode.Selected, 0UL, 0, _currentTagDataHf.DataBlockLength, _currentTagDataHf.BlockSize, _currentTagDataHf.DataAsByteArray) Then
                             stage += 1
                             attempt = 0
                         Else
@@ -90,10 +90,10 @@ Partial Public Class frmInitializeNEW
                 Case 2
                     ' The transponder is selected again before the read-back, so verification runs
                     ' in Selected mode like the write.
-                    If _cprComm.SelectTransponder(_transponders(0).UID) Then
+                    If _cprComm.SelectTag(_transponders(0).ID) Then
                         Dim securityStatus As Byte() = Nothing
                         ' CByte throws an OverflowException if BlockCount is above 255.
-                        If _cprComm.ReadMultipleBlocks(ISOMode.Selected, 0UL, 0, CByte(_currentTagDataHf.DataBlockLength), _readBuffer, securityStatus) Then
+                        If _cprComm.ReadBlocks(ISOMode.Selected, 0UL, 0, CByte(_currentTagDataHf.DataBlockLength), _readBuffer, securityStatus) Then
                             If NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_currentTagDataHf.DataAsByteArray, _readBuffer) = 0 Then
                                 Return True
                             End If

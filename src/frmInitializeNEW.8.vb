@@ -45,22 +45,22 @@ Partial Public Class frmInitializeNEW
             Select Case stage
                 Case 0
                     'first stage, read the serial number with the camera.
-                    _camera.ManualAcquisition = True
+                    _camera.ManualAcquire(True)
                     resultsSerialNumber = _camera.Results
                     If resultsSerialNumber IsNot Nothing Then
                         ' The cell name is the session token plus ".SerialNumber". If the job has
                         ' no such cell, True is returned without writing the RFID tag.
-                        serialNumberTag = _camera.Tags(_sessionToken & ".SerialNumber")
+                        serialNumberTag = _camera.SymbolicTags(_sessionToken & ".SerialNumber")
                         location = Nothing
                         ImageBox.Image = resultsSerialNumber.Image.ToBitmap()
                         If serialNumberTag IsNot Nothing Then
-                            location = serialNumberTag.Location
+                            location = serialNumberTag.CellLocation
                         Else
                             ResultList.Items.Insert(0, "Tag Not Found: " & _sessionToken)
                             Return True
                         End If
                         If resultsSerialNumber.ResultCode = CvsResultCode.Success Then
-                            serialNumber = resultsSerialNumber.CellResults(location).Value
+                            serialNumber = resultsSerialNumber.Cells(location).Value
                             ' This is set before stage 1, which writes _tagData.Data to the tag.
                             _tagData.DataStr = serialNumber
                             stage += 1
@@ -77,7 +77,7 @@ Partial Public Class frmInitializeNEW
                     End If
                 Case 1
                     'second stage, attempt to write the tag
-                    If _mercuryComm.WriteTagData(1, NorthernApex.RFID.ThingMagic.C1G2.MemoryBank.EPC, 2, _tagData.DataAsUnt16Array) Then
+                    If _mercuryComm.WriteTag(1, NorthernApex.RFID.ThingMagic.C1G2.MemoryBank.EPC, 2, _tagData.DataAsUnt16Array) Then
                         stage += 1
                         scanCount = 0
                     Else
@@ -88,7 +88,7 @@ Partial Public Class frmInitializeNEW
                     End If
                 Case 2
                     'third stage, read the tag that was written and verify it was written correctly.
-                    If _mercuryComm.ReadTagData(tag, 1000) Then
+                    If _mercuryComm.ReadTag(tag, 1000) Then
                         ' A non-zero compare means the read-back data differs, and the method
                         ' returns False at once with no retry.
                         If NorthernApex.Utility.ArrayEx.Compare(Of UShort)(tag.Data, _tagData.DataAsUnt16Array) <> 0 Then

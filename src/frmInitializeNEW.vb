@@ -85,7 +85,7 @@ Partial Class frmInitializeNEW
         End If
         If Not _mercuryComm Is Nothing Then
             If _mercuryComm.IsConnected() Then
-                _mercuryComm.Disconnect()
+                _mercuryComm.Close()
             End If
         End If
         _waitForm.Dispose()

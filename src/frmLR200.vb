@@ -79,7 +79,7 @@ Public Class frmLR200
             Me.StatusListBox.Refresh()
             Try
                 ' Uses the same line settings as the Apply button, so change both together.
-                Me.CPRComm.Open(port, 38400, System.IO.Ports.Parity.Even, 8, System.IO.Ports.StopBits.One)
+                Me.CPRComm.Connect(port, 38400, System.IO.Ports.Parity.Even, 8, System.IO.Ports.StopBits.One)
                 If Not Me.CPRComm.IsOpen Then
                     FEIG.Helpers.CloseCPRComm(Me.CPRComm)
                     Continue For
@@ -113,7 +113,7 @@ Public Class frmLR200
         My.Settings.FeigPortName = portname
 
         Try
-            Me.CPRComm.Open(portname, 38400, System.IO.Ports.Parity.Even, 8, System.IO.Ports.StopBits.One)
+            Me.CPRComm.Connect(portname, 38400, System.IO.Ports.Parity.Even, 8, System.IO.Ports.StopBits.One)
             If Me.CPRComm.IsOpen Then
                 Me.StatusListBox.Items.Add("Reader found on port " & portname)
                 Me.StatusListBox.Items.Add("Serial Number" & ": " & FEIG.Helpers.GetSerialInfo(Me.CPRComm).ToString())

@@ -47,8 +47,8 @@ Partial Public Class frmReadVerify
 
         ' Each reader is disconnected only if it was created and is connected. The Mercury reader
         ' is created only by DetectBaudRate.
-        If _feigReader IsNot Nothing AndAlso _feigReader.Connected Then _feigReader.Disconnect()
-        If _mercuryReader IsNot Nothing AndAlso _mercuryReader.Connected Then _mercuryReader.Disconnect()
+        If _feigReader IsNot Nothing AndAlso _feigReader.IsConnected() Then _feigReader.Disconnect()
+        If _mercuryReader IsNot Nothing AndAlso _mercuryReader.IsConnected() Then _mercuryReader.Close()
 
         If _waitForm IsNot Nothing Then _waitForm.Dispose()
     End Sub
@@ -63,7 +63,7 @@ Partial Public Class frmReadVerify
         Else
             ' An existing reader is disconnected first so that an earlier connection cannot be
             ' taken as a detected rate.
-            _mercuryReader.Disconnect()
+            _mercuryReader.Close()
         End If
         ' A blank connection string skips every attempt, so the result depends on the state left
         ' by the code above.
@@ -74,14 +74,14 @@ Partial Public Class frmReadVerify
             ' does not check for Nothing.
             For Each BaudRate In BaudRateList
                 _mercuryReader.Connect(ConnectionString, BaudRate)
-                If _mercuryReader.Connected Then
+                If _mercuryReader.IsConnected() Then
                     UsedBaudRate = BaudRate
                     Exit For
                 End If
             Next
         End If
 
-        If _mercuryReader.Connected = False Then
+        If _mercuryReader.IsConnected() = False Then
             Return "Reader not configured properly."
         Else
             Return Nothing

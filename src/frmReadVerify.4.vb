@@ -43,7 +43,7 @@ Partial Public Class frmReadVerify
                 success = False
 
                 'Check to see if the reader is open
-                If _mercuryReader.IsOpen Then
+                If _mercuryReader.IsConnected() Then
                     _resultList.Items.Add("Configuring RFID reader...")
                     _mercuryReader.Reset()
 
@@ -107,7 +107,7 @@ Partial Public Class frmReadVerify
         Try
             'Close the reader before the comport is opened again
             _feigReader.Close()
-            _feigReader.Initialize(My.Settings.FeigComPort,
+            _feigReader.Connect(My.Settings.FeigComPort,
                                    9600, System.IO.Ports.Parity.None, 8, System.IO.Ports.StopBits.One)
 
             'Check to see if the reader is open

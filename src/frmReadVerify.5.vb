@@ -149,8 +149,8 @@ Partial Public Class frmReadVerify
             Me._startTime = DateTime.Now.AddMilliseconds(timeout)
             Do
                 ' CUShort throws if timeout is negative or above 65535 milliseconds.
-                If _mercuryReader.ReadTagLabel(_currentTag, CUShort(timeout)) Then
-                    _defaultValue = _currentTag.Epc
+                If _mercuryReader.ReadTag(_currentTag, CUShort(timeout)) Then
+                    _defaultValue = _currentTag.epcString
                     Me.TagIdLabel.Text = EmbeddedStrings.ReadString(10239) & _defaultValue
                     Return EmbeddedData.ReadInt32(22416) <> 0
                 End If
@@ -161,7 +161,7 @@ Partial Public Class frmReadVerify
                 If _feigReader.Inventory(_transponderList) Then
                     ' Only one entry from the inventory result is used, even when several
                     ' transponders respond.
-                    _defaultValue = _transponderList(EmbeddedData.ReadInt32(22424)).SerialNumber
+                    _defaultValue = _transponderList(EmbeddedData.ReadInt32(22424)).UID
                     Me.TagIdLabel.Text = EmbeddedStrings.ReadString(10239) & _defaultValue
                     Return EmbeddedData.ReadInt32(22428) <> 0
                 End If

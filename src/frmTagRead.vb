@@ -43,7 +43,7 @@ Public Class frmTagRead
         Try
             ' Set up parameters for reading tags
             mPRComm.Close()
-            mPRComm.Open(My.Settings.FeigPortName, 38400, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One)
+            mPRComm.Connect(My.Settings.FeigPortName, 38400, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One)
             If mPRComm.IsOpen Then
                 ' Reset the registers to our defaults
                 Me.StatusMessageLabel.Text = "Setting up CPR-M for scanning"
@@ -91,7 +91,7 @@ Public Class frmTagRead
 
         Do
             ' Only the first tag in the list is handled on each pass.
-            If mPRComm.GetTagData(mTagList) Then
+            If mPRComm.Inventory(mTagList) Then
                 Me.StatusMessageLabel.Text = mTagList(0).UID
 
                 AddTag = True

@@ -85,7 +85,7 @@ Public Class frmUHFReader
         End If
         If Not String.IsNullOrEmpty(sPort) Then
             For Each nBaud As Integer In BaudRateList
-                m_rdrUHF.connectReader(sPort, nBaud)
+                m_rdrUHF.Connect(sPort, nBaud)
                 If m_rdrUHF.IsConnected Then
                     nBaudRate = nBaud
                     Exit For

@@ -18,7 +18,7 @@ Partial Public Class frmVerify
 
             ' The port is closed first and reopened with the settings read below, so each run uses
             ' the current ini values.
-            _cprComm.CloseComm()
+            _cprComm.Disconnect()
 
             port = Ini.GetString("CPR-805", "Port", _CPRComDefwRParity)
             baud = Ini.GetInt("CPR-805", "Baud", _CPRBaudDef)
@@ -27,8 +27,8 @@ Partial Public Class frmVerify
             portParity = CType(Ini.GetInt("CPR-805", "Parity", _CPRParityDef), Parity)
             data = Ini.GetInt("CPR-805", "Data", _CPRDataDef)
             [stop] = CType(Ini.GetInt("CPR-805", "Stop", _CPRStopDef), StopBits)
-            _cprComm.OpenComm(port, baud, portParity, data, [stop])
-            If _cprComm.IsCommOpen Then
+            _cprComm.Connect(port, baud, portParity, data, [stop])
+            If _cprComm.IsConnected() Then
 
                 TagListBox.Items.Add("Reader connected.")
 

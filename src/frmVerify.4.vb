@@ -182,7 +182,7 @@ Partial Public Class frmVerify
         _lastScanTime = Now.AddMilliseconds(milliseconds)
         Dim result As Integer
         Do
-            If _cprComm.GetTransponder(_tagList) Then
+            If _cprComm.Inventory(_tagList) Then
                 Return True
             End If
             result = Now.CompareTo(_lastScanTime)

@@ -26,7 +26,7 @@ Partial Public Class frmVerify
             End If
 
             ' Only the first tag found is looked up.
-            str = _tagList(0).UIDString
+            str = _tagList(0).UID
 
             adp = New SqlClient.SqlDataAdapter("SELECT * FROM Tags WHERE " & _profileName & " = @TagValue", connS)
             adp.SelectCommand.Parameters.AddWithValue("@TagValue", str)
