@@ -34,7 +34,7 @@ Partial Public Class frmReadVerify
             Dim success As Boolean
 
             'Detect the comport and baud rate on which the thingmagic reader is listening
-            comPortName = DetectBaudRate(My.Settings.ThingMagicComPort, baudRate)
+            comPortName = DetectBaudRate(My.Settings.RFIDReaderPort, baudRate)
 
             If Not String.IsNullOrEmpty(comPortName) Then
                 _resultList.Items.Add("RFID reader was not detected.")
@@ -107,7 +107,7 @@ Partial Public Class frmReadVerify
         Try
             'Close the reader before the comport is opened again
             _feigReader.Close()
-            _feigReader.Connect(My.Settings.FeigComPort,
+            _feigReader.Connect(My.Settings.LR200ReaderPort,
                                    9600, System.IO.Ports.Parity.None, 8, System.IO.Ports.StopBits.One)
 
             'Check to see if the reader is open
@@ -175,7 +175,7 @@ Partial Public Class frmReadVerify
         Try
 
             'Initiate object with the comname
-            _rsiDevice = ConvertToRsiDeviceType(My.Settings.LabelPrinter)
+            _rsiDevice = RSIDevice.Create(My.Settings.PLCPort)
 
             _resultList.Items.Add("Connecting to label printer...")
 

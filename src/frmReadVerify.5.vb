@@ -6,7 +6,7 @@ Imports Singletons
 Partial Public Class frmReadVerify
     Inherits System.Windows.Forms.Form
 
-    Private Sub VerifyButtonClick(sender As System.Object, e As System.EventArgs)
+    Private Sub VerifyButtonClick(sender As System.Object, e As System.EventArgs) Handles StartButton.Click
         ' The button caption doubles as the run state: this branch starts a run, and the stop
         ' branch restores the same caption at the end.
         If String.Compare(StartButton.Text, EmbeddedStrings.ReadString(6552), EmbeddedData.ReadInt32(22192) <> 0) = EmbeddedData.ReadInt32(22196) Then
@@ -43,7 +43,7 @@ Partial Public Class frmReadVerify
                         Exit Sub
                     End If
                 End If
-                If My.Settings.UseRsiDevice Then
+                If My.Settings.UsePLC Then
                     If Not ConnectRsiDevice() Then
                         Exit Sub
                     End If
@@ -66,13 +66,13 @@ Partial Public Class frmReadVerify
                 Else
                     _currentReadMode = CType(CByte(EmbeddedData.ReadInt32(22288)), ProtocolTables.ProtocolCode)
                 End If
-                If My.Settings.UseRsiDevice Then
+                If My.Settings.UsePLC Then
                     ' The pass count grows with line speed and shrinks with label pitch, and CInt
                     ' rounds the result. A LabelPitch of zero makes the quotient infinite, and
                     ' CInt then throws.
                     _passCount = CInt(_rsiDevice.LineSpeed / EmbeddedData.ReadDouble(22292) / (_rsiDevice.LabelPitch / EmbeddedData.ReadDouble(22300)) * EmbeddedData.ReadDouble(22308) + EmbeddedData.ReadDouble(22316))
                 Else
-                    _passCount = My.Settings.PassCount
+                    _passCount = My.Settings.DefaultTagAdvanceTime
                 End If
                 Me.ProfileNameComboBox.Enabled = EmbeddedData.ReadInt32(22324) <> 0
                 Me.PauseButton.Enabled = EmbeddedData.ReadInt32(22328) <> 0

@@ -44,6 +44,15 @@ Partial Public Class frmReadVerify
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents ProcessStatus As System.Windows.Forms.ToolStripStatusLabel
 
+    Private Shared _instance As frmReadVerify
+
+    Public Shared ReadOnly Property Instance As frmReadVerify
+        Get
+            If _instance Is Nothing OrElse _instance.IsDisposed Then _instance = New frmReadVerify
+            Return _instance
+        End Get
+    End Property
+
 #Region " Fields "
 
 #Region " Reader Fields"
