@@ -169,4 +169,40 @@ Partial Public Class frmReadVerify
         End If
         Return EmbeddedData.ReadInt32(22436) <> 0
     End Function
+
+    ''' <summary>
+    ''' One pass per label until Stop: WaitForTag leaves the ID of the tag it read in _defaultValue,
+    ''' so an ID other than the last one counts as a verified tag and a pass without one as a missed
+    ''' tag. The run stops itself when the counted labels reach the roll quantity; until then the
+    ''' label unit advances the next label and the pass waits the advance time.
+    ''' </summary>
+    Private Sub RunVerification()
+        Do
+            WaitForTag(CInt(ScanTimeOutLabel.Text))
+            If _defaultValue <> _lastValue Then
+                _lastValue = _defaultValue
+                IncrementVerifiedCount()
+            Else
+                IncrementTagCount()
+            End If
+            TotalTagsLabel.Text = CStr(_resultCode + _passedCount)
+            PFailedLabel.Text = (_passedCount / (_resultCode + _passedCount)).ToString("P1")
+            TimeLabel.Text = _scanTimer.Elapsed.ToString()
+            If _resultCode + _passedCount >= _expectedCount Then
+                _isComplete = True
+                VerifyButtonClick(StartButton, EventArgs.Empty)
+            ElseIf My.Settings.UsePLC Then
+                _rsiDevice.Trigger()
+            End If
+            _startTime = DateTime.Now.AddMilliseconds(_passCount)
+            Do
+                Application.DoEvents()
+            Loop While DateTime.Now.CompareTo(_startTime) <= 0
+        Loop While _scanTimer.IsRunning AndAlso Not IsDisposed
+    End Sub
+
+    Private Sub SaveLogEntry()
+        Dim profile As LabelsDBDataSet.ProfilesRow = CType(CType(ProfilesBindingSource.Current, DataRowView).Row, LabelsDBDataSet.ProfilesRow)
+        LogTableAdapter.Insert(profile.ProfileName, "-", VerificationNameTextBox.Text, _resultCode, _passedCount, DateTime.Now, _scanTimer.Elapsed.ToString())
+    End Sub
 End Class
