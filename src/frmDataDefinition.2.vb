@@ -12,7 +12,7 @@ Partial Public Class frmDataDefinition
     ''' an error and returns without setting a result, so the dialog stays open and Data holds only
     ''' the blocks before it.
     ''' </summary>
-    Private Sub ReadTagBlocks(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ReadTagBlocks(ByVal sender As Object, ByVal e As EventArgs) Handles SaveButton.Click
         ' Cleared on each attempt so a retry does not append to the previous attempt's text.
         _data = ""
         SourceText = ""
@@ -43,7 +43,7 @@ Partial Public Class frmDataDefinition
         Close()
     End Sub
 
-    Private Sub CancelClicked(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CancelClicked(ByVal sender As Object, ByVal e As EventArgs) Handles CancelButton.Click
         DialogResult = Windows.Forms.DialogResult.Cancel
         Close()
     End Sub

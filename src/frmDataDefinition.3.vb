@@ -9,7 +9,7 @@ Partial Public Class frmDataDefinition
     ''' Rebuilds the category list, the quantity limit and the label panel for the current TagType2,
     ''' then restores the saved quantity and data length.
     ''' </summary>
-    Private Sub UpdateTagRange(sender As System.Object, e As System.EventArgs)
+    Private Sub UpdateTagRange(sender As System.Object, e As System.EventArgs) Handles Me.Load
         SingletonHolder0133.Invoke(InstanceHolder003.Invoke(CategoryComboBox))
         ' There is no Case Else, so a tag type not listed here leaves StartIndex and EndIndex at
         ' their previous values.
@@ -88,7 +88,7 @@ Partial Public Class frmDataDefinition
     ''' ClearLabels runs first, so labels from the previous length are reset before the new count is
     ''' toggled.
     ''' </summary>
-    Private Sub RebuildLabels(sender As System.Object, e As System.EventArgs)
+    Private Sub RebuildLabels(sender As System.Object, e As System.EventArgs) Handles CategoryComboBox.SelectedIndexChanged
         If SingletonHolder022.Invoke(CategoryComboBox) <> EmbeddedData.ReadInt32(6116) Then
             ClearLabels()
             _dataLength = SingletonHolder1172.Execute(SingletonHolder112.Invoke(CategoryComboBox))
@@ -102,7 +102,7 @@ Partial Public Class frmDataDefinition
         End If
     End Sub
 
-    Private Sub SaveQuantity(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveQuantity(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuantityUpDown.ValueChanged
         _constantData = Holder086.Execute(SingletonHolder0612.Invoke(QuantityUpDown))
     End Sub
 

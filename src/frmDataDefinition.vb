@@ -23,6 +23,33 @@ Partial Public Class frmDataDefinition
     'Required by the Windows Form Designer
     Private _components As System.ComponentModel.IContainer
 
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me._components = New System.ComponentModel.Container()
+        Me.HelpTips = New System.Windows.Forms.ToolTip(Me._components)
+        Me.LabelPanel = New System.Windows.Forms.Panel() With {.Bounds = New System.Drawing.Rectangle(0, 0, 808, 392), .AutoScroll = True}
+        For n As Integer = 0 To 63
+            Dim box As New System.Windows.Forms.GroupBox() With {.Name = "grpBlock" & n, .Text = "Block " & n, .Bounds = New System.Drawing.Rectangle(4 + (n Mod 8) * 100, 4 + (n \ 8) * 48, 96, 44)}
+            Dim field As New System.Windows.Forms.MaskedTextBox() With {.Name = "txtBlock" & n, .Bounds = New System.Drawing.Rectangle(6, 16, 84, 21)}
+            AddHandler field.Enter, AddressOf OnMaskedTextEnter
+            AddHandler field.MouseDown, AddressOf OnMaskedTextMouseDown
+            AddHandler box.Click, AddressOf OnGroupBoxEnabledChanged
+            box.Controls.Add(field)
+            Me.LabelPanel.Controls.Add(box)
+        Next
+        Me.CategoryComboBox = New System.Windows.Forms.ComboBox() With {.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList, .Bounds = New System.Drawing.Rectangle(90, 404, 80, 21)}
+        Me.QuantityUpDown = New System.Windows.Forms.NumericUpDown() With {.Bounds = New System.Drawing.Rectangle(290, 404, 60, 21)}
+        Me.SaveButton = New System.Windows.Forms.Button() With {.Text = "OK", .Bounds = New System.Drawing.Rectangle(640, 402, 75, 23)}
+        Me.CancelButton = New System.Windows.Forms.Button() With {.Text = "Cancel", .Bounds = New System.Drawing.Rectangle(725, 402, 75, 23)}
+        Me.Controls.Add(New System.Windows.Forms.Label() With {.Text = "Data length", .AutoSize = True, .Location = New System.Drawing.Point(8, 407)})
+        Me.Controls.Add(New System.Windows.Forms.Label() With {.Text = "Constant bytes", .AutoSize = True, .Location = New System.Drawing.Point(190, 407)})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.LabelPanel, Me.CategoryComboBox, Me.QuantityUpDown, Me.SaveButton, Me.CancelButton})
+        Me.ClientSize = New System.Drawing.Size(808, 436)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Data definition"
+    End Sub
+
     ''' <summary>
     ''' WithEvents lets Handles clauses attach handlers to these fields. Assigning a new control to
     ''' one of them moves its handlers to the new control.

@@ -53,9 +53,9 @@ Partial Class frmProfiles
 
 #Region " Profiles "
 
-    Private Sub SaveProfile(sender As Object, e As System.EventArgs)
+    Private Sub SaveProfile(sender As Object, e As System.EventArgs) Handles SaveItemButton.Click
         Me.Validate()
-        ApplyProfileChanges()
+        LoadProfile()
         ProfilesBindingSource.EndEdit()
         ProfilesAdapter.Update(LabelsData.Profiles)
 
@@ -78,21 +78,21 @@ Partial Class frmProfiles
         ActiveCheckBox.Enabled = CBool(EmbeddedData.ReadInt32(19628))
     End Sub
 
-    Private Sub ResetControls(sender As Object, e As System.EventArgs)
+    Private Sub ResetControls(sender As Object, e As System.EventArgs) Handles AddNewButton.Click
         _isFeatureEnabled = CBool(EmbeddedData.ReadInt32(19632))
         NotesTextBox.Enabled = CBool(EmbeddedData.ReadInt32(19636))
         ActiveCheckBox.Enabled = CBool(EmbeddedData.ReadInt32(19640))
     End Sub
 
-    Private Sub ApplyFilter(sender As Object, e As System.EventArgs)
+    Private Sub ApplyFilter(sender As Object, e As System.EventArgs) Handles CancelButton.Click
         ProfilesBindingSource.Sort = EmbeddedStrings.ReadString(6731)
     End Sub
 
-    Private Sub ApplyDefaultFilter(sender As Object, e As System.EventArgs)
+    Private Sub ApplyDefaultFilter(sender As Object, e As System.EventArgs) Handles SaveButton.Click
         ProfilesBindingSource.Sort = EmbeddedStrings.ReadString(19466)
     End Sub
 
-    Private Sub UpdateFilter(sender As Object, e As System.EventArgs)
+    Private Sub UpdateFilter(sender As Object, e As System.EventArgs) Handles BrowseButton.Click
         If NameTextBox.Text = "" Then
             ProfilesBindingSource.RemoveFilter()
         Else
@@ -115,7 +115,7 @@ Partial Class frmProfiles
         End Try
     End Sub
 
-    Private Sub DeleteProfile(sender As Object, e As System.EventArgs)
+    Private Sub DeleteProfile(sender As Object, e As System.EventArgs) Handles DeleteButton.Click
         If _isFeatureEnabled Then
             NotesTextBox.Enabled = CBool(EmbeddedData.ReadInt32(19676))
             _isFeatureEnabled = CBool(EmbeddedData.ReadInt32(19680))
@@ -139,6 +139,7 @@ Partial Class frmProfiles
                         End Using
                     Catch ex As Exception
                     End Try
+                    ProfilesBindingSource.RemoveCurrent()
 
                 End If
             End If

@@ -3,7 +3,7 @@ Imports Singletons
 Partial Class frmProfiles
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnSaveClick(sender As Object, e As EventArgs)
+    Private Sub OnSaveClick(sender As Object, e As EventArgs) Handles ResetButton.Click
         ' CInt throws InvalidCastException when the code or line box is empty or not numeric, so
         ' the dialog never opens for such input.
         Using frm As New frmDataDefinition(ProfileNameTextBox.Text, CInt(ProfileCodeTextBox.Text), CInt(LineTextBox.Text), HeightTextBox.Text)
@@ -32,16 +32,16 @@ Partial Class frmProfiles
                 ' result leaves the form unchanged. The values are read inside Using, before the
                 ' dialog is disposed.
                 If .ShowDialog() = CType(EmbeddedData.ReadInt32(19820), DialogResult) Then
-                    ProfileNameTextBox.Text = .ProfileName
-                    ProfileCodeTextBox.Text = CStr(.ProfileCode)
-                    LineTextBox.Text = CStr(.LineNumber)
-                    HeightTextBox.Text = .LabelHeight
+                    ProfileNameTextBox.Text = .Data
+                    ProfileCodeTextBox.Text = CStr(.DataLength)
+                    LineTextBox.Text = CStr(.ConstantData)
+                    HeightTextBox.Text = .LockBlocks
                 End If
             End With
         End Using
     End Sub
 
-    Private Sub OnTagTypeChanged(sender As Object, e As EventArgs)
+    Private Sub OnTagTypeChanged(sender As Object, e As EventArgs) Handles CategoryComboBox2.SelectedIndexChanged
         ' When the index equals the configured sentinel, the layout is left exactly as it was.
         If CategoryComboBox2.SelectedIndex = EmbeddedData.ReadInt32(19824) Then
             Return

@@ -9,7 +9,7 @@ Partial Public Class frmProfiles
     ''' _isFeatureEnabled is True. Only the first tag-kind test that matches fills its fields; a
     ''' kind that matches none leaves those fields as they were.
     ''' </summary>
-    Private Sub OnPositionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPositionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfilesBindingSource.PositionChanged
         If _isFeatureEnabled = True Then Return
         Dim _currentProfile As LabelsDBDataSet.ProfilesRow = CType(Singletons.StaticHolder053.Invoke(CType(Singletons.StaticHolder052.Invoke(ProfilesBindingSource), System.Data.DataRowView)), LabelsDBDataSet.ProfilesRow)
         ' The ID box state and description are reset before the tag-kind tests, so any branch that
@@ -62,10 +62,10 @@ Partial Public Class frmProfiles
             ' The note is applied to tagData before its type code and WordsText are read into the
             ' boxes.
             tagData.SetNote(Singletons.ProfileTextHolder.Invoke(profile))
-            Dim afiTextBox As System.Windows.Forms.TextBox = AcelRxAfiText
+            Dim afiTextBox As System.Windows.Forms.TextBox = ZalbeNexAfiText
             Dim tagTypeCode As Byte = tagData.TypeCode
             Singletons.Holder044.Invoke(afiTextBox, Singletons.Holder015.Call(tagTypeCode, Singletons.EmbeddedStrings.ReadString(10124)))
-            Singletons.Holder044.Invoke(AcelRxBlockDataText, tagData.WordsText)
+            Singletons.Holder044.Invoke(ZalbeNexBlockDataText, tagData.WordsText)
         End If
     End Sub
 

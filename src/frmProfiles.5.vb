@@ -149,12 +149,12 @@ Partial Public Class frmProfiles
     ''' Apply and Reset run the same steps. The text box settings are applied first, then the
     ''' validator runs on DetailsTextBox.
     ''' </summary>
-    Private Sub OnApplyClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnApplyClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Gen2LengthCombo.SelectedIndexChanged
         ApplyCasingSelection()
         Holder018.Invoke(_epcValidator, DetailsTextBox)
     End Sub
 
-    Private Sub OnResetClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnResetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Gen2AsciiRadio.CheckedChanged
         ApplyCasingSelection()
         Holder018.Invoke(_epcValidator, DetailsTextBox)
     End Sub

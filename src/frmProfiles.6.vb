@@ -17,20 +17,20 @@ Partial Public Class frmProfiles
 
     'PROFILE PROOF SETUP (RX/BLOCK DATA)
     '***********************************
-    Private Sub OnPlaceholderClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnPlaceholderClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LockGroup.Click
 
     End Sub
-    Private Sub OnPlaceholderChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnPlaceholderChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZalbeNexBlockDataText.TextChanged
 
     End Sub
-    Private Sub OnPlaceholderShown(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnPlaceholderShown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LockGroup.VisibleChanged
 
     End Sub
-    Private Sub SyncHexEnabled(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SyncHexEnabled(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultCountryRadioButton.CheckedChanged
         CodeTextBox2.Enabled = DefaultCountryRadioButton.Checked
     End Sub
 
-    Private Sub OnProofTypeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnProofTypeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoryComboBox.SelectedIndexChanged
         If CategoryComboBox.SelectedIndex > EmbeddedData.ReadInt32(20600) Then
             If CategoryComboBox.SelectedIndex = EmbeddedData.ReadInt32(20604) Then
                 _profileValidator.RemoveControl(ZalbeNexBlockDataText)
@@ -82,7 +82,7 @@ Partial Public Class frmProfiles
                     'Parse a line and add it to the list of proofs
                     currentValues = currentLine.Split(New Char() {ChrW(EmbeddedData.ReadInt32(20676))})
                     newProof = Nothing
-                    If (TryParseProof(currentValues, newProof)) Then
+                    If (iProofData.TryParse(currentValues, newProof)) Then
                         retVal.Add(newProof)
                     End If
                 End While
@@ -91,7 +91,7 @@ Partial Public Class frmProfiles
         Return (retVal)
     End Function
 
-    Private Sub OnFileSelected(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFileSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadProofDataButton.Click
         Me.ProofCsvDialog.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
 
         If (CInt(Me.ProofCsvDialog.ShowDialog()) = EmbeddedData.ReadInt32(20680)) Then
@@ -149,10 +149,22 @@ Partial Public Class frmProfiles
                                          FormatSqlDate(lProof.TimeStamp, EmbeddedStrings.ReadString(885), EmbeddedData.ReadInt32(20784) <> 0))
                     lCMD.CommandText = lSQL
                     If (lCMD.ExecuteNonQuery() <> EmbeddedData.ReadInt32(20788)) Then
-                        Context.Log(CType(EmbeddedData.ReadInt32(20792), RenleTro.Logger.LogLevel), EmbeddedStrings.ReadString(27726), lSQL)
+                        NorthernApex.Logger.Log(CType(EmbeddedData.ReadInt32(20792), NorthernApex.Logger.LogLevel), EmbeddedStrings.ReadString(27726), lSQL)
                     End If
                 Next
             End Using
         End If
     End Sub
+
+    Private Shared Function FormatSqlString(ByVal value As String, ByVal maxLength As Integer, ByVal allowNull As Boolean) As String
+        If String.IsNullOrEmpty(value) AndAlso allowNull Then Return "NULL"
+        value = If(value, "")
+        If maxLength > 0 AndAlso value.Length > maxLength Then value = value.Substring(0, maxLength)
+        Return "'" & value.Replace("'", "''") & "'"
+    End Function
+
+    Private Shared Function FormatSqlDate(ByVal value As DateTime, ByVal format As String, ByVal allowNull As Boolean) As String
+        If value = DateTime.MinValue AndAlso allowNull Then Return "NULL"
+        Return "'" & value.ToString(format, Globalization.CultureInfo.InvariantCulture) & "'"
+    End Function
 End Class

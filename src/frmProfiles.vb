@@ -23,8 +23,22 @@ Partial Public Class frmProfiles
     Private Const _hex48Pattern As String = "^[0-9A-F]{1,48}$"
     Private Const _hex2Pattern As String = "^[0-9A-F]{1,2}$"
 
+    Private Shared _instance As frmProfiles
+
+    Public Shared ReadOnly Property Instance As frmProfiles
+        Get
+            If _instance Is Nothing OrElse _instance.IsDisposed Then _instance = New frmProfiles
+            Return _instance
+        End Get
+    End Property
+
     Public Sub New()
         Me.InitializeComponent()
+    End Sub
+
+    Private Sub frmProfiles_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        My.Forms.frmMain.ProfilesMenuItem.Enabled = True
+        My.Forms.frmMain.ProfilesToolButton.Enabled = True
     End Sub
 
 End Class
