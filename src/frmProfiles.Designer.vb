@@ -43,6 +43,7 @@ Partial Class frmProfiles
             .AddNewItem = Me.AddNewButton
             .BindingSource = Me.ProfilesBindingSource
         End With
+        AddHandler Me.AddNewButton.Click, Sub() Me.ProfilesBindingSource.MoveLast()
 
         Me.OptionsGroup = New System.Windows.Forms.GroupBox() With {.Text = "Search", .Bounds = New System.Drawing.Rectangle(4, 30, 210, 380)}
         Me.NameTextBox = New System.Windows.Forms.TextBox() With {.Bounds = New System.Drawing.Rectangle(8, 20, 120, 21)}
@@ -168,7 +169,7 @@ Partial Class frmProfiles
         group.Controls.Add(New System.Windows.Forms.Label() With {.Text = caption, .AutoSize = True, .Location = New System.Drawing.Point(8, 23 + row * 27)})
         field.SetBounds(120, 20 + row * 27, 200, 21)
         group.Controls.Add(field)
-        If column IsNot Nothing Then field.DataBindings.Add(If(TypeOf field Is System.Windows.Forms.CheckBox, "Checked", "Text"), Me.ProfilesBindingSource, column)
+        If column IsNot Nothing Then field.DataBindings.Add(If(TypeOf field Is System.Windows.Forms.CheckBox, "Checked", "Text"), Me.ProfilesBindingSource, column, False, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged)
     End Sub
     Friend WithEvents grpMain As System.Windows.Forms.GroupBox
     Friend WithEvents grpConfiguration As System.Windows.Forms.GroupBox
