@@ -11,7 +11,7 @@ Partial Public Class frmProfiles
     ''' </summary>
     Private Sub OnPositionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfilesBindingSource.PositionChanged
         If _isFeatureEnabled = True Then Return
-        If ProfilesBindingSource.Current Is Nothing Then Return
+        If ProfilesBindingSource.Position < 0 Then Return
         Dim _currentProfile As LabelsDBDataSet.ProfilesRow = CType(Singletons.StaticHolder053.Invoke(CType(Singletons.StaticHolder052.Invoke(ProfilesBindingSource), System.Data.DataRowView)), LabelsDBDataSet.ProfilesRow)
         ' The ID box state and description are reset before the tag-kind tests, so any branch that
         ' does not set them gets these defaults. The options and shape branches set both again
