@@ -169,7 +169,7 @@ Partial Class frmProfiles
         group.Controls.Add(New System.Windows.Forms.Label() With {.Text = caption, .AutoSize = True, .Location = New System.Drawing.Point(8, 23 + row * 27)})
         field.SetBounds(120, 20 + row * 27, 200, 21)
         group.Controls.Add(field)
-        If column IsNot Nothing Then field.DataBindings.Add(If(TypeOf field Is System.Windows.Forms.CheckBox, "Checked", "Text"), Me.ProfilesBindingSource, column, False, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged)
+        If column IsNot Nothing Then field.DataBindings.Add(If(TypeOf field Is System.Windows.Forms.CheckBox, "Checked", "Text"), Me.ProfilesBindingSource, column, True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged)
     End Sub
     Friend WithEvents grpMain As System.Windows.Forms.GroupBox
     Friend WithEvents grpConfiguration As System.Windows.Forms.GroupBox

@@ -57,7 +57,9 @@ Public Class ProfilesTests
     Public Sub SaveRefusesAProfileWithoutName()
         Using frm As New frmProfiles()
             frm.Show()
-            frm.ProfilesBindingSource.AddNew()
+            Dim row = DirectCast(frm.ProfilesBindingSource.AddNew(), DataRowView)
+            row("TagType") = "ISO"
+            frm.ProfilesBindingSource.MoveLast()
             Assert.Throws(Of NoNullAllowedException)(Sub() frm.SaveItemButton.PerformClick())
             Assert.Null(frm.LabelsData.Profiles.GetChanges())
         End Using
