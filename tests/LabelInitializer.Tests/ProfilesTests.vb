@@ -2,6 +2,12 @@ Imports LabelInitializer.LabelsDBDataSetTableAdapters
 
 Public Class ProfilesTests
 
+    Shared Sub New()
+        ' Under the test host Mono's settings provider finds no config file: hand over the connection string.
+        Dim settings = CType(GetType(LabelsDBDataSet).Assembly.GetType("LabelInitializer.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        settings("LabelsDBConnectionString") = Configuration.ConfigurationManager.ConnectionStrings("LabelInitializer.My.MySettings.LabelsDBConnectionString").ConnectionString
+    End Sub
+
     Private Shared Function NewName() As String
         Return "T" & Guid.NewGuid().ToString("N").Substring(0, 12)
     End Function
@@ -32,25 +38,29 @@ Public Class ProfilesTests
     End Sub
 
     <Fact>
-    Public Sub DeleteRefusesAReadOnlyProfile()
-        Dim name = NewName()
-        Dim prompted = False
-        Using frm As New frmProfiles(), closer As New Timer() With {.Interval = 300}
+    Public Sub DeleteAsksTwiceAndRefusesAReadOnlyProfile()
+        Dim removable = NewName(), kept = NewName()
+        Dim prompts = 0
+        Using frm As New frmProfiles(), answer As New Timer() With {.Interval = 200}
             frm.Show()
-            AddSavedProfile(frm, name, True)
-            ' A confirmation prompt would block the test: note it and close it.
-            AddHandler closer.Tick, Sub()
-                                        For Each other In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot frm).ToList()
-                                            prompted = True
-                                            other.Close()
+            AddSavedProfile(frm, removable, False)
+            AddSavedProfile(frm, kept, True)
+            AddHandler answer.Tick, Sub()
+                                        For Each prompt In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().DeclaringType Is GetType(MessageBox)).ToList()
+                                            prompts += 1
+                                            prompt.DialogResult = DialogResult.Yes
                                         Next
                                     End Sub
-            closer.Start()
+            answer.Start()
             frm.DeleteButton.PerformClick()
+            Assert.Equal(0, prompts)
+            frm.ProfilesBindingSource.Position = frm.ProfilesBindingSource.Count - 2
+            frm.DeleteButton.PerformClick()
+            Assert.Equal(2, prompts)
             frm.SaveItemButton.PerformClick()
         End Using
-        Assert.False(prompted)
-        Assert.NotNull(SavedRow(name))
+        Assert.Null(SavedRow(removable))
+        Assert.NotNull(SavedRow(kept))
     End Sub
 
     <Fact>
@@ -61,7 +71,7 @@ Public Class ProfilesTests
             row("TagType") = "ISO"
             frm.ProfilesBindingSource.MoveLast()
             Assert.Throws(Of NoNullAllowedException)(Sub() frm.SaveItemButton.PerformClick())
-            Assert.Null(frm.LabelsData.Profiles.GetChanges())
+            Assert.Equal(DataRowState.Detached, row.Row.RowState)
         End Using
     End Sub
 
