@@ -226,6 +226,12 @@ Partial Public Class LabelsDBDataSet
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+    Private Sub InitDataSet()
+        Me.LogTable.PFailedColumn.Expression = "IIF((Passed + Failed) = 0, 0, Failed * 100.0 / (Passed + Failed))"
+    End Sub
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
     Private Function ShouldSerializeProfiles() As Boolean
         Return false
     End Function

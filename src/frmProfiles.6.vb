@@ -107,7 +107,7 @@ Partial Public Class frmProfiles
         Dim lInsertCMD As Data.SqlClient.SqlCommand
         Dim lRdr As Data.SqlClient.SqlDataReader
         Try
-            Using lConn As Data.SqlClient.SqlConnection = New Data.SqlClient.SqlConnection(My.Settings.ConnectionString)
+            Using lConn As Data.SqlClient.SqlConnection = New Data.SqlClient.SqlConnection(My.Settings.LabelsDBConnectionString)
                 Call lConn.Open()
                 lCMD = lConn.CreateCommand()
                 lCMD.CommandText = EmbeddedStrings.ReadString(26068) & ProfileID & EmbeddedStrings.ReadString(26268)
@@ -132,7 +132,7 @@ Partial Public Class frmProfiles
             If (proofList.Count = EmbeddedData.ReadInt32(20708)) Then
                 Return
             End If
-            Using lConn As Data.SqlClient.SqlConnection = New Data.SqlClient.SqlConnection(My.Settings.ConnectionString)
+            Using lConn As Data.SqlClient.SqlConnection = New Data.SqlClient.SqlConnection(My.Settings.LabelsDBConnectionString)
                 Call lConn.Open()
                 For Each lProof As iProofData In proofList
                     lCMD = lConn.CreateCommand()

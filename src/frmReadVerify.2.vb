@@ -17,11 +17,11 @@ Partial Class frmReadVerify
         Me._resultList = New System.Windows.Forms.ListBox()
         ' The typed DataSet starts empty and nothing in this method fills it. The combo box and
         ' bound labels have no rows until a Fill runs on ProfilesAdapter.
-        Me.LabelsData = New LabelsDataSet()
+        Me.LabelsData = New LabelsDBDataSet()
         Me.ProfilesBindingSource = New System.Windows.Forms.BindingSource(Me._components)
         ' ClearBeforeFill, set below, decides whether each Fill empties the Profiles table first.
         ' When it is False, a refill merges into the rows already loaded.
-        Me.ProfilesAdapter = New LabelsDataSetTableAdapters.ProfilesTableAdapter()
+        Me.ProfilesAdapter = New LabelsDBDataSetTableAdapters.ProfilesTableAdapter()
         Me.ProfileNameComboBox = New System.Windows.Forms.ComboBox()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.VerificationNameTextBox = New System.Windows.Forms.TextBox()
@@ -48,7 +48,7 @@ Partial Class frmReadVerify
         Me.FailedLabel = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.PFailedLabel = New System.Windows.Forms.Label()
-        Me.LogTableAdapter = New LabelsDataSetTableAdapters.LogTableAdapter()
+        Me.LogTableAdapter = New LabelsDBDataSetTableAdapters.LogTableTableAdapter()
         Me.TagIdLabel = New System.Windows.Forms.Label()
         Me.StatusStrip = New System.Windows.Forms.StatusStrip()
         Me.ProcessStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()

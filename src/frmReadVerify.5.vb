@@ -18,11 +18,11 @@ Partial Public Class frmReadVerify
                 ' ProfilesRow.
                 Dim profile As LabelsDBDataSet.ProfilesRow = CType(CType(ProfilesBindingSource.Current, DataRowView).Row, LabelsDBDataSet.ProfilesRow)
                 _readOptionEnabled = EmbeddedData.ReadInt32(22208) <> 0
-                Dim labelName As String = profile.Label_Name
+                Dim labelName As String = profile.TagType
                 If String.Compare(labelName, EmbeddedStrings.ReadString(9358), EmbeddedData.ReadInt32(22212) <> 0) = EmbeddedData.ReadInt32(22216) OrElse String.Compare(labelName, EmbeddedStrings.ReadString(9375), EmbeddedData.ReadInt32(22220) <> 0) = EmbeddedData.ReadInt32(22224) Then
                     ' CUShort throws OverflowException if RFID_Power is negative or above 65535,
                     ' so out-of-range values fail before the clamps below are reached.
-                    _readPower = CUShort(profile.RFID_Power)
+                    _readPower = CUShort(profile.ReadPower)
                     If _readPower < EmbeddedData.ReadInt32(22228) Then
                         _readPower = CUShort(EmbeddedData.ReadInt32(22232))
                     End If
@@ -56,9 +56,9 @@ Partial Public Class frmReadVerify
                     Dim result As DialogResult = MessageBox.Show(EmbeddedStrings.ReadString(28192), EmbeddedStrings.ReadString(9712), CType(EmbeddedData.ReadInt32(22248), MessageBoxButtons), CType(EmbeddedData.ReadInt32(22252), MessageBoxIcon))
                     Exit Sub
                 End If
-                _logMessage = profile.Log_Message
-                _labelLength = profile.Label_Length
-                Dim labelType As String = profile.Label_Name
+                _logMessage = profile.ProfileDescription
+                _labelLength = profile.LabelLength
+                Dim labelType As String = profile.TagType
                 If String.Compare(labelType, EmbeddedStrings.ReadString(8583), EmbeddedData.ReadInt32(22256) <> 0) = EmbeddedData.ReadInt32(22260) OrElse String.Compare(labelType, EmbeddedStrings.ReadString(8592), EmbeddedData.ReadInt32(22264) <> 0) = EmbeddedData.ReadInt32(22268) Then
                     _currentReadMode = CType(CByte(EmbeddedData.ReadInt32(22272)), ProtocolTables.ProtocolCode)
                 ElseIf String.Compare(labelType, EmbeddedStrings.ReadString(8605), EmbeddedData.ReadInt32(22276) <> 0) = EmbeddedData.ReadInt32(22280) Then

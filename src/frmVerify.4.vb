@@ -31,28 +31,28 @@ Partial Public Class frmVerify
                 ' This needs a current profile row. With nothing selected, Current is Nothing
                 ' and reading .Row throws.
                 Dim row As ProfilesRow = CType(CType(ProfilesBindingSource.Current, DataRowView).Row, ProfilesRow)
-                Dim code As String = row.Code
+                Dim code As String = row.TagType
                 ' The profile code picks the protocol, and any unrecognised code falls through
                 ' to the default in the Else branch.
                 If code = EmbeddedStrings.ReadString(8583) OrElse code = EmbeddedStrings.ReadString(8592) Then
                     _activeSession = CType(CByte(EmbeddedData.ReadInt32(26064)), ProtocolTables.ProtocolCode)
                 ElseIf code = EmbeddedStrings.ReadString(8773) Then
                     _activeSession = CType(CByte(EmbeddedData.ReadInt32(26076)), ProtocolTables.ProtocolCode)
-                    _avedroDevice = Avedro.FromModelNo(row.ModelNo)
+                    _avedroDevice = Avedro.FromModelNo(row.ProfileOptions)
                     If _avedroDevice Is Nothing Then
                         MessageBox.Show(EmbeddedStrings.ReadString(8800), EmbeddedStrings.ReadString(8927), CType(EmbeddedData.ReadInt32(26080), MessageBoxButtons), CType(EmbeddedData.ReadInt32(26084), MessageBoxIcon))
                         Return
                     End If
                 ElseIf code = EmbeddedStrings.ReadString(8964) Then
                     _activeSession = CType(CByte(EmbeddedData.ReadInt32(26096)), ProtocolTables.ProtocolCode)
-                    _currentLabelRecord = TagData2.Parse(row.ModelNo)
+                    _currentLabelRecord = TagData2.Parse(row.ProfileOptions)
                     If _currentLabelRecord Is Nothing Then
                         MessageBox.Show(EmbeddedStrings.ReadString(8977), EmbeddedStrings.ReadString(8927), CType(EmbeddedData.ReadInt32(26100), MessageBoxButtons), CType(EmbeddedData.ReadInt32(26104), MessageBoxIcon))
                         Return
                     End If
                     ' The note is copied only for records of this kind.
                     If _currentLabelRecord.KindCode = EmbeddedData.ReadInt32(26108) Then
-                        _currentLabelRecord.SetNote(row.Note)
+                        _currentLabelRecord.SetNote(row.BlockData)
                     End If
                 ElseIf code = EmbeddedStrings.ReadString(8605) Then
                     _activeSession = CType(CByte(EmbeddedData.ReadInt32(26120)), ProtocolTables.ProtocolCode)
@@ -79,7 +79,7 @@ Partial Public Class frmVerify
                 End If
 
                 _profileName = row.ProfileName
-                _scanSpeedValue = row.ScanSpeed
+                _scanSpeedValue = row.LabelSpeed
                 _readPowerValue = row.ReadPower
 
                 If My.Settings.UseRsiDevice Then
@@ -95,7 +95,7 @@ Partial Public Class frmVerify
                 Else
                     ' This is the profile's FailTime scaled down. CInt rounds halves to the
                     ' nearest even number.
-                    _failedCount = CInt(row.FailTime / EmbeddedData.ReadDouble(26172))
+                    _failedCount = CInt(row.ScanTimeOut / EmbeddedData.ReadDouble(26172))
                 End If
 
                 PrinterComboBox.Enabled = EmbeddedData.ReadInt32(26180) <> 0

@@ -15,7 +15,7 @@ Partial Public Class frmVerify
         ' earlier fill.
         TagDetailData.Tags.Clear()
 
-        Dim connS As SqlClient.SqlConnection = New SqlClient.SqlConnection(My.Settings.GTTIDB)
+        Dim connS As SqlClient.SqlConnection = New SqlClient.SqlConnection(My.Settings.LabelsDBConnectionString)
         Dim str As String
         Dim adp As SqlClient.SqlDataAdapter
 
@@ -41,9 +41,9 @@ Partial Public Class frmVerify
 
                     ' MatchesStoredTag compares the tag response against this, so this lookup has
                     ' to succeed first.
-                    _storedId = StringToArray(TagDetailData.Tags(0).GetUID)
+                    _storedId = StringToArray(TagDetailData.Tags(0).TagID)
 
-                    _pendingTagText = TagDetailData.Tags(0).GetUID
+                    _pendingTagText = TagDetailData.Tags(0).TagID
 
                     Return True
 
@@ -112,7 +112,7 @@ Partial Public Class frmVerify
 
         Try
 
-            connC = New SqlClient.SqlConnection(My.Settings.GTTIDB)
+            connC = New SqlClient.SqlConnection(My.Settings.LabelsDBConnectionString)
 
             If connC.State <> ConnectionState.Open Then
                 connC.Open()
@@ -135,7 +135,7 @@ Partial Public Class frmVerify
             Dim tagRow As TagDetailDS.TagsRow = TagDetailData.Tags(0)
             ' The string round trip drops fractions of a second, e.g. 14:05:07.836 is stored as
             ' 14:05:07.
-            tagRow.ScandateTime = CDate(Date.Now.ToString())
+            tagRow.VerifiedStamp = CDate(Date.Now.ToString())
 
             adp.Update(TagDetailData.Tags)
 

@@ -15,9 +15,9 @@ Partial Class frmVerify
         Dim PanelCaption1 As System.Windows.Forms.Label
         Dim PanelCaption8 As System.Windows.Forms.Label
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmVerify))
-        Me.LabelsData = New LabelsDataSet()
+        Me.LabelsData = New LabelsDBDataSet()
         Me.ProfilesBindingSource = New System.Windows.Forms.BindingSource(Me._components)
-        Me.ProfilesAdapter = New LabelsDataSetTableAdapters.ProfilesTableAdapter()
+        Me.ProfilesAdapter = New LabelsDBDataSetTableAdapters.ProfilesTableAdapter()
         Me.PrinterComboBox = New System.Windows.Forms.ComboBox()
         Me.TagTypeLabel = New System.Windows.Forms.Label()
         Me.LabelLengthLabel = New System.Windows.Forms.Label()
@@ -51,10 +51,10 @@ Partial Class frmVerify
         Me.CaptionTenLabel = New System.Windows.Forms.Label()
         Me.CaptionElevenLabel = New System.Windows.Forms.Label()
         Me.HintLabel = New System.Windows.Forms.Label()
-        Me.LogTableAdapter = New TagDetailDataSetTableAdapters.LogTableAdapter()
+        Me.LogTableAdapter = New LabelsDBDataSetTableAdapters.LogTableTableAdapter()
         Me.PrimaryPanel = New System.Windows.Forms.Panel()
         Me.SecondaryPanel = New System.Windows.Forms.Panel()
-        Me.TagDetailData = New TagDetailDataSet()
+        Me.TagDetailData = New TagDetailDS()
         PanelCaption1 = New System.Windows.Forms.Label()
         Dim PanelCaption6 As System.Windows.Forms.Label
         Dim PanelCaption7 As System.Windows.Forms.Label

@@ -174,7 +174,7 @@ Namespace LabelsDBDataSetTableAdapters
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Private Sub InitConnection()
             Me._connection = New Global.System.Data.SqlClient.SqlConnection()
-            Me._connection.ConnectionString = Global.LabelInitializer.My.MySettings.Default.ConnectionString
+            Me._connection.ConnectionString = Global.LabelInitializer.My.MySettings.Default.LabelsDBConnectionString
         End Sub
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

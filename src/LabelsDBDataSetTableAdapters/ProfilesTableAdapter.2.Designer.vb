@@ -15,8 +15,167 @@ Namespace LabelsDBDataSetTableAdapters
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Private Sub InitializeMappingsAndCommands()
+            Me.Adapter2 = New Global.System.Data.SqlClient.SqlDataAdapter()
+            Dim tableMapping As Global.System.Data.Common.DataTableMapping = New Global.System.Data.Common.DataTableMapping()
+            tableMapping.SourceTable = "Table"
+            tableMapping.DataSetTable = "Profiles"
+            tableMapping.ColumnMappings.Add("ProfileID", "ProfileID")
+            tableMapping.ColumnMappings.Add("ProfileName", "ProfileName")
+            tableMapping.ColumnMappings.Add("ProfileDescription", "ProfileDescription")
+            tableMapping.ColumnMappings.Add("TagType", "TagType")
+            tableMapping.ColumnMappings.Add("LabelLength", "LabelLength")
+            tableMapping.ColumnMappings.Add("LabelSpeed", "LabelSpeed")
+            tableMapping.ColumnMappings.Add("LabelStop", "LabelStop")
+            tableMapping.ColumnMappings.Add("ScanRetries", "ScanRetries")
+            tableMapping.ColumnMappings.Add("ScanTimeOut", "ScanTimeOut")
+            tableMapping.ColumnMappings.Add("ReadPower", "ReadPower")
+            tableMapping.ColumnMappings.Add("ReadOnlyProfile", "ReadOnlyProfile")
+            tableMapping.ColumnMappings.Add("ProfileOptions", "ProfileOptions")
+            tableMapping.ColumnMappings.Add("ConstantBytes", "ConstantBytes")
+            tableMapping.ColumnMappings.Add("DataLength", "DataLength")
+            tableMapping.ColumnMappings.Add("LockBlocks", "LockBlocks")
+            tableMapping.ColumnMappings.Add("BlockData", "BlockData")
+            Me.Adapter2.TableMappings.Add(tableMapping)
+            Me.Adapter2.DeleteCommand = New Global.System.Data.SqlClient.SqlCommand()
+            Me.Adapter2.DeleteCommand.Connection = Me.Connection
+            Me.Adapter2.DeleteCommand.CommandText = "DELETE FROM [Profiles] WHERE (([ProfileID] = @Original_ProfileID) AND ([ProfileN"& _ 
+                "ame] = @Original_ProfileName) AND ((@IsNull_ProfileDescription = 1 AND [ProfileD"& _ 
+                "escription] IS NULL) OR ([ProfileDescription] = @Original_ProfileDescription)) A"& _ 
+                "ND ([TagType] = @Original_TagType) AND ([LabelLength] = @Original_LabelLength) A"& _ 
+                "ND ([LabelSpeed] = @Original_LabelSpeed) AND ([LabelStop] = @Original_LabelStop)"& _ 
+                " AND ([ScanRetries] = @Original_ScanRetries) AND ([ScanTimeOut] = @Original_Scan"& _ 
+                "TimeOut) AND ([ReadPower] = @Original_ReadPower) AND ([ReadOnlyProfile] = @Origi"& _ 
+                "nal_ReadOnlyProfile) AND ((@IsNull_ProfileOptions = 1 AND [ProfileOptions] IS NU"& _ 
+                "LL) OR ([ProfileOptions] = @Original_ProfileOptions)) AND ([ConstantBytes] = @Or"& _ 
+                "iginal_ConstantBytes) AND ([DataLength] = @Original_DataLength) AND ((@IsNull_Lo"& _ 
+                "ckBlocks = 1 AND [LockBlocks] IS NULL) OR ([LockBlocks] = @Original_LockBlocks))"& _ 
+                " AND ([BlockData] = @Original_BlockData))"
+            Me.Adapter2.DeleteCommand.CommandType = Global.System.Data.CommandType.Text
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ProfileID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileID", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ProfileName", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileName", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@IsNull_ProfileDescription", Global.System.Data.SqlDbType.Int, 0, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileDescription", Global.System.Data.DataRowVersion.Original, true, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ProfileDescription", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileDescription", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_TagType", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "TagType", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_LabelLength", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "LabelLength", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_LabelSpeed", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "LabelSpeed", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_LabelStop", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "LabelStop", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ScanRetries", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ScanRetries", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ScanTimeOut", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ScanTimeOut", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ReadPower", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ReadPower", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ReadOnlyProfile", Global.System.Data.SqlDbType.Bit, 1, Global.System.Data.ParameterDirection.Input, 0, 0, "ReadOnlyProfile", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@IsNull_ProfileOptions", Global.System.Data.SqlDbType.Int, 0, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileOptions", Global.System.Data.DataRowVersion.Original, true, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ProfileOptions", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileOptions", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ConstantBytes", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ConstantBytes", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_DataLength", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "DataLength", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@IsNull_LockBlocks", Global.System.Data.SqlDbType.Int, 0, Global.System.Data.ParameterDirection.Input, 0, 0, "LockBlocks", Global.System.Data.DataRowVersion.Original, true, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_LockBlocks", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "LockBlocks", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.DeleteCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_BlockData", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "BlockData", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand = New Global.System.Data.SqlClient.SqlCommand()
+            Me.Adapter2.InsertCommand.Connection = Me.Connection
+            Me.Adapter2.InsertCommand.CommandText = "INSERT INTO [Profiles] ([ProfileName], [ProfileDescription], [TagType], [LabelLe"& _ 
+                "ngth], [LabelSpeed], [LabelStop], [ScanRetries], [ScanTimeOut], [ReadPower], [Re"& _ 
+                "adOnlyProfile], [ProfileOptions], [ConstantBytes], [DataLength], [LockBlocks], ["& _ 
+                "BlockData]) VALUES (@ProfileName, @ProfileDescription, @TagType, @LabelLength, @"& _ 
+                "LabelSpeed, @LabelStop, @ScanRetries, @ScanTimeOut, @ReadPower, @ReadOnlyProfile"& _ 
+                ", @ProfileOptions, @ConstantBytes, @DataLength, @LockBlocks, @BlockData); SELECT"& _ 
+                " ProfileID, ProfileName, ProfileDescription, TagType, LabelLength, LabelSpeed, L"& _ 
+                "abelStop, ScanRetries, ScanTimeOut, ReadPower, ReadOnlyProfile, ProfileOptions, "& _ 
+                "ConstantBytes, DataLength, LockBlocks, BlockData FROM Profiles WHERE (ProfileID "& _ 
+                "= SCOPE_IDENTITY())"
+            Me.Adapter2.InsertCommand.CommandType = Global.System.Data.CommandType.Text
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ProfileName", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileName", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ProfileDescription", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileDescription", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@TagType", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "TagType", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@LabelLength", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "LabelLength", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@LabelSpeed", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "LabelSpeed", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@LabelStop", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "LabelStop", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ScanRetries", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ScanRetries", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ScanTimeOut", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ScanTimeOut", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ReadPower", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ReadPower", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ReadOnlyProfile", Global.System.Data.SqlDbType.Bit, 1, Global.System.Data.ParameterDirection.Input, 0, 0, "ReadOnlyProfile", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ProfileOptions", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileOptions", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ConstantBytes", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ConstantBytes", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@DataLength", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "DataLength", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@LockBlocks", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "LockBlocks", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@BlockData", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "BlockData", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand = New Global.System.Data.SqlClient.SqlCommand()
+            Me.Adapter2.UpdateCommand.Connection = Me.Connection
+            Me.Adapter2.UpdateCommand.CommandText = "UPDATE [Profiles] SET [ProfileName] = @ProfileName, [ProfileDescription] = @Prof"& _ 
+                "ileDescription, [TagType] = @TagType, [LabelLength] = @LabelLength, [LabelSpeed]"& _ 
+                " = @LabelSpeed, [LabelStop] = @LabelStop, [ScanRetries] = @ScanRetries, [ScanTim"& _ 
+                "eOut] = @ScanTimeOut, [ReadPower] = @ReadPower, [ReadOnlyProfile] = @ReadOnlyPro"& _ 
+                "file, [ProfileOptions] = @ProfileOptions, [ConstantBytes] = @ConstantBytes, [Dat"& _ 
+                "aLength] = @DataLength, [LockBlocks] = @LockBlocks, [BlockData] = @BlockData WHE"& _ 
+                "RE (([ProfileID] = @Original_ProfileID) AND ([ProfileName] = @Original_ProfileNa"& _ 
+                "me) AND ((@IsNull_ProfileDescription = 1 AND [ProfileDescription] IS NULL) OR (["& _ 
+                "ProfileDescription] = @Original_ProfileDescription)) AND ([TagType] = @Original_"& _ 
+                "TagType) AND ([LabelLength] = @Original_LabelLength) AND ([LabelSpeed] = @Origin"& _ 
+                "al_LabelSpeed) AND ([LabelStop] = @Original_LabelStop) AND ([ScanRetries] = @Ori"& _ 
+                "ginal_ScanRetries) AND ([ScanTimeOut] = @Original_ScanTimeOut) AND ([ReadPower] "& _ 
+                "= @Original_ReadPower) AND ([ReadOnlyProfile] = @Original_ReadOnlyProfile) AND ("& _ 
+                "(@IsNull_ProfileOptions = 1 AND [ProfileOptions] IS NULL) OR ([ProfileOptions] ="& _ 
+                " @Original_ProfileOptions)) AND ([ConstantBytes] = @Original_ConstantBytes) AND "& _ 
+                "([DataLength] = @Original_DataLength) AND ((@IsNull_LockBlocks = 1 AND [LockBloc"& _ 
+                "ks] IS NULL) OR ([LockBlocks] = @Original_LockBlocks)) AND ([BlockData] = @Origi"& _ 
+                "nal_BlockData)); SELECT ProfileID, ProfileName, ProfileDescription, TagType, Lab"& _ 
+                "elLength, LabelSpeed, LabelStop, ScanRetries, ScanTimeOut, ReadPower, ReadOnlyPr"& _ 
+                "ofile, ProfileOptions, ConstantBytes, DataLength, LockBlocks, BlockData FROM Pro"& _ 
+                "files WHERE (ProfileID = @ProfileID)"
+            Me.Adapter2.UpdateCommand.CommandType = Global.System.Data.CommandType.Text
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ProfileName", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileName", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ProfileDescription", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileDescription", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@TagType", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "TagType", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@LabelLength", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "LabelLength", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@LabelSpeed", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "LabelSpeed", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@LabelStop", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "LabelStop", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ScanRetries", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ScanRetries", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ScanTimeOut", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ScanTimeOut", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ReadPower", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ReadPower", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ReadOnlyProfile", Global.System.Data.SqlDbType.Bit, 1, Global.System.Data.ParameterDirection.Input, 0, 0, "ReadOnlyProfile", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ProfileOptions", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileOptions", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ConstantBytes", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ConstantBytes", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@DataLength", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "DataLength", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@LockBlocks", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "LockBlocks", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@BlockData", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "BlockData", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ProfileID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileID", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ProfileName", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileName", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@IsNull_ProfileDescription", Global.System.Data.SqlDbType.Int, 0, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileDescription", Global.System.Data.DataRowVersion.Original, true, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ProfileDescription", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileDescription", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_TagType", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "TagType", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_LabelLength", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "LabelLength", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_LabelSpeed", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "LabelSpeed", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_LabelStop", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "LabelStop", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ScanRetries", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ScanRetries", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ScanTimeOut", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ScanTimeOut", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ReadPower", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ReadPower", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ReadOnlyProfile", Global.System.Data.SqlDbType.Bit, 1, Global.System.Data.ParameterDirection.Input, 0, 0, "ReadOnlyProfile", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@IsNull_ProfileOptions", Global.System.Data.SqlDbType.Int, 0, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileOptions", Global.System.Data.DataRowVersion.Original, true, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ProfileOptions", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileOptions", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_ConstantBytes", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ConstantBytes", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_DataLength", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "DataLength", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@IsNull_LockBlocks", Global.System.Data.SqlDbType.Int, 0, Global.System.Data.ParameterDirection.Input, 0, 0, "LockBlocks", Global.System.Data.DataRowVersion.Original, true, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_LockBlocks", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "LockBlocks", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Original_BlockData", Global.System.Data.SqlDbType.VarChar, 255, Global.System.Data.ParameterDirection.Input, 0, 0, "BlockData", Global.System.Data.DataRowVersion.Original, false, Nothing, "", "", ""))
+            Me.Adapter2.UpdateCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ProfileID", Global.System.Data.SqlDbType.Int, 4, Global.System.Data.ParameterDirection.Input, 0, 0, "ProfileID", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Private Sub InitCommands()
             Me._commandArray = New Global.System.Data.SqlClient.SqlCommand(29) {}
+            Me._commandArray(0) = New Global.System.Data.SqlClient.SqlCommand()
+            Me._commandArray(0).Connection = Me.Connection
+            Me._commandArray(0).CommandText = "SELECT ProfileID, ProfileName, ProfileDescription, TagType, LabelLength, LabelSp"& _ 
+                "eed, LabelStop, ScanRetries, ScanTimeOut, ReadPower, ReadOnlyProfile, ProfileOpt"& _ 
+                "ions, ConstantBytes, DataLength, LockBlocks, BlockData FROM Profiles"
+            Me._commandArray(0).CommandType = Global.System.Data.CommandType.Text
+            Me._commandArray(1) = New Global.System.Data.SqlClient.SqlCommand()
+            Me._commandArray(1).Connection = Me.Connection
+            Me._commandArray(1).CommandText = "SELECT ProfileID, ProfileName, ProfileDescription, TagType, LabelLength, LabelSp"& _ 
+                "eed, LabelStop, ScanRetries, ScanTimeOut, ReadPower, ReadOnlyProfile, ProfileOpt"& _ 
+                "ions, ConstantBytes, DataLength, LockBlocks, BlockData FROM Profiles"
+            Me._commandArray(1).CommandType = Global.System.Data.CommandType.Text
             Me._commandArray(28) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandArray(28).Connection = Me.Connection
             Me._commandArray(28).CommandText = "SELECT CAST(@@IDENTITY AS INT)"
