@@ -41,6 +41,10 @@ Public Class RSIDevice
         Me.StatusCheck()
     End Sub
 
+    Public Shared Function Create(ByVal PortName As String) As RSIDevice
+        Return New RSIDevice(PortName)
+    End Function
+
     Public Sub StartGoodTag()
         Me.CheckResponse(Me.SerialWrite(CMND_PRINT_NO_EXTRA))
     End Sub
@@ -52,6 +56,19 @@ Public Class RSIDevice
     Public Sub StatusCheck()
         '# Run Startup Command
         Me.CheckResponse(Me.SerialWrite(CYCLE_STARTUP))
+    End Sub
+
+    Public Sub Connect()
+        Me.StatusCheck()
+    End Sub
+
+    Public Sub Reconnect()
+        Me.mSerialPort.Close()
+        Me.StatusCheck()
+    End Sub
+
+    Public Sub Trigger()
+        Me.StartGoodTag()
     End Sub
 
     ''' <summary>
@@ -156,6 +173,42 @@ Public Class RSIDevice
             Me.mLabelFeedTime = Value
             Me.SendTerminalCommand(String.Concat(CMND_FEED_DISTANCE, Me.ConvertToTerminalParam(Me.mLabelFeedTime)))
         End Set
+    End Property
+
+    Public Sub SetLabelSpeed(ByVal Value As Integer)
+        Me.LabelFeedTime = Value
+    End Sub
+
+    Public Sub SetLabelLength(ByVal Value As Integer)
+        Me.LabelLength = Value
+    End Sub
+
+    Public Sub SetLabelStop(ByVal Value As Integer)
+        Me.LabelStopPosition = Value
+    End Sub
+
+    Public ReadOnly Property LineSpeed() As Integer
+        Get
+            Return Me.LabelFeedTime
+        End Get
+    End Property
+
+    Public ReadOnly Property LabelPitch() As Integer
+        Get
+            Return Me.LabelLength
+        End Get
+    End Property
+
+    Public ReadOnly Property PulseLength() As Integer
+        Get
+            Return Me.LabelLength
+        End Get
+    End Property
+
+    Public ReadOnly Property PulsePeriod() As Integer
+        Get
+            Return Me.LabelFeedTime
+        End Get
     End Property
 
 

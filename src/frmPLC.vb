@@ -5,11 +5,20 @@ Public Class frmPLC
     End Sub
 
     Private rsiMsg As RSIDevice
+    Private Shared _instance As frmPLC
+
+    Public Shared ReadOnly Property Instance As frmPLC
+        Get
+            If _instance Is Nothing OrElse _instance.IsDisposed Then _instance = New frmPLC()
+            Return _instance
+        End Get
+    End Property
 
     Private Sub frmPLC_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' The menu item is checked only when Apply was disabled, which happens only after Apply
         ' connected successfully, so closing through OK or Auto-Config alone leaves it unchecked.
-        My.Forms.ProofSettings.mnuMainMenuPLC.Checked = (ApplyButton.Enabled <> True)
+        My.Forms.frmMain.PlcMenuItem.Checked = (ApplyButton.Enabled <> True)
+        My.Forms.frmMain.PlcMenuItem.Enabled = True
         My.Settings.Save()
     End Sub
 
@@ -17,7 +26,7 @@ Public Class frmPLC
         RefreshPortDropDown()
         ' FindString returns -1 when the saved port is no longer listed, which leaves no port
         ' selected.
-        PortComboBox.SelectedIndex = PortComboBox.FindString(My.Settings.PLCCOMPort)
+        PortComboBox.SelectedIndex = PortComboBox.FindString(My.Settings.PLCPort)
     End Sub
 
     Private Sub btnRescanPorts_Click(sender As Object, e As EventArgs) Handles RescanPortsButton.Click
@@ -49,7 +58,7 @@ Public Class frmPLC
                 ' Any exception counts as no PLC on that port; the scan stops at the first port
                 ' that connects.
                 rsiMsg = RSIDevice.Create(port)
-                My.Settings.PLCCOMPort = port
+                My.Settings.PLCPort = port
                 PortComboBox.SelectedIndex = PortComboBox.FindString(port)
                 Dim success As Integer = StatusListBox.Items.Add("Connection successful on port " & port)
                 Exit Sub
@@ -65,17 +74,17 @@ Public Class frmPLC
         newPort = PortComboBox.Text
         Try
             rsiMsg = RSIDevice.Create(newPort)
-            My.Settings.PLCCOMPort = newPort
+            My.Settings.PLCPort = newPort
         Catch ex As Exception
             If MessageBox.Show("Could not connect to the PLC on port " & newPort & ". Click Retry to keep this port anyway, or Cancel to choose another.", "PLC Connection Error", MessageBoxButtons.RetryCancel, MessageBoxIcon.Error) = DialogResult.Retry Then
-                My.Settings.PLCCOMPort = newPort
-                Me.Dispose()
+                My.Settings.PLCPort = newPort
+                Me.Close()
                 Exit Sub
             End If
             Dim failed As Integer = StatusListBox.Items.Add("Connection failed on port " & newPort)
             Exit Sub
         End Try
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub btnApply_Click(sender As Object, e As EventArgs) Handles ApplyButton.Click
@@ -87,7 +96,7 @@ Public Class frmPLC
         End If
         Dim newPort As String = PortComboBox.Text
         ' The port is saved before the test, so a failed port stays in the settings.
-        My.Settings.PLCCOMPort = newPort
+        My.Settings.PLCPort = newPort
         Try
             rsiMsg = RSIDevice.Create(newPort)
             Dim success As Integer = StatusListBox.Items.Add("Connection successful on port " & newPort)
@@ -100,6 +109,6 @@ Public Class frmPLC
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles CancelButton.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class
