@@ -7,7 +7,8 @@ export MONO_IOMAP=all
 mkdir -p run
 dotnet build tests/LabelInitializer.Tests -nologo -v q || exit 1
 stubs/SqlServer/start.sh || exit 1
-trap 'stubs/SqlServer/stop.sh' EXIT
+stubs/RsiUnit/start.sh >/dev/null || exit 1
+trap 'stubs/RsiUnit/stop.sh; stubs/SqlServer/stop.sh' EXIT
 xvfb-run -a dotnet test tests/LabelInitializer.Tests --no-build -nologo 2>&1 | tee run/test.log
 status=${PIPESTATUS[0]}
 passed=$(grep -oE 'Passed: +[0-9]+' run/test.log | grep -oE '[0-9]+' | tail -1)
