@@ -78,7 +78,7 @@ Partial Public Class frmVerify
     Private Function InitializeDevice() As Boolean
 
         Try
-            _rsiDevice = RSIDevice.GetRDIF500Device(Ini.GetString(RSI_I3, RSI_COMPORT, _RSIComDef))
+            _rsiDevice = RSIDevice.Create(Ini.GetString(RSI_I3, RSI_COMPORT, _RSIComDef))
 
             ' This line is listed before the settings are sent, so it can be followed by the
             ' failure message.
