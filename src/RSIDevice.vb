@@ -63,7 +63,6 @@ Public Class RSIDevice
     End Sub
 
     Public Sub Reconnect()
-        Me.mSerialPort.Close()
         Me.StatusCheck()
     End Sub
 
