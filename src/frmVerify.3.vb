@@ -18,7 +18,7 @@ Partial Public Class frmVerify
 
             ' The port is closed first and reopened with the settings read below, so each run uses
             ' the current ini values.
-            _cprComm.CloseComm()
+            _cprComm.Disconnect()
 
             port = Ini.GetString("CPR-805", "Port", _CPRComDefwRParity)
             baud = Ini.GetInt("CPR-805", "Baud", _CPRBaudDef)
@@ -27,36 +27,36 @@ Partial Public Class frmVerify
             portParity = CType(Ini.GetInt("CPR-805", "Parity", _CPRParityDef), Parity)
             data = Ini.GetInt("CPR-805", "Data", _CPRDataDef)
             [stop] = CType(Ini.GetInt("CPR-805", "Stop", _CPRStopDef), StopBits)
-            _cprComm.OpenComm(port, baud, portParity, data, [stop])
-            If _cprComm.IsCommOpen Then
+            _cprComm.Connect(port, baud, portParity, data, [stop])
+            If _cprComm.IsConnected() Then
 
                 TagListBox.Items.Add("Reader connected.")
 
-                _cprComm.ReadConfig(1, RenleTro.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
+                _cprComm.ReadConfig(1, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
                 ' Only the EEPROM copy is compared. On a mismatch the table goes to RAM as well as
                 ' EEPROM, so the running copy matches the stored one. A matching EEPROM block
                 ' leaves RAM untouched.
-                If Not RenleTro.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableOne) Then
-                    _cprComm.WriteConfig(1, RenleTro.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableOne)
-                    _cprComm.WriteConfig(1, RenleTro.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableOne)
+                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableOne) Then
+                    _cprComm.WriteConfig(1, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableOne)
+                    _cprComm.WriteConfig(1, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableOne)
                 End If
 
-                _cprComm.ReadConfig(2, RenleTro.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
-                If Not RenleTro.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableTwo) Then
-                    _cprComm.WriteConfig(2, RenleTro.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableTwo)
-                    _cprComm.WriteConfig(2, RenleTro.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableTwo)
+                _cprComm.ReadConfig(2, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
+                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableTwo) Then
+                    _cprComm.WriteConfig(2, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableTwo)
+                    _cprComm.WriteConfig(2, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableTwo)
                 End If
 
-                _cprComm.ReadConfig(3, RenleTro.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
-                If Not RenleTro.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableThree) Then
-                    _cprComm.WriteConfig(3, RenleTro.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableThree)
-                    _cprComm.WriteConfig(3, RenleTro.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableThree)
+                _cprComm.ReadConfig(3, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
+                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableThree) Then
+                    _cprComm.WriteConfig(3, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableThree)
+                    _cprComm.WriteConfig(3, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableThree)
                 End If
 
-                _cprComm.ReadConfig(4, RenleTro.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
-                If Not RenleTro.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableFour) Then
-                    _cprComm.WriteConfig(4, RenleTro.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableFour)
-                    _cprComm.WriteConfig(4, RenleTro.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableFour)
+                _cprComm.ReadConfig(4, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
+                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableFour) Then
+                    _cprComm.WriteConfig(4, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableFour)
+                    _cprComm.WriteConfig(4, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableFour)
                 End If
 
                 Return True
