@@ -117,11 +117,11 @@ Partial Public Class frmInitialize
 
             Case 7
                 readTag = Nothing
-                If _mercuryComm.WriteTag(CUInt(EmbeddedData.ReadInt32(9828)), CType(EmbeddedData.ReadInt32(9832), C1G2.MemoryBank), CUInt(EmbeddedData.ReadInt32(9836)), _tagData.EPC) Then
+                If _mercuryComm.WriteTag(CUInt(EmbeddedData.ReadInt32(9828)), CType(EmbeddedData.ReadInt32(9832), C1G2.MemoryBank), CUInt(EmbeddedData.ReadInt32(9836)), _tagData.DataAsUnt16Array) Then
                     If _mercuryComm.ReadTag(readTag, CUShort(EmbeddedData.ReadInt32(9840))) Then
                         ' This compares the read EPC against the EPC that was written. Only a
                         ' mismatch returns early; a match falls through to the default result.
-                        If ArrayEx.Compare(readTag.EPC, _tagData.EPC) <> EmbeddedData.ReadInt32(9844) Then
+                        If ArrayEx.Compare(readTag.EPC, _tagData.DataAsUnt16Array) <> EmbeddedData.ReadInt32(9844) Then
                             Return EmbeddedData.ReadInt32(9848) <> 0
                         End If
                     End If
@@ -149,7 +149,7 @@ Partial Public Class frmInitialize
 
 #Region "Form Methods"
 
-    Private Sub ToggleScanClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleScanClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton.Click
         ' Repaints the form before the scan state changes.
         Me.Refresh()
         If _isConnected Then

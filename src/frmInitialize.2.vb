@@ -52,18 +52,18 @@ Partial Public Class frmInitialize
     Friend WithEvents InputTextBox As System.Windows.Forms.TextBox
 
     Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
-        SingletonHolder0602.Execute(Me, e)
+        MyBase.OnFormClosing(e)
         ' My.Forms.ProofSettings creates its default instance if none exists, so closing this
         ' window can build the settings form just to reset these controls. Each control takes its
         ' own stored flag.
-        SingletonHolder019.Invoke(My.Forms.ProofSettings.SettingControl1, EmbeddedData.ReadInt32(7456) <> 0)
-        SingletonHolder019.Invoke(My.Forms.ProofSettings.SettingControl2, EmbeddedData.ReadInt32(7460) <> 0)
-        SingletonHolder019.Invoke(My.Forms.ProofSettings.SettingControl3, EmbeddedData.ReadInt32(7464) <> 0)
-        SingletonHolder019.Invoke(My.Forms.ProofSettings.SettingControl4, EmbeddedData.ReadInt32(7468) <> 0)
-        InstanceHolder141.Invoke(My.Forms.ProofSettings.SettingControl5, EmbeddedData.ReadInt32(7472) <> 0)
-        InstanceHolder141.Invoke(My.Forms.ProofSettings.SettingControl6, EmbeddedData.ReadInt32(7476) <> 0)
-        InstanceHolder141.Invoke(My.Forms.ProofSettings.SettingControl7, EmbeddedData.ReadInt32(7480) <> 0)
-        InstanceHolder141.Invoke(My.Forms.ProofSettings.SettingControl8, EmbeddedData.ReadInt32(7484) <> 0)
+        SingletonHolder019.Invoke(My.Forms.frmMain.VerificationToolButton, EmbeddedData.ReadInt32(7456) <> 0)
+        SingletonHolder019.Invoke(My.Forms.frmMain.InitializationToolButton, EmbeddedData.ReadInt32(7460) <> 0)
+        SingletonHolder019.Invoke(My.Forms.frmMain.RoVerificationToolButton, EmbeddedData.ReadInt32(7464) <> 0)
+        SingletonHolder019.Invoke(My.Forms.frmMain.TagReadToolButton, EmbeddedData.ReadInt32(7468) <> 0)
+        InstanceHolder141.Invoke(My.Forms.frmMain.VerificationMenuItem, EmbeddedData.ReadInt32(7472) <> 0)
+        InstanceHolder141.Invoke(My.Forms.frmMain.InitializationMenuItem, EmbeddedData.ReadInt32(7476) <> 0)
+        InstanceHolder141.Invoke(My.Forms.frmMain.ReadOnlyVerificationMenuItem, EmbeddedData.ReadInt32(7480) <> 0)
+        InstanceHolder141.Invoke(My.Forms.frmMain.TagReadMenuItem, EmbeddedData.ReadInt32(7484) <> 0)
 
         ' Each connection is released only if its object exists. The database and both readers are
         ' also closed only when their state check returns true, so closing twice or without ever
@@ -91,7 +91,7 @@ Partial Public Class frmInitialize
     End Sub
 
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
-        SingletonHolder0582.Execute(Me, e)
+        MyBase.OnLoad(e)
 
         Dim returnVal As Integer = SingletonHolder0632.Invoke(ProfilesAdapter, Holder088.Invoke(LabelsData))
         ' CancelButton is changed only when this count equals a stored value.

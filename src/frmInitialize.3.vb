@@ -60,7 +60,7 @@ Partial Public Class frmInitialize
 
             ' This value is kept only when no listed baud rate connects.
             tmrBaud = 9600
-            errMessage = InitializeTMR(My.Settings.ReaderCOM, tmrBaud)
+            errMessage = InitializeTMR(My.Settings.RFIDReaderPort, tmrBaud)
 
             If Not String.IsNullOrEmpty(errMessage) Then
                 LabelList.Items.Add("Error Connecting To The Reader")
@@ -109,7 +109,7 @@ Partial Public Class frmInitialize
             _cprComm.Disconnect()
             ' Only the port comes from settings; 38400 baud, even parity, 8 data bits and one stop
             ' bit are fixed.
-            _cprComm.Connect(My.Settings.FeigCOM, 38400, Parity.Even, 8, StopBits.One)
+            _cprComm.Connect(My.Settings.LR200ReaderPort, 38400, Parity.Even, 8, StopBits.One)
 
             If _cprComm.IsConnected() Then
                 LabelList.Items.Add("")
@@ -155,17 +155,17 @@ Partial Public Class frmInitialize
 
     Private Function ConnectRSID() As Boolean
         Try
-            _rsiDevice = RSIDevice.Init(My.Settings.RSIDCOM)
+            _rsiDevice = RSIDevice.Create(My.Settings.PLCPort)
             ' Success is logged before any write, so a failing write adds the failure message
             ' after it.
             LabelList.Items.Add(Messages.RSIDeviceMessages.RSIDeviceConnectionSuccess)
 
             ' Values are trimmed and written in the order serial, model, height, 500 ms apart.
-            RSIDevice.WriteSerial(_rsiDevice, Trim(SerialLabel.Text))
+            _rsiDevice.SetLabelSpeed(Trim(SerialLabel.Text))
             Threading.Thread.Sleep(500)
-            RSIDevice.WriteModel(_rsiDevice, Trim(ModelLabel.Text))
+            _rsiDevice.SetLabelLength(Trim(ModelLabel.Text))
             Threading.Thread.Sleep(500)
-            RSIDevice.WriteHeight(_rsiDevice, Trim(HeightLabel.Text))
+            _rsiDevice.SetLabelStop(Trim(HeightLabel.Text))
 
         Catch ex As Exception
             LabelList.Items.Add(Messages.RSIDeviceMessages.RSIDeviceConnectionFailure)
@@ -200,3 +200,16 @@ Partial Public Class frmInitialize
 
 
 End Class
+
+Friend Module Messages
+    Friend Const Error_InvalidConnection As String = "Could not connect to the reader."
+    Friend ReadOnly Vision_IP_Address As String = EmbeddedStrings.ReadString(8522)
+    Friend Class Mercury
+        Friend Const ConnectionSuccessful As String = "Connected to the reader."
+        Friend Const ConnectionFailed As String = "Error connecting to the reader."
+    End Class
+    Friend Class RSIDeviceMessages
+        Friend Const RSIDeviceConnectionSuccess As String = "Connected to the RSI unit."
+        Friend Const RSIDeviceConnectionFailure As String = "Error connecting to the RSI unit."
+    End Class
+End Module

@@ -9,7 +9,7 @@ Imports Singletons
 Partial Public Class frmInitialize
     Inherits Form
 
-    Private Sub PrintLabels(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintLabels(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         Dim msgText As String = ""
         Try
             ' The cancel button's caption doubles as the batch state. It is compared with the same
@@ -64,7 +64,7 @@ Partial Public Class frmInitialize
                             Exit Sub
                         End If
                         _jobName = SingletonHolder0333.InvokeOn(profile)
-                        If Not PrepareExternalSource() Then
+                        If Not ConnectVision() Then
                             Dim objResult As DialogResult = SingletonHolder071.Invoke(EmbeddedStrings.ReadString(9244), EmbeddedStrings.ReadString(9317), CType(EmbeddedData.ReadInt32(7972), MessageBoxButtons), CType(EmbeddedData.ReadInt32(7976), MessageBoxIcon))
                             Exit Sub
                         End If
@@ -94,7 +94,7 @@ Partial Public Class frmInitialize
                         ' This category passes no profile value. Its data comes from the external
                         ' source prepared next, and a failure there ends the start.
                         _tagData = SingletonHolder0562.Invoke(Nothing, wordCount)
-                        If Not PrepareExternalSource() Then
+                        If Not ConnectVision() Then
                             SingletonHolder071.Invoke(EmbeddedStrings.ReadString(9244), EmbeddedStrings.ReadString(9317), CType(EmbeddedData.ReadInt32(8044), MessageBoxButtons), CType(EmbeddedData.ReadInt32(8048), MessageBoxIcon))
                             Exit Sub
                         End If
@@ -126,16 +126,16 @@ Partial Public Class frmInitialize
                         ' The reader is connected before the read limit and filter prompts are
                         ' checked. Exiting at those later steps happens after a connection has
                         ' been made.
-                        If Not ConnectMercuryReader() Then
+                        If Not ConnectTM() Then
                             Exit Sub
                         End If
-                    ElseIf Not ConnectReader() Then
+                    ElseIf Not ConnectFeig() Then
                         Exit Sub
                     End If
 
                     ' The RSI device is connected only when that setting is on. Otherwise the
                     ' method continues without it.
-                    If Holder0853.InvokeOn(SingletonHolder008.Invoke()) AndAlso Not ConnectRsiDevice() Then
+                    If Holder0853.InvokeOn(SingletonHolder008.Invoke()) AndAlso Not ConnectRSID() Then
                         Exit Sub
                     End If
 

@@ -114,19 +114,19 @@ Partial Public Class frmInitialize
                     End If
 
                 Case 2
-                    SaveLabelRecord()
-                    If My.Settings.UseRsiDevice Then
+                    IncrementLogRecordId()
+                    If My.Settings.UsePLC Then
                         Try
-                            _rsiDevice.Activate()
+                            _rsiDevice.Connect()
                             Application.DoEvents()
                         Catch ex As Exception
                             MessageBox.Show(EmbeddedStrings.ReadString(10256), EmbeddedStrings.ReadString(10293), CType(EmbeddedData.ReadInt32(8324), MessageBoxButtons), CType(EmbeddedData.ReadInt32(8328), MessageBoxIcon))
                             Try
-                                _rsiDevice.Reset()
+                                _rsiDevice.Reconnect()
                             Catch ex2 As Exception
                                 MessageBox.Show(EmbeddedStrings.ReadString(10256), EmbeddedStrings.ReadString(10293), CType(EmbeddedData.ReadInt32(8332), MessageBoxButtons), CType(EmbeddedData.ReadInt32(8336), MessageBoxIcon))
                                 Try
-                                    _rsiDevice.Reset()
+                                    _rsiDevice.Reconnect()
                                 Catch ex3 As Exception
                                     ' After a third failure the device is treated as lost; setting
                                     ' _isConnected makes the loop close the wait form and exit at
@@ -145,14 +145,14 @@ Partial Public Class frmInitialize
                     loopStep += 1
 
                 Case 3
-                    ResetTagDisplay()
+                    IncrementSettingNumber()
                     ' _labelText still holds the value just written here, because it is only
                     ' advanced below.
                     LabelList.Items.Insert(0, EmbeddedStrings.ReadString(10355) & _labelText)
                     If _isDataRequired Then
                         ' The data advances only after a successful write and save, so a failed
                         ' write retries the same value.
-                        _expectedBuffer = GetNextData(_expectedBuffer, _dataOffset)
+                        _expectedBuffer = Decode(_expectedBuffer, _dataOffset)
                         ' Running out of data prints the labels and sets _errorShown, so the loop
                         ' ends after this pass.
                         If _expectedBuffer Is Nothing Then
@@ -164,21 +164,21 @@ Partial Public Class frmInitialize
                         If _isMercuryMode Then
                             ' In Mercury mode the next value goes into _tagData.epcString for the
                             ' next write.
-                            _tagData.epcString = _labelText
+                            _tagData.DataStr = _labelText
                         End If
                     End If
-                    If My.Settings.UseRsiDevice Then
+                    If My.Settings.UsePLC Then
                         Try
-                            _rsiDevice.Deactivate()
+                            _rsiDevice.Trigger()
                             Application.DoEvents()
                         Catch ex As Exception
                             MessageBox.Show(EmbeddedStrings.ReadString(10256), EmbeddedStrings.ReadString(10293), CType(EmbeddedData.ReadInt32(8364), MessageBoxButtons), CType(EmbeddedData.ReadInt32(8368), MessageBoxIcon))
                             Try
-                                _rsiDevice.Reset()
+                                _rsiDevice.Reconnect()
                             Catch ex2 As Exception
                                 MessageBox.Show(EmbeddedStrings.ReadString(10256), EmbeddedStrings.ReadString(10293), CType(EmbeddedData.ReadInt32(8372), MessageBoxButtons), CType(EmbeddedData.ReadInt32(8376), MessageBoxIcon))
                                 Try
-                                    _rsiDevice.Reset()
+                                    _rsiDevice.Reconnect()
                                 Catch ex3 As Exception
                                     _isConnected = True
                                     ActionButton.Text = EmbeddedStrings.ReadString(10338)

@@ -17,15 +17,15 @@ Partial Public Class frmInitialize
         If _logRecordId = EmbeddedData.ReadInt32(8424) And _settingNumber2 = EmbeddedData.ReadInt32(8428) Then Exit Sub
 
         Dim Log As LabelsDBDataSet.LogTableRow = LabelsData.LogTable.NewLogTableRow()
-        Log.ItemID = _errorText
-        Log.Status = EmbeddedStrings.ReadString(10794)
-        Log.Code = SearchBox.Text & EmbeddedStrings.ReadString(10823) & NameBox.Text
-        Log.RecordID = _logRecordId
-        Log.Setting2 = _settingNumber2
+        Log.ProfileName = _errorText
+        Log.RunType = EmbeddedStrings.ReadString(10794)
+        Log.RunName = SearchBox.Text & EmbeddedStrings.ReadString(10823) & NameBox.Text
+        Log.Passed = _logRecordId
+        Log.Failed = _settingNumber2
         ' Round-tripping through the current culture's string drops the sub-second part of the
         ' time.
-        Log.DateTime = CDate(Date.Now.ToString())
-        Log.Duration = _batchStopwatch.Elapsed.ToString()
+        Log.LogStamp = CDate(Date.Now.ToString())
+        Log.RunTime = _batchStopwatch.Elapsed.ToString()
 
         LabelsData.LogTable.AddLogTableRow(Log)
         ' Pushes the new row to the database straight away rather than batching it with later
@@ -37,7 +37,7 @@ Partial Public Class frmInitialize
         Dim iIteration As Integer = EmbeddedData.ReadInt32(8432)
 
         'Check to see if ID already exists in the database
-        If _database.SearchIDExistingRackIDMarked(_errorText, _labelName) Then
+        If _database.IsTagEncoded(_errorText, _labelName) Then
             LabelList.Items.Insert(EmbeddedData.ReadInt32(8436), _labelName & EmbeddedStrings.ReadString(10826))
             _expectedEpc = _labelName
             Return EmbeddedData.ReadInt32(8440) <> 0
@@ -65,7 +65,7 @@ Partial Public Class frmInitialize
             End If
 
             If bShowMsgBox Then
-                _database.AddLabelRecord(_errorText, SearchBox.Text, NameBox.Text, _labelName, CodeBox.Text, _labelText)
+                _database.InsertTagActivity(_errorText, SearchBox.Text, NameBox.Text, _labelName, CodeBox.Text, _labelText)
 
                 StatusLabel.Text = EmbeddedStrings.ReadString(10883) & Date.Now.ToLongTimeString()
 
@@ -84,7 +84,7 @@ Partial Public Class frmInitialize
                 ' Advances to the next data block only after a successful write. A Nothing block
                 ' means no data is left, so labels are printed and the operator is warned.
                 If _isDataRequired Then
-                    _expectedBuffer = NextBuffer(_expectedBuffer, _dataOffset)
+                    _expectedBuffer = Decode(_expectedBuffer, _dataOffset)
                     If _expectedBuffer Is Nothing Then
                         PrintLabels(New Object, New EventArgs)
                         _errorShown = EmbeddedData.ReadInt32(8472) <> 0
@@ -95,7 +95,7 @@ Partial Public Class frmInitialize
                     ' In Mercury mode the new text must also be copied into the tag data used for
                     ' the next write.
                     If _isMercuryMode Then
-                        _tagData.Data = _labelText
+                        _tagData.DataStr = _labelText
                     End If
                 End If
 

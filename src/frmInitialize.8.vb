@@ -71,7 +71,7 @@ Partial Public Class frmInitialize
                     End If
 
                 Case 1
-                    Dim tmpValid As Boolean = TagExists(_database, _errorText, labelToCheck, _proofData)
+                    Dim tmpValid As Boolean = _database.RetrieveiProofData(_errorText, labelToCheck, _proofData)
 
                     If tmpValid Then
                         _labelText = _proofData.ToString
@@ -98,7 +98,7 @@ Partial Public Class frmInitialize
                     ' _transponders must hold at least one entry, since steps 2 to 4 index
                     ' _transponders(0).
                     If _cprComm.SelectTag(_transponders(0).ID) Then
-                        If _cprComm.WriteBlocks(ISOMode.ISO18000_6A, 0, 32, 0, 8, ByteArray(_proofData)) Then
+                        If _cprComm.WriteBlocks(ISOMode.ISO18000_6A, 0, 32, 0, 8, _proofData.NFCDataAsHexBytes()) Then
                             cnt += 1
                             startCount = 0
                         Else
@@ -132,7 +132,7 @@ Partial Public Class frmInitialize
                     'Confirm agreement between SerialNumber and Label's irecord specified
                     If _cprComm.SelectTag(_transponders(0).ID) Then
                         If _cprComm.ReadBlocks(ISOMode.ISO18000_6A, 0, 32, 8, _responseBuffer, Nothing) Then
-                            Dim expectedData As Byte() = ByteArray(_proofData)
+                            Dim expectedData As Byte() = _proofData.NFCDataAsHexBytes()
                             ' Only the first 8 bytes of the read are compared with the record's
                             ' bytes. A mismatch returns at once without a retry.
                             Dim epcData = ArrayEx.GetSubset(Of Byte)(_responseBuffer, 0, 8)
@@ -141,7 +141,7 @@ Partial Public Class frmInitialize
 
                                 'check if it is a good tag and if not already set it to good and save it to the database
                                 If _responseBuffer(8) = 0 AndAlso _responseBuffer(9) = 0 Then
-                                    Dim saved As Boolean = DeleteStreamData(_database, _errorText, _proofData, GetLogString(_transponders(0)))
+                                    Dim saved As Boolean = _database.UpdateiProofTable(_errorText, _proofData, GetLogString(_transponders(0)))
                                     Return True
                                 End If
                                 L.W(LogLevel.Warning, "Tag Already Set: {0}", GetLogString(_transponders(0)))
@@ -164,6 +164,10 @@ Partial Public Class frmInitialize
         End While
 
         Return True
+    End Function
+
+    Private Function GetLogString(ByVal transponder As OBIDComm.ISOTransponderData) As String
+        Return transponder.ToString()
     End Function
 #End Region
 

@@ -96,7 +96,7 @@ Partial Public Class frmInitialize
                                                         CByte(EmbeddedData.ReadInt32(9332)),
                                                         EmbeddedData.ReadInt32(9336),
                                                         EmbeddedData.ReadInt32(9340),
-                                                        _proofData.GetBytes()) Then
+                                                        _proofData.NFCDataAsHexBytes()) Then
                             stage = stage + EmbeddedData.ReadInt32(9344)
                             attempts = EmbeddedData.ReadInt32(9348)
                         Else
@@ -134,7 +134,7 @@ Partial Public Class frmInitialize
                                                        securityStatus) Then
                             ' The slice of the read-back buffer must match the same GetBytes()
                             ' that was written in the write stage.
-                            If ArrayEx.Compare(Of Byte)(_proofData.GetBytes(),
+                            If ArrayEx.Compare(Of Byte)(_proofData.NFCDataAsHexBytes(),
                                                         ArrayEx.GetSubset(Of Byte)(_responseBuffer,
                                                                                    EmbeddedData.ReadInt32(9432),
                                                                                    EmbeddedData.ReadInt32(9436))) = EmbeddedData.ReadInt32(9440) Then
@@ -145,7 +145,7 @@ Partial Public Class frmInitialize
                                    _responseBuffer(EmbeddedData.ReadInt32(9452)) = EmbeddedData.ReadInt32(9456) Then
                                     ' The database record is written only after the data match and
                                     ' the two byte checks.
-                                    _database.SaveLabel(_errorText, _proofData,
+                                    _database.UpdateiProofTable(_errorText, _proofData,
                                                         _transponders(EmbeddedData.ReadInt32(9460)).ToString())
                                     Return EmbeddedData.ReadInt32(9464) <> 0
                                 End If

@@ -157,8 +157,8 @@ Namespace Global.Singletons
         End Sub
     End Class
     Friend NotInheritable Class InstanceHolder141
-        Public Shared Sub Invoke(box As CheckBox, value As Boolean)
-            box.Checked = value
+        Public Shared Sub Invoke(item As ToolStripMenuItem, value As Boolean)
+            item.Enabled = value
         End Sub
     End Class
     Friend NotInheritable Class InstanceHolder142

@@ -32,8 +32,8 @@ Namespace Global.Singletons
         End Sub
     End Class
     Friend NotInheritable Class SingletonHolder019
-        Public Shared Sub Invoke(box As CheckBox, value As Boolean)
-            box.Checked = value
+        Public Shared Sub Invoke(item As ToolStripButton, value As Boolean)
+            item.Enabled = value
         End Sub
     End Class
     Friend NotInheritable Class SingletonHolder0192
