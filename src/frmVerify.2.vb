@@ -52,10 +52,21 @@ Partial Public Class frmVerify
     Protected Overrides Sub OnFormClosing(ByVal e As FormClosingEventArgs)
         MyBase.OnFormClosing(e)
 
-        RemoveHandler ThingMagicRFIDData.InventoryFinished, AddressOf ThingMagicRFIDData_InventoryFinished
-        RemoveHandler ThingMagicRFIDData.InventoryTagFound, AddressOf ThingMagicRFIDData_InventoryTagFound
-        RemoveHandler ThingMagicRFIDData.WriteFinished, AddressOf ThingMagicRFIDData_WriteFinished
-        RemoveHandler ThingMagicRFIDData.WriteFailed, AddressOf ThingMagicRFIDData_WriteFailed
+        ' This window reads with the FEIG reader only and adds no ThingMagic handler, so none is removed.
+        'RemoveHandler ThingMagicRFIDData.InventoryFinished, AddressOf ThingMagicRFIDData_InventoryFinished
+        'RemoveHandler ThingMagicRFIDData.InventoryTagFound, AddressOf ThingMagicRFIDData_InventoryTagFound
+        'RemoveHandler ThingMagicRFIDData.WriteFinished, AddressOf ThingMagicRFIDData_WriteFinished
+        'RemoveHandler ThingMagicRFIDData.WriteFailed, AddressOf ThingMagicRFIDData_WriteFailed
+        ' A running verification ends at its next pass.
+        _isBusy = True
+        My.Forms.frmMain.VerificationToolButton.Enabled = True
+        My.Forms.frmMain.InitializationToolButton.Enabled = True
+        My.Forms.frmMain.RoVerificationToolButton.Enabled = True
+        My.Forms.frmMain.TagReadToolButton.Enabled = True
+        My.Forms.frmMain.VerificationMenuItem.Enabled = True
+        My.Forms.frmMain.InitializationMenuItem.Enabled = True
+        My.Forms.frmMain.ReadOnlyVerificationMenuItem.Enabled = True
+        My.Forms.frmMain.TagReadMenuItem.Enabled = True
 
         ' The port is closed only when a connection object exists and is open, so closing a form
         ' that never opened the port skips this step.
@@ -77,4 +88,8 @@ Partial Public Class frmVerify
         End If
 
     End Sub
+
+    Private Enum ProfileIDs
+        SMT
+    End Enum
 End Class

@@ -17,16 +17,16 @@ Partial Public Class frmVerify
         Try
 
             ' The port is closed first and reopened with the settings read below, so each run uses
-            ' the current ini values.
+            ' the current port setting.
             _cprComm.Disconnect()
 
-            port = Ini.GetString("CPR-805", "Port", _CPRComDefwRParity)
-            baud = Ini.GetInt("CPR-805", "Baud", _CPRBaudDef)
-            ' Ini integers are cast straight to the System.IO.Ports enums, so they must use that
-            ' numbering, e.g. Parity 2 = Even.
-            portParity = CType(Ini.GetInt("CPR-805", "Parity", _CPRParityDef), Parity)
-            data = Ini.GetInt("CPR-805", "Data", _CPRDataDef)
-            [stop] = CType(Ini.GetInt("CPR-805", "Stop", _CPRStopDef), StopBits)
+            port = My.Settings.LR200ReaderPort
+            baud = 38400
+            ' The line is the one the LR2000 setup window opens this reader with: 38400 baud,
+            ' 8 data bits, even parity, 1 stop bit.
+            portParity = Parity.Even
+            data = 8
+            [stop] = StopBits.One
             _cprComm.Connect(port, baud, portParity, data, [stop])
             If _cprComm.IsConnected() Then
 
@@ -78,7 +78,7 @@ Partial Public Class frmVerify
     Private Function InitializeDevice() As Boolean
 
         Try
-            _rsiDevice = RSIDevice.GetRDIF500Device(Ini.GetString(RSI_I3, RSI_COMPORT, _RSIComDef))
+            _rsiDevice = RSIDevice.GetRDIF500Device(My.Settings.PLCPort)
 
             ' This line is listed before the settings are sent, so it can be followed by the
             ' failure message.

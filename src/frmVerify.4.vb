@@ -15,7 +15,7 @@ Partial Public Class frmVerify
 
 #Region "  Methods  "
 
-    Private Sub OnVerifyClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnVerifyClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfirmButton.Click
 
         ' ConfirmButton's text doubles as the run state. The start branch swaps it for a
         ' different string, and only the stop branch puts this one back.
@@ -38,7 +38,7 @@ Partial Public Class frmVerify
                     _activeSession = CType(CByte(EmbeddedData.ReadInt32(26064)), ProtocolTables.ProtocolCode)
                 ElseIf code = EmbeddedStrings.ReadString(8773) Then
                     _activeSession = CType(CByte(EmbeddedData.ReadInt32(26076)), ProtocolTables.ProtocolCode)
-                    _avedroDevice = Avedro.FromModelNo(row.ModelNo)
+                    _avedroDevice = Avedro.ParseOptions(row.ModelNo)
                     If _avedroDevice Is Nothing Then
                         MessageBox.Show(EmbeddedStrings.ReadString(8800), EmbeddedStrings.ReadString(8927), CType(EmbeddedData.ReadInt32(26080), MessageBoxButtons), CType(EmbeddedData.ReadInt32(26084), MessageBoxIcon))
                         Return
@@ -67,7 +67,7 @@ Partial Public Class frmVerify
 
                 ' The device is initialized only under this setting. The pulse calculation
                 ' below reads _rsiDevice under the same setting, so this order must hold.
-                If My.Settings.UseRsiDevice AndAlso Not InitializeDevice() Then Return
+                If My.Settings.UsePLC AndAlso Not InitializeDevice() Then Return
 
                 ' The tag type comes from the text box. Text that IsNumeric rejects stops the
                 ' start with a message.
@@ -82,12 +82,12 @@ Partial Public Class frmVerify
                 _scanSpeedValue = row.ScanSpeed
                 _readPowerValue = row.ReadPower
 
-                If My.Settings.UseRsiDevice Then
+                If My.Settings.UsePLC Then
                     ' This is derived from the device's pulse length and period. CInt rounds
                     ' halves to the nearest even number.
                     _partialFailedCount = CInt(_rsiDevice.PulseLength / EmbeddedData.ReadDouble(26136) / (_rsiDevice.PulsePeriod / EmbeddedData.ReadDouble(26144)) * EmbeddedData.ReadDouble(26152) + EmbeddedData.ReadDouble(26160))
                 Else
-                    _partialFailedCount = My.Settings.PartialFailCount
+                    _partialFailedCount = My.Settings.DefaultTagAdvanceTime
                 End If
 
                 If _avedroDevice IsNot Nothing Then
@@ -191,6 +191,73 @@ Partial Public Class frmVerify
         Return False
 
     End Function
+
+    ''' <summary>
+    ''' Verifies label after label until Stop, Pause, the roll quantity or too many failed labels in
+    ''' a row: a new tag under the reader is looked up in Tags, the UID it answers with is compared
+    ''' with the stored one and its verified time stored; the label device marks the label good or
+    ''' bad, and the next label is waited for.
+    ''' </summary>
+    Private Sub RunVerification()
+        Dim passed As Boolean
+        Dim result As String
+        Do
+            passed = False
+            _scanStopwatch = Stopwatch.StartNew()
+            If Not WaitForTag(_failedCount) Then
+                _retryLimit += 1
+                NoReadDataLabel.Text = CStr(_retryLimit)
+                result = "No tag read."
+            ElseIf _tagList(0).UID = _currentProfileName Then
+                ' The label handled last is still under the reader.
+                Application.DoEvents()
+                Continue Do
+            Else
+                _currentProfileName = _tagList(0).UID
+                _responseBuffer = NorthernApex.Utility.ArrayEx.HexToBytes(_currentProfileName)
+                If Not LookupTagRecord() Then
+                    _scanTimeoutSetting += 1
+                    HeaderLabel.Text = CStr(_scanTimeoutSetting)
+                    result = _currentProfileName & " is not in the database."
+                ElseIf Not _cprComm.GetSystemInfo(ISOMode.Addressed, _tagList(0).ID, _systemInfo) Then
+                    _labelStopSetting += 1
+                    BadTagLabel.Text = CStr(_labelStopSetting)
+                    result = _currentProfileName & " did not answer."
+                ElseIf Not MatchesStoredTag() OrElse Not SaveTagRecord() Then
+                    _totalTagCount += 1
+                    BadVerificationLabel.Text = CStr(_totalTagCount)
+                    result = _currentProfileName & " failed verification."
+                Else
+                    passed = True
+                    result = _pendingTagText & " verified in " & _scanStopwatch.ElapsedMilliseconds & " ms."
+                End If
+            End If
+            TagListBox.Items.Insert(0, result)
+            If passed Then AdvanceTimeCount() Else AdvanceLabelCount()
+            TotalTagsLabel.Text = CStr(_labelSpeedSetting + _labelLengthSetting)
+            ElapsedLabel.Text = FormatPercent(_labelLengthSetting / (_labelSpeedSetting + _labelLengthSetting))
+            HintLabel.Text = _pauseStopwatch.Elapsed.ToString("hh\:mm\:ss")
+            If My.Settings.UsePLC Then
+                If passed Then _rsiDevice.StartGoodTag() Else _rsiDevice.StartBadTag()
+            End If
+            If _labelSpeedSetting + _labelLengthSetting >= _tagTypeValue Then _logEnabled = True
+            If _logEnabled OrElse _progressStep >= My.Settings.MaxSequential Then
+                OnVerifyClick(ConfirmButton, EventArgs.Empty)
+                Exit Sub
+            End If
+            ' The next label comes under the reader meanwhile; the deadline field is shared with
+            ' WaitForTag.
+            _lastScanTime = Now.AddMilliseconds(_partialFailedCount)
+            Do
+                Application.DoEvents()
+            Loop While Now.CompareTo(_lastScanTime) <= 0
+        Loop While Not _isBusy AndAlso Not _autoStartEnabled
+    End Sub
+
+    Private Sub SaveLogEntry()
+        LabelsData.LogTable.AddLogTableRow(_profileName, "Verify", SearchBox.Text, _labelSpeedSetting, _labelLengthSetting, Now, _pauseStopwatch.Elapsed.ToString())
+        LogTableAdapter.Update(LabelsData.LogTable)
+    End Sub
 
 #End Region
 

@@ -41,7 +41,7 @@ Partial Public Class frmVerify
 
                     ' MatchesStoredTag compares the tag response against this, so this lookup has
                     ' to succeed first.
-                    _storedId = StringToArray(TagDetailData.Tags(0).GetUID)
+                    _storedId = ArrayEx.HexToBytes(TagDetailData.Tags(0).GetUID)
 
                     _pendingTagText = TagDetailData.Tags(0).GetUID
 
@@ -164,7 +164,7 @@ Partial Public Class frmVerify
     End Function
 
     ' Events
-    Private Sub HandleVerifyButtonClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleVerifyButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PauseButton.Click
 
         Me.Update()
 

@@ -124,6 +124,15 @@ Partial Public Class frmVerify
         InitializeComponent()
     End Sub
 
+    Private Shared _instance As frmVerify
+
+    Public Shared ReadOnly Property Instance As frmVerify
+        Get
+            If _instance Is Nothing OrElse _instance.IsDisposed Then _instance = New frmVerify
+            Return _instance
+        End Get
+    End Property
+
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
