@@ -78,7 +78,7 @@ Partial Public Class frmVerify
     Private Function InitializeDevice() As Boolean
 
         Try
-            _rsiDevice = RSIDevice.GetRDIF500Device(My.Settings.PLCPort)
+            _rsiDevice = RSIDevice.Create(My.Settings.PLCPort)
 
             ' This line is listed before the settings are sent, so it can be followed by the
             ' failure message.
