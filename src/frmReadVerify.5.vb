@@ -171,29 +171,35 @@ Partial Public Class frmReadVerify
     End Function
 
     ''' <summary>
-    ''' One pass per label until Stop: WaitForTag leaves the ID of the tag it read in _defaultValue,
-    ''' so an ID other than the last one counts as a verified tag and a pass without one as a missed
-    ''' tag. The run stops itself when the counted labels reach the roll quantity; until then the
-    ''' label unit advances the next label and the pass waits the advance time.
+    ''' Reads label after label until Stop, the roll quantity or too many labels in a row without a
+    ''' new tag: WaitForTag leaves the ID of the tag it read in _defaultValue, so an ID other than the
+    ''' last one is a verified tag and a pass without one a missed tag. The label unit marks the
+    ''' label good or bad, and the next label is waited for.
     ''' </summary>
     Private Sub RunVerification()
+        Dim verified As Boolean
         Do
             WaitForTag(CInt(ScanTimeOutLabel.Text))
-            If _defaultValue <> _lastValue Then
+            verified = _defaultValue <> _lastValue
+            If verified Then
                 _lastValue = _defaultValue
                 IncrementVerifiedCount()
             Else
                 IncrementTagCount()
             End If
             TotalTagsLabel.Text = CStr(_resultCode + _passedCount)
-            PFailedLabel.Text = (_passedCount / (_resultCode + _passedCount)).ToString("P1")
-            TimeLabel.Text = _scanTimer.Elapsed.ToString()
-            If _resultCode + _passedCount >= _expectedCount Then
-                _isComplete = True
-                VerifyButtonClick(StartButton, EventArgs.Empty)
-            ElseIf My.Settings.UsePLC Then
-                _rsiDevice.Trigger()
+            PFailedLabel.Text = FormatPercent(_passedCount / (_resultCode + _passedCount))
+            TimeLabel.Text = _scanTimer.Elapsed.ToString("hh\:mm\:ss")
+            If My.Settings.UsePLC Then
+                If verified Then _rsiDevice.StartGoodTag() Else _rsiDevice.StartBadTag()
             End If
+            If _resultCode + _passedCount >= _expectedCount Then _isComplete = True
+            If _isComplete OrElse _retryCount >= My.Settings.MaxSequential Then
+                VerifyButtonClick(StartButton, EventArgs.Empty)
+                Exit Sub
+            End If
+            ' The next label comes under the reader meanwhile; the deadline field is shared with
+            ' WaitForTag.
             _startTime = DateTime.Now.AddMilliseconds(_passCount)
             Do
                 Application.DoEvents()
