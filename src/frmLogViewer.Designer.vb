@@ -92,7 +92,7 @@ Partial Class frmLogViewer
         '
         'DataGridViewTextBoxColumn1
         '
-        Me.DataGridViewTextBoxColumn1.DataPropertyName = "Column2"
+        Me.DataGridViewTextBoxColumn1.DataPropertyName = "recID"
         Me.DataGridViewTextBoxColumn1.HeaderText = "Column2"
         Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
         Me.DataGridViewTextBoxColumn1.ReadOnly = True
@@ -102,7 +102,7 @@ Partial Class frmLogViewer
         '
         Me.DataGridViewTextBoxColumn2.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
         Me.DataGridViewTextBoxColumn2.DataPropertyName = "RunName"
-        Me.DataGridViewTextBoxColumn2.HeaderText = "Column2"
+        Me.DataGridViewTextBoxColumn2.HeaderText = "Run Name"
         Me.DataGridViewTextBoxColumn2.MaxInputLength = 50
         Me.DataGridViewTextBoxColumn2.MinimumWidth = 100
         Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
@@ -110,7 +110,7 @@ Partial Class frmLogViewer
         '
         'DataGridViewTextBoxColumn3
         '
-        Me.DataGridViewTextBoxColumn3.DataPropertyName = "Column2"
+        Me.DataGridViewTextBoxColumn3.DataPropertyName = "RunType"
         Me.DataGridViewTextBoxColumn3.HeaderText = "Column2"
         Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
         Me.DataGridViewTextBoxColumn3.Visible = False
@@ -118,8 +118,8 @@ Partial Class frmLogViewer
         'DataGridViewTextBoxColumn4
         '
         Me.DataGridViewTextBoxColumn4.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
-        Me.DataGridViewTextBoxColumn4.DataPropertyName = "Profile"
-        Me.DataGridViewTextBoxColumn4.HeaderText = "Column2"
+        Me.DataGridViewTextBoxColumn4.DataPropertyName = "ProfileName"
+        Me.DataGridViewTextBoxColumn4.HeaderText = "Profile"
         Me.DataGridViewTextBoxColumn4.MaxInputLength = 50
         Me.DataGridViewTextBoxColumn4.MinimumWidth = 80
         Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
@@ -128,8 +128,8 @@ Partial Class frmLogViewer
         'DataGridViewTextBoxColumn5
         '
         Me.DataGridViewTextBoxColumn5.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
-        Me.DataGridViewTextBoxColumn5.DataPropertyName = "Column2"
-        Me.DataGridViewTextBoxColumn5.HeaderText = "Column2"
+        Me.DataGridViewTextBoxColumn5.DataPropertyName = "Passed"
+        Me.DataGridViewTextBoxColumn5.HeaderText = "Passed"
         Me.DataGridViewTextBoxColumn5.MinimumWidth = 50
         Me.DataGridViewTextBoxColumn5.Name = "DataGridViewTextBoxColumn5"
         Me.DataGridViewTextBoxColumn5.ReadOnly = True
@@ -138,8 +138,8 @@ Partial Class frmLogViewer
         'DataGridViewTextBoxColumn6
         '
         Me.DataGridViewTextBoxColumn6.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
-        Me.DataGridViewTextBoxColumn6.DataPropertyName = "Column2"
-        Me.DataGridViewTextBoxColumn6.HeaderText = "Column2"
+        Me.DataGridViewTextBoxColumn6.DataPropertyName = "Failed"
+        Me.DataGridViewTextBoxColumn6.HeaderText = "Failed"
         Me.DataGridViewTextBoxColumn6.MinimumWidth = 50
         Me.DataGridViewTextBoxColumn6.Name = "DataGridViewTextBoxColumn6"
         Me.DataGridViewTextBoxColumn6.ReadOnly = True
@@ -148,11 +148,11 @@ Partial Class frmLogViewer
         'pFailed
         '
         Me.pFailed.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
-        Me.pFailed.DataPropertyName = "PercentFailed"
+        Me.pFailed.DataPropertyName = "PFailed"
         DataGridViewCellStyle5.Format = "N2"
         DataGridViewCellStyle5.NullValue = "0"
         Me.pFailed.DefaultCellStyle = DataGridViewCellStyle5
-        Me.pFailed.HeaderText = "Column2"
+        Me.pFailed.HeaderText = "% Failed"
         Me.pFailed.Name = "pFailed"
         Me.pFailed.ReadOnly = True
         Me.pFailed.Width = 80
@@ -171,8 +171,8 @@ Partial Class frmLogViewer
         'DataGridViewTextBoxColumn7
         '
         Me.DataGridViewTextBoxColumn7.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
-        Me.DataGridViewTextBoxColumn7.DataPropertyName = "ThumbnailPath"
-        Me.DataGridViewTextBoxColumn7.HeaderText = "Thumbnail"
+        Me.DataGridViewTextBoxColumn7.DataPropertyName = "LogStamp"
+        Me.DataGridViewTextBoxColumn7.HeaderText = "Log Stamp"
         Me.DataGridViewTextBoxColumn7.MinimumWidth = 60
         Me.DataGridViewTextBoxColumn7.Name = "DataGridViewTextBoxColumn7"
         Me.DataGridViewTextBoxColumn7.ReadOnly = True
@@ -182,7 +182,6 @@ Partial Class frmLogViewer
         '
         Me.LogTableBindingSource.DataMember = "LogTable"
         Me.LogTableBindingSource.DataSource = Me.LabelsDBDataSet
-        Me.LogTableBindingSource.Sort = "ID DESC"
         '
         'LabelsDBDataSet
         '
@@ -310,6 +309,7 @@ Partial Class frmLogViewer
         CType(Me.LogTableDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LogTableBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LabelsDBDataSet, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.LogTableBindingSource.Sort = "recID DESC"
         Me.FilterGroupBox.ResumeLayout(False)
         Me.FilterGroupBox.PerformLayout()
         Me.ResultGroupBox.ResumeLayout(False)

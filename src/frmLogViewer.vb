@@ -1,8 +1,17 @@
 Public Class frmLogViewer
+    Private Shared _instance As frmLogViewer
+
+    Public Shared ReadOnly Property Instance As frmLogViewer
+        Get
+            If _instance Is Nothing OrElse _instance.IsDisposed Then _instance = New frmLogViewer
+            Return _instance
+        End Get
+    End Property
+
     Private Sub frmLogViewer_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' These toggles are unchecked so they show that the viewer is closed.
-        ProofSettings.LogsToolStripMenuItem.Checked = False
-        ProofSettings.LogsToolStripButton.Checked = False
+        ' Re-enables the entries that opening the viewer disabled.
+        frmMain.LogViewerMenuItem.Enabled = True
+        frmMain.LogViewerToolButton.Enabled = True
     End Sub
 
     Private Sub frmLogViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -20,7 +29,7 @@ Public Class frmLogViewer
         If (ProfileTextBox.Text <> "") Then
             ' Single quotes are doubled so a name containing one stays inside the filter literal.
             ' With no wildcard typed, LIKE matches the whole text only.
-            filter = filter + "Profile LIKE '" + ProfileTextBox.Text.Replace("'", "''") + "' AND "
+            filter = filter + "ProfileName LIKE '" + ProfileTextBox.Text.Replace("'", "''") + "' AND "
         End If
         If (RunNameTextBox.Text <> "") Then
             ' Each optional clause ends in AND because the run type clause is always appended last
@@ -45,7 +54,7 @@ Public Class frmLogViewer
 
         'Checks that the filter controls are filled out, if so add to filter
         If (ProfileTextBox.Text <> "") Then
-            filter = filter + "Profile LIKE '" + ProfileTextBox.Text.Replace("'", "''") + "' AND "
+            filter = filter + "ProfileName LIKE '" + ProfileTextBox.Text.Replace("'", "''") + "' AND "
         End If
         If (RunNameTextBox.Text <> "") Then
             filter = filter + "RunName LIKE '" + RunNameTextBox.Text.Replace("'", "''") + "' AND "

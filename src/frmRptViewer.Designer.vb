@@ -78,7 +78,6 @@ Partial Class frmRptViewer
         '
         Me.ProfilesBindingSource.DataMember = "Profiles"
         Me.ProfilesBindingSource.DataSource = Me.LabelsDBDataSet
-        Me.ProfilesBindingSource.Sort = "ProfileName"
         '
         'LabelsDBDataSet
         '
@@ -282,6 +281,7 @@ Partial Class frmRptViewer
         CType(Me.TagDetailBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ProfilesBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LabelsDBDataSet, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ProfilesBindingSource.Sort = "ProfileName"
         CType(Me.OrdersBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.RollsBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ProfileGroup.ResumeLayout(False)

@@ -1,4 +1,13 @@
 Public Class frmRptViewer
+    Private Shared _instance As frmRptViewer
+
+    Public Shared ReadOnly Property Instance As frmRptViewer
+        Get
+            If _instance Is Nothing OrElse _instance.IsDisposed Then _instance = New frmRptViewer
+            Return _instance
+        End Get
+    End Property
+
     ''' <summary>
     ''' Set by Select after tags are loaded and cleared on closing; gates the refresh when the
     ''' layout changes.
@@ -7,9 +16,9 @@ Public Class frmRptViewer
 
     Private Sub frmRptViewer_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         _HasProfile = False
-        ' Re-enables the reports entries on ProofSettings so the viewer can be opened again.
-        My.Forms.ProofSettings.ReportsToolStripMenuItem.Enabled = True
-        My.Forms.ProofSettings.ReportsToolStripButton.Enabled = True
+        ' Re-enables the reports entries on frmMain so the viewer can be opened again.
+        My.Forms.frmMain.ReportsMenuItem.Enabled = True
+        My.Forms.frmMain.ReportsToolButton.Enabled = True
     End Sub
 
     Private Sub frmRptViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
