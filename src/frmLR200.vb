@@ -3,23 +3,31 @@ Imports NorthernApex.RFID
 Public Class frmLR200
 
     Private CPRComm As New FEIG.CPRComm()
+    Private Shared _instance As frmLR200
+
+    Public Shared ReadOnly Property Instance As frmLR200
+        Get
+            If _instance Is Nothing OrElse _instance.IsDisposed Then _instance = New frmLR200
+            Return _instance
+        End Get
+    End Property
 
     Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
         MyBase.OnFormClosing(e)
         FEIG.Helpers.CloseCPRComm(CPRComm)
 
-        My.Forms.ProofSettings.ReaderSetupButton.Enabled = True
+        My.Forms.frmMain.Tilr200MenuItem.Enabled = True
         If MaxBlocks4RadioButton.Checked Then
-            My.Settings.DefaultMaxBlocks = 4
+            My.Settings.MaxBlocksPerWriteLR200 = 4
         ElseIf MaxBlocks8RadioButton.Checked Then
-            My.Settings.DefaultMaxBlocks = 8
+            My.Settings.MaxBlocksPerWriteLR200 = 8
         ElseIf MaxBlocks16RadioButton.Checked Then
-            My.Settings.DefaultMaxBlocks = 16
+            My.Settings.MaxBlocksPerWriteLR200 = 16
         ElseIf MaxBlocks32RadioButton.Checked Then
-            My.Settings.DefaultMaxBlocks = 32
+            My.Settings.MaxBlocksPerWriteLR200 = 32
         Else
             ' Stores 0 when no option is checked; OnLoad maps 0 back to 16 on the next open.
-            My.Settings.DefaultMaxBlocks = 0
+            My.Settings.MaxBlocksPerWriteLR200 = 0
         End If
         ' Runs on every close, Cancel included, so the block count and any port already set by
         ' Apply or Auto Config are saved anyway.
@@ -32,8 +40,8 @@ Public Class frmLR200
         Me.RescanPorts()
         ' Must follow RescanPorts. If the saved port is no longer listed, FindStringExact returns
         ' -1 and the selection is cleared.
-        Me.PortComboBox.SelectedIndex = Me.PortComboBox.FindStringExact(My.Settings.FeigPortName)
-        Select Case My.Settings.DefaultMaxBlocks
+        Me.PortComboBox.SelectedIndex = Me.PortComboBox.FindStringExact(My.Settings.LR200ReaderPort)
+        Select Case My.Settings.MaxBlocksPerWriteLR200
             Case 4
                 Me.MaxBlocks4RadioButton.Checked = True
             Case 8
@@ -45,7 +53,7 @@ Public Class frmLR200
             Case Else
                 ' Any stored value other than 4, 8, 16 or 32, including 0, falls back to 16, which
                 ' is then saved on close.
-                My.Settings.DefaultMaxBlocks = 16
+                My.Settings.MaxBlocksPerWriteLR200 = 16
                 Me.MaxBlocks16RadioButton.Checked = True
         End Select
 
@@ -84,7 +92,7 @@ Public Class frmLR200
                     FEIG.Helpers.CloseCPRComm(Me.CPRComm)
                     Continue For
                 End If
-                My.Settings.FeigPortName = port
+                My.Settings.LR200ReaderPort = port
                 Me.PortComboBox.SelectedIndex = Me.PortComboBox.FindStringExact(port)
                 Me.StatusListBox.Items.Add("Reader found on port " & port)
                 Me.StatusListBox.Items.Add("Serial Number" & ": " & FEIG.Helpers.GetSerialInfo(Me.CPRComm).ToString())
@@ -110,7 +118,7 @@ Public Class frmLR200
         End If
         Dim portname As String = Me.PortComboBox.Text
         ' Saved before the connection test, so a failing port is still kept.
-        My.Settings.FeigPortName = portname
+        My.Settings.LR200ReaderPort = portname
 
         Try
             Me.CPRComm.Open(portname, 38400, System.IO.Ports.Parity.Even, 8, System.IO.Ports.StopBits.One)
@@ -138,10 +146,10 @@ Public Class frmLR200
         Try
             FEIG.Helpers.OpenCPRComm(Me.CPRComm, portname)
             ' Saved only when the connection succeeds or when the user chooses to keep the port.
-            My.Settings.FeigPortName = portname
+            My.Settings.LR200ReaderPort = portname
         Catch ex As Exception
             If MessageBox.Show("Couldn't connect to port " & portname & ". Save this port anyway?", "Reader Port", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                My.Settings.FeigPortName = portname
+                My.Settings.LR200ReaderPort = portname
                 Me.Close()
                 Exit Sub
             End If

@@ -13,6 +13,15 @@ Public Class frmTagRead
     Private mCurrentTagType As ProtocolTables.ProtocolCode
     Private mStopScanning As Boolean = False
 
+    Private Shared _instance As frmTagRead
+
+    Public Shared ReadOnly Property Instance As frmTagRead
+        Get
+            If _instance Is Nothing OrElse _instance.IsDisposed Then _instance = New frmTagRead
+            Return _instance
+        End Get
+    End Property
+
     Public Sub New()
         Me.InitializeComponent()
     End Sub
@@ -21,16 +30,15 @@ Public Class frmTagRead
     Private Sub frmTagRead_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Ends the ReadTags loop after its current pass.
         mStopScanning = True
-        ' Restore the settings window
-        My.Forms.ProofSettings.btnStart.Enabled = True
-        My.Forms.ProofSettings.btnSettings.Enabled = True
-        My.Forms.ProofSettings.btnTagRead.Enabled = True
-        My.Forms.ProofSettings.btnExit.Enabled = True
-        ' Puts the settings window back on C270.
-        My.Forms.ProofSettings.rdoC270.Checked = True
-        My.Forms.ProofSettings.rdoLegacy.Checked = False
-        My.Forms.ProofSettings.rdoLocation.Checked = False
-        My.Forms.ProofSettings.rdoProduct.Checked = False
+        ' Restore the main window's action entries
+        My.Forms.frmMain.VerificationToolButton.Enabled = True
+        My.Forms.frmMain.InitializationToolButton.Enabled = True
+        My.Forms.frmMain.RoVerificationToolButton.Enabled = True
+        My.Forms.frmMain.TagReadToolButton.Enabled = True
+        My.Forms.frmMain.VerificationMenuItem.Enabled = True
+        My.Forms.frmMain.InitializationMenuItem.Enabled = True
+        My.Forms.frmMain.ReadOnlyVerificationMenuItem.Enabled = True
+        My.Forms.frmMain.TagReadMenuItem.Enabled = True
         ' Close the reader (if we haven't already)
         If Not (mPRComm Is Nothing) Then
             If mPRComm.IsOpen Then
@@ -43,7 +51,7 @@ Public Class frmTagRead
         Try
             ' Set up parameters for reading tags
             mPRComm.Close()
-            mPRComm.Open(My.Settings.FeigPortName, 38400, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One)
+            mPRComm.Open(My.Settings.LR200ReaderPort, 38400, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One)
             If mPRComm.IsOpen Then
                 ' Reset the registers to our defaults
                 Me.StatusMessageLabel.Text = "Setting up CPR-M for scanning"
@@ -73,11 +81,11 @@ Public Class frmTagRead
                     mPRComm.WriteConfigBlock(4, NorthernApex.RFID.FEIG.CfgLocation.Ram, ProtocolTables.CommandTableFour)
                 End If
             Else
-                Me.StatusMessageLabel.Text = "Setting up CPR-M for scanning"
+                Me.StatusMessageLabel.Text = "Setting up CPR-M for scanning failed"
                 Return False
             End If
         Catch ex As Exception
-            Me.StatusMessageLabel.Text = "Setting up CPR-M for scanning"
+            Me.StatusMessageLabel.Text = "Setting up CPR-M for scanning failed"
             Return False
         End Try
         Return True
@@ -146,11 +154,11 @@ Public Class frmTagRead
 
             ' Set the tag type
             If Me.IsoRadioButton.Checked Then
-                mCurrentTagType = ProtocolTables.ProtocolCode.C270_ISO
+                mCurrentTagType = ProtocolTables.ProtocolCode.CodeFour
             ElseIf Me.C270RadioButton.Checked Then
-                mCurrentTagType = ProtocolTables.ProtocolCode.C270
+                mCurrentTagType = ProtocolTables.ProtocolCode.CodeTwo
             Else
-                mCurrentTagType = ProtocolTables.ProtocolCode.C270UID
+                mCurrentTagType = ProtocolTables.ProtocolCode.CodeThree
             End If
 
             ' Clear the list view just in case

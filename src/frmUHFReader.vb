@@ -2,6 +2,14 @@ Imports NorthernApex.RFID.ThingMagic
 
 Public Class frmUHFReader
     Private m_rdrUHF As MercuryComm = New MercuryComm
+    Private Shared _instance As frmUHFReader
+
+    Public Shared ReadOnly Property Instance As frmUHFReader
+        Get
+            If _instance Is Nothing OrElse _instance.IsDisposed Then _instance = New frmUHFReader
+            Return _instance
+        End Get
+    End Property
     ''' <summary>
     ''' Baud rates are tried in this order and the first one that connects wins, so each rate ahead
     ''' of the reader's real rate costs one failed connect attempt.
@@ -26,7 +34,7 @@ Public Class frmUHFReader
                 Dim nBaudRateTest As Integer = 0
                 Dim sResult As String = InitializeReader(Port, nBaudRateTest)
                 If m_rdrUHF.IsConnected Then
-                    My.Settings.READER_COMM_PORT = Port
+                    My.Settings.RFIDReaderPort = Port
                     ' FindStringExact gives -1 if the port is not listed, which leaves nothing
                     ' selected.
                     CboPort.SelectedIndex = CboPort.FindStringExact(Port)
@@ -54,12 +62,12 @@ Public Class frmUHFReader
             Dim nBaudRateTest As Integer = 0
             Dim sResult As String = InitializeReader(sPort, nBaudRateTest)
             If m_rdrUHF.IsConnected Then
-                My.Settings.READER_COMM_PORT = sPort
+                My.Settings.RFIDReaderPort = sPort
                 bConnected = True
             ElseIf MessageBox.Show("No Reader detected on port " & sPort & ".", "Failure", MessageBoxButtons.RetryCancel, MessageBoxIcon.Error) = DialogResult.Cancel Then
                 ' Cancel still saves the port even though no reader answered, while Retry keeps
                 ' the dialog open.
-                My.Settings.READER_COMM_PORT = sPort
+                My.Settings.RFIDReaderPort = sPort
                 Me.Close()
                 Return
             Else
@@ -110,7 +118,7 @@ Public Class frmUHFReader
 
     Private Sub frmUHFReader_Load(sender As Object, e As EventArgs) Handles Me.Load
         RescanPorts()
-        CboPort.SelectedIndex = CboPort.FindStringExact(My.Settings.READER_COMM_PORT)
+        CboPort.SelectedIndex = CboPort.FindStringExact(My.Settings.RFIDReaderPort)
     End Sub
 
     Private Sub RescanPorts()
@@ -133,7 +141,7 @@ Public Class frmUHFReader
         End If
         Dim comm As String = CboPort.Text
         ' The port is saved before the test, so a failed test still stores it.
-        My.Settings.READER_COMM_PORT = comm
+        My.Settings.RFIDReaderPort = comm
         Dim bConnected As Boolean = False
         Try
             Dim nBaudRateTest As Integer = 0
