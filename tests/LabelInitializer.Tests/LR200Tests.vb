@@ -1,0 +1,47 @@
+' File > Setup > LR2000 (frmLR200) against the FEIG reader stand-in and a field file the test writes.
+<Collection("Field file")>
+Public Class LR200Tests
+
+    Private Shared ReadOnly Port As String = IO.Ports.SerialPort.GetPortNames().Max()
+
+    Private Shared Sub UseField(ParamArray lines() As String)
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "lr200-field.txt")
+        IO.File.WriteAllLines(path, lines)
+        Environment.SetEnvironmentVariable("LABELINIT_FIELD", path)
+    End Sub
+
+    <Fact>
+    Public Sub AutoConfigFindsTheReaderAndOkSavesItsPortAndBlocks()
+        UseField("hf-port " & Port)
+        LabelInitializer.My.Settings.LR200ReaderPort = ""
+        LabelInitializer.My.Settings.MaxBlocksPerWriteLR200 = 16
+        Dim setup = frmLR200.Instance
+        setup.Show()
+        setup.AutoConfigButton.PerformClick()
+        Assert.Contains("Reader found on port " & Port, setup.StatusListBox.Items.Cast(Of String))
+        Assert.StartsWith("Serial Number: " & Port, setup.StatusListBox.Items(setup.StatusListBox.Items.Count - 1).ToString())
+        Assert.Equal(Port, setup.PortComboBox.Text)
+        setup.MaxBlocks8RadioButton.Checked = True
+        setup.OkButton.PerformClick()
+        Assert.True(setup.IsDisposed)
+        LabelInitializer.My.Settings.Reload()
+        Dim reopened = frmLR200.Instance
+        reopened.Show()
+        Assert.Equal(Port, reopened.PortComboBox.Text)
+        Assert.True(reopened.MaxBlocks8RadioButton.Checked)
+        reopened.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ApplyReportsAPortWithoutTheReader()
+        UseField("hf-port " & Port)
+        Using setup As New frmLR200()
+            setup.Show()
+            setup.PortComboBox.Text = "/dev/ttyNONE"
+            setup.ApplyButton.PerformClick()
+            Assert.Equal("Couldn't connect to port /dev/ttyNONE", setup.StatusListBox.Items(0))
+            Assert.True(setup.ApplyButton.Enabled)
+        End Using
+    End Sub
+
+End Class
