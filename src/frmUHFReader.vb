@@ -113,6 +113,7 @@ Public Class frmUHFReader
     Private Sub frmUHFReader_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         m_rdrUHF.close()
         My.Settings.SEARCH_FOR_COMMS_PORT = False
+        My.Forms.frmMain.UhfReaderMenuItem.Enabled = True
         My.Settings.Save()
     End Sub
 

@@ -15,21 +15,24 @@ Public Class LR200Tests
         UseField("hf-port " & Port)
         LabelInitializer.My.Settings.LR200ReaderPort = ""
         LabelInitializer.My.Settings.MaxBlocksPerWriteLR200 = 16
+        Dim main = LabelInitializer.My.Forms.frmMain
+        main.Show()
+        main.Tilr200MenuItem.PerformClick()
         Dim setup = frmLR200.Instance
-        setup.Show()
         setup.AutoConfigButton.PerformClick()
         Assert.Contains("Reader found on port " & Port, setup.StatusListBox.Items.Cast(Of String))
         Assert.StartsWith("Serial Number: " & Port, setup.StatusListBox.Items(setup.StatusListBox.Items.Count - 1).ToString())
         Assert.Equal(Port, setup.PortComboBox.Text)
         setup.MaxBlocks8RadioButton.Checked = True
         setup.OkButton.PerformClick()
-        Assert.True(setup.IsDisposed)
+        Assert.True(setup.IsDisposed AndAlso main.Tilr200MenuItem.Enabled)
         LabelInitializer.My.Settings.Reload()
+        main.Tilr200MenuItem.PerformClick()
         Dim reopened = frmLR200.Instance
-        reopened.Show()
         Assert.Equal(Port, reopened.PortComboBox.Text)
         Assert.True(reopened.MaxBlocks8RadioButton.Checked)
         reopened.Close()
+        main.Hide()
     End Sub
 
     <Fact>

@@ -14,20 +14,24 @@ Public Class UHFReaderTests
     Public Sub AutoFindsTheReaderAt115200AndTheSavedPortIsSelectedOnReopen()
         UseField("uhf-port " & Port & " 115200")
         LabelInitializer.My.Settings.RFIDReaderPort = ""
+        Dim main = LabelInitializer.My.Forms.frmMain
+        main.Show()
+        main.UhfReaderMenuItem.PerformClick()
         Dim setup = frmUHFReader.Instance
-        setup.Show()
         setup.BtnAutoConfig.PerformClick()
         Assert.Contains("Successfully connected to a Reader on " & Port, setup.LstStatus.Items.Cast(Of String))
         Assert.StartsWith("Reader Version: ", setup.LstStatus.Items(setup.LstStatus.Items.Count - 1).ToString())
         setup.Close()
+        Assert.True(main.UhfReaderMenuItem.Enabled)
         LabelInitializer.My.Settings.Reload()
+        main.UhfReaderMenuItem.PerformClick()
         Dim reopened = frmUHFReader.Instance
-        reopened.Show()
         Assert.Equal(Port, reopened.CboPort.Text)
         reopened.BtnApply.PerformClick()
         Assert.Equal("Reader Found on port " & Port, reopened.LstStatus.Items(0))
         Assert.False(reopened.BtnApply.Enabled)
         reopened.Close()
+        main.Hide()
     End Sub
 
     <Fact>
