@@ -1,0 +1,78 @@
+Imports LabelInitializer.LabelsDBDataSetTableAdapters
+
+Public Class ProfilesTests
+
+    Shared Sub New()
+        ' Under the test host Mono's settings provider finds no config file: hand over the connection string.
+        Dim settings = CType(GetType(LabelsDBDataSet).Assembly.GetType("LabelInitializer.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        settings("LabelsDBConnectionString") = Configuration.ConfigurationManager.ConnectionStrings("LabelInitializer.My.MySettings.LabelsDBConnectionString").ConnectionString
+    End Sub
+
+    Private Shared Function NewName() As String
+        Return "T" & Guid.NewGuid().ToString("N").Substring(0, 12)
+    End Function
+
+    Private Shared Function SavedRow(name As String) As LabelsDBDataSet.ProfilesRow
+        Return New ProfilesTableAdapter().GetData().SingleOrDefault(Function(r) r.ProfileName = name)
+    End Function
+
+    Private Shared Sub AddSavedProfile(frm As frmProfiles, name As String, readOnlyProfile As Boolean)
+        frm.LabelsData.Profiles.AddProfilesRow(name, "", "ISO", 100, 20, 5, 3, 500, 0, readOnlyProfile, Nothing, 0, 0, Nothing, "")
+        frm.SaveItemButton.PerformClick()
+        frm.ProfilesBindingSource.MoveLast()
+    End Sub
+
+    <Fact>
+    Public Sub EditedProfileIsSavedAndReadBack()
+        Dim name = NewName()
+        Using frm As New frmProfiles()
+            frm.Show()
+            AddSavedProfile(frm, name, False)
+            frm.DescriptionTextBox.Text = "edited"
+            frm.ColorTextBox.Text = "120"
+            frm.SaveItemButton.PerformClick()
+        End Using
+        Dim row = SavedRow(name)
+        Assert.Equal("edited", row.ProfileDescription)
+        Assert.Equal(120, row.LabelLength)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAsksTwiceAndRefusesAReadOnlyProfile()
+        Dim removable = NewName(), kept = NewName()
+        Dim prompts = 0
+        Using frm As New frmProfiles(), answer As New Timer() With {.Interval = 200}
+            frm.Show()
+            AddSavedProfile(frm, removable, False)
+            AddSavedProfile(frm, kept, True)
+            AddHandler answer.Tick, Sub()
+                                        For Each prompt In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().DeclaringType Is GetType(MessageBox)).ToList()
+                                            prompts += 1
+                                            prompt.DialogResult = DialogResult.Yes
+                                        Next
+                                    End Sub
+            answer.Start()
+            frm.DeleteButton.PerformClick()
+            Assert.Equal(0, prompts)
+            frm.ProfilesBindingSource.Position = frm.ProfilesBindingSource.Count - 2
+            frm.DeleteButton.PerformClick()
+            Assert.Equal(2, prompts)
+            frm.SaveItemButton.PerformClick()
+        End Using
+        Assert.Null(SavedRow(removable))
+        Assert.NotNull(SavedRow(kept))
+    End Sub
+
+    <Fact>
+    Public Sub SaveRefusesAProfileWithoutName()
+        Using frm As New frmProfiles()
+            frm.Show()
+            Dim row = DirectCast(frm.ProfilesBindingSource.AddNew(), DataRowView)
+            row("TagType") = "ISO"
+            frm.ProfilesBindingSource.MoveLast()
+            Assert.Throws(Of NoNullAllowedException)(Sub() frm.SaveItemButton.PerformClick())
+            Assert.Equal(DataRowState.Detached, row.Row.RowState)
+        End Using
+    End Sub
+
+End Class
