@@ -6,7 +6,7 @@ Imports Singletons
 Partial Public Class frmReadVerify
     Inherits System.Windows.Forms.Form
 
-    Private Sub VerifyButtonClick(sender As System.Object, e As System.EventArgs)
+    Private Sub VerifyButtonClick(sender As System.Object, e As System.EventArgs) Handles StartButton.Click
         ' The button caption doubles as the run state: this branch starts a run, and the stop
         ' branch restores the same caption at the end.
         If String.Compare(StartButton.Text, EmbeddedStrings.ReadString(6552), EmbeddedData.ReadInt32(22192) <> 0) = EmbeddedData.ReadInt32(22196) Then
@@ -43,7 +43,7 @@ Partial Public Class frmReadVerify
                         Exit Sub
                     End If
                 End If
-                If My.Settings.UseRsiDevice Then
+                If My.Settings.UsePLC Then
                     If Not ConnectRsiDevice() Then
                         Exit Sub
                     End If
@@ -66,13 +66,13 @@ Partial Public Class frmReadVerify
                 Else
                     _currentReadMode = CType(CByte(EmbeddedData.ReadInt32(22288)), ProtocolTables.ProtocolCode)
                 End If
-                If My.Settings.UseRsiDevice Then
+                If My.Settings.UsePLC Then
                     ' The pass count grows with line speed and shrinks with label pitch, and CInt
                     ' rounds the result. A LabelPitch of zero makes the quotient infinite, and
                     ' CInt then throws.
                     _passCount = CInt(_rsiDevice.LineSpeed / EmbeddedData.ReadDouble(22292) / (_rsiDevice.LabelPitch / EmbeddedData.ReadDouble(22300)) * EmbeddedData.ReadDouble(22308) + EmbeddedData.ReadDouble(22316))
                 Else
-                    _passCount = My.Settings.PassCount
+                    _passCount = My.Settings.DefaultTagAdvanceTime
                 End If
                 Me.ProfileNameComboBox.Enabled = EmbeddedData.ReadInt32(22324) <> 0
                 Me.PauseButton.Enabled = EmbeddedData.ReadInt32(22328) <> 0
@@ -169,4 +169,46 @@ Partial Public Class frmReadVerify
         End If
         Return EmbeddedData.ReadInt32(22436) <> 0
     End Function
+
+    ''' <summary>
+    ''' Reads label after label until Stop, the roll quantity or too many labels in a row without a
+    ''' new tag: WaitForTag leaves the ID of the tag it read in _defaultValue, so an ID other than the
+    ''' last one is a verified tag and a pass without one a missed tag. The label unit marks the
+    ''' label good or bad, and the next label is waited for.
+    ''' </summary>
+    Private Sub RunVerification()
+        Dim verified As Boolean
+        Do
+            WaitForTag(CInt(ScanTimeOutLabel.Text))
+            verified = _defaultValue <> _lastValue
+            If verified Then
+                _lastValue = _defaultValue
+                IncrementVerifiedCount()
+            Else
+                IncrementTagCount()
+            End If
+            TotalTagsLabel.Text = CStr(_resultCode + _passedCount)
+            PFailedLabel.Text = FormatPercent(_passedCount / (_resultCode + _passedCount))
+            TimeLabel.Text = _scanTimer.Elapsed.ToString("hh\:mm\:ss")
+            If My.Settings.UsePLC Then
+                If verified Then _rsiDevice.StartGoodTag() Else _rsiDevice.StartBadTag()
+            End If
+            If _resultCode + _passedCount >= _expectedCount Then _isComplete = True
+            If _isComplete OrElse _retryCount >= My.Settings.MaxSequential Then
+                VerifyButtonClick(StartButton, EventArgs.Empty)
+                Exit Sub
+            End If
+            ' The next label comes under the reader meanwhile; the deadline field is shared with
+            ' WaitForTag.
+            _startTime = DateTime.Now.AddMilliseconds(_passCount)
+            Do
+                Application.DoEvents()
+            Loop While DateTime.Now.CompareTo(_startTime) <= 0
+        Loop While _scanTimer.IsRunning AndAlso Not IsDisposed
+    End Sub
+
+    Private Sub SaveLogEntry()
+        Dim profile As LabelsDBDataSet.ProfilesRow = CType(CType(ProfilesBindingSource.Current, DataRowView).Row, LabelsDBDataSet.ProfilesRow)
+        LogTableAdapter.Insert(profile.ProfileName, "-", VerificationNameTextBox.Text, _resultCode, _passedCount, DateTime.Now, _scanTimer.Elapsed.ToString())
+    End Sub
 End Class
