@@ -82,10 +82,10 @@ fi:
             Dim parmString As String = InsertTagAct
             Dim parms(6) As Object 'This is done instead of String.Format( , , , , , ) to circumvent the max 5 param limit
             parms(0) = Counter.Profile.ProfileName
-            parms(1) = Format_OrderNumber(Counter.OrderNumber)
-            parms(2) = Format_OrderNumber(Counter.RollNumber)
+            parms(1) = Format_OrderNumber(Counter.OrderNum)
+            parms(2) = Format_OrderNumber(Counter.RollNum)
             parms(3) = Format_TagID(TagId)
-            parms(4) = Format_OrderNumber(Counter.SourceRollNumber)
+            parms(4) = Format_OrderNumber(Counter.SourceRollNum)
             parms(5) = Format_OrderNumber(SerialData)
             parms(6) = _ClientUtcTime.ToUniversalTime
             Dim strSql As String = String.Format(parmString, parms)

@@ -12,6 +12,8 @@ Partial Public Class frmInitializeNEW
 
 #Region " INTELLIGENT CAMERA OCR "
 
+	Private Const LOGCAT As String = "Camera OCR: "
+
 	''' <summary>
 	''' Reads the OCR text, matches it with the label data and writes it to the RFID tag.
 	''' </summary>
@@ -36,7 +38,7 @@ Partial Public Class frmInitializeNEW
 		error_message = Nothing
 
 		' Loop until successful...
-		Do While tries < ScanSettingsHolder.Current.ScanRetries
+		Do While tries < _settings.Profile.ScanRetries
 			Dim statusCode As Byte
 			Select Case stage
 				Case 0
@@ -76,7 +78,7 @@ Partial Public Class frmInitializeNEW
 
 				Case 1
 					' Store the text and match it with the label data.
-					If (Not _dbManager.RetrieveiProofData(ScanSettingsHolder.Current.ProfileName, error_message, _proofData)) Then
+					If (Not _dbManager.RetrieveiProofData(_settings.Profile.ProfileName, error_message, _proofData)) Then
 						_constantText = _proofData.ID
 						' A stored TagId ends the run with success before any RFID write or
 						' verification.
@@ -95,50 +97,50 @@ Partial Public Class frmInitializeNEW
 
 				Case 2
 					' Write the label data to the RFID tag.
-					If (_cprComm.ISOSelect(_transponders(0).UID)) Then
+					If (_cprComm.SelectTag(_transponders(0).ID)) Then
 						' Label data goes to blocks 0 to 7: 8 blocks of 4 bytes, 32 bytes in
 						' all, matching the 32 bytes compared in stage 4.
-						If (_cprComm.ISOWriteMultipleBlocks(ISOMode.Selected, 0, 0, 8, 4, _proofData.NFCDataAsHexBytes())) Then
+						If (_cprComm.WriteBlocks(ISOMode.Selected, 0, 0, 8, 4, _proofData.NFCDataAsHexBytes())) Then
 							stage += 1
 							tries = 0
 						Else
 							tries += 1
-							statusCode = CByte(_cprComm.LastResponseFromReader)
+							statusCode = CByte(_cprComm.Status)
 							Logger.Log(Logger.LogLevel.Error, LOGCAT & "Failed to write label data [ Transponder: {0}, Result Code: {1}, Reader Port: {2} ].", _transponders(0).ToString(), statusCode.ToString(), _cprComm.ID)
 						End If
 					Else
 						tries += 1
-						statusCode = CByte(_cprComm.LastResponseFromReader)
+						statusCode = CByte(_cprComm.Status)
 						Logger.Log(Logger.LogLevel.Error, LOGCAT & "Failed to select the tag [ Transponder: {0}, Result Code: {1}, Reader Port: {2} ].", _transponders(0).ToString(), statusCode.ToString(), _cprComm.ID)
 						ResultList.Items.Insert(0, "Failed to select the RFID tag. Retrying...")
 					End If
 
 				Case 3
 					' Write the initialization command to the RFID tag.
-					If (_cprComm.ISOSelect(_transponders(0).UID)) Then
+					If (_cprComm.SelectTag(_transponders(0).ID)) Then
 						' The init command goes to block 8, right after the label data, as 1
 						' block of 4 bytes.
-						If (_cprComm.ISOWriteMultipleBlocks(ISOMode.Selected, 0, 8, 1, 4, _initCommandBytes)) Then
+						If (_cprComm.WriteBlocks(ISOMode.Selected, 0, 8, 1, 4, _initCommandBytes)) Then
 							stage += 1
 							tries = 0
 						Else
 							tries += 1
-							statusCode = CByte(_cprComm.LastResponseFromReader)
+							statusCode = CByte(_cprComm.Status)
 							Logger.Log(Logger.LogLevel.Error, LOGCAT & "Failed to write init command [ Transponder: {0}, Result Code: {1}, Reader Port: {2} ].", _transponders(0).ToString(), statusCode.ToString(), _cprComm.ID)
 						End If
 					Else
 						tries += 1
-						statusCode = CByte(_cprComm.LastResponseFromReader)
+						statusCode = CByte(_cprComm.Status)
 						Logger.Log(Logger.LogLevel.Error, LOGCAT & "Failed to select the tag [ Transponder: {0}, Result Code: {1}, Reader Port: {2} ].", _transponders(0).ToString(), statusCode.ToString(), _cprComm.ID)
 					End If
 
 				Case 4
 					' Read back and verify the RFID tag.
-					If (_cprComm.ISOSelect(_transponders(0).UID)) Then
+					If (_cprComm.SelectTag(_transponders(0).ID)) Then
 						Dim security As Byte() = Nothing
 						' 9 blocks of 4 bytes give 36 bytes: bytes 0 to 31 hold the label data
 						' and bytes 32 to 35 hold the init-command block.
-						If (_cprComm.ISOReadMultipleBlocks(ISOMode.Selected, 0, 0, 9, _readBuffer, security)) Then
+						If (_cprComm.ReadBlocks(ISOMode.Selected, 0, 0, 9, _readBuffer, security)) Then
 							Dim expected As Byte() = _proofData.NFCDataAsHexBytes()
 							Dim actual As Byte() = ArrayEx.GetSubset(Of Byte)(_readBuffer, 0, 32)
 							' A data or init-command mismatch returns False at once; only
@@ -147,7 +149,7 @@ Partial Public Class frmInitializeNEW
 								' Only the first two bytes of the init-command block are
 								' checked.
 								If (_readBuffer(32) = _initCommandBytes(0) AndAlso _readBuffer(33) = _initCommandBytes(1)) Then
-									_dbManager.UpdateiProofTable(ScanSettingsHolder.Current.ProfileName, _proofData, _transponders(0).ToString())
+									_dbManager.UpdateiProofTable(_settings.Profile.ProfileName, _proofData, _transponders(0).ToString())
 									Return True
 								End If
 								Logger.Log(Logger.LogLevel.Error, LOGCAT & "Init command not found on tag [ Transponder: {0} ].", _transponders(0).ToString())
@@ -157,11 +159,11 @@ Partial Public Class frmInitializeNEW
 							Return False
 						End If
 						tries += 1
-						statusCode = CByte(_cprComm.LastResponseFromReader)
+						statusCode = CByte(_cprComm.Status)
 						Logger.Log(Logger.LogLevel.Error, LOGCAT & "Failed to read the tag [ Transponder: {0}, Result Code: {1}, Reader Port: {2} ].", _transponders(0).ToString(), statusCode.ToString(), _cprComm.ID)
 					Else
 						tries += 1
-						statusCode = CByte(_cprComm.LastResponseFromReader)
+						statusCode = CByte(_cprComm.Status)
 						Logger.Log(Logger.LogLevel.Error, LOGCAT & "Failed to select the tag [ Transponder: {0}, Result Code: {1}, Reader Port: {2} ].", _transponders(0).ToString(), statusCode.ToString(), _cprComm.ID)
 					End If
 			End Select

@@ -3,7 +3,7 @@ Imports Singletons
 Partial Public Class frmInitializeNEW
     Inherits Form
 
-    Private Sub WriteLabelFromProfile(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub WriteLabelFromProfile(ByVal sender As Object, ByVal e As EventArgs) Handles ConfirmButton.Click
         Dim waitForm As frmWait
         Dim profileRow As LabelsDBDataSet.ProfilesRow
         Dim dataFlag As Boolean
@@ -33,8 +33,8 @@ Partial Public Class frmInitializeNEW
                     ' previous run are not carried over.
                     _settings = New LabelCounter()
                     _settings.Profile = Holder024.Invoke(profileRow)
-                    _settings.SearchText = RowValueReader.Run(SearchTextBox)
-                    _settings.NameText = RowValueReader.Run(NameTextBox)
+                    _settings.OrderNum = RowValueReader.Run(SearchTextBox)
+                    _settings.RollNum = RowValueReader.Run(NameTextBox)
                     ' The key text must pass this check before Limit is set. Otherwise the
                     ' start is abandoned, with _autoAdvanceEnabled and the image box already
                     ' changed above.
@@ -44,7 +44,7 @@ Partial Public Class frmInitializeNEW
                         Dim result As DialogResult = SingletonHolder071.Invoke(EmbeddedStrings.ReadString(9633), EmbeddedStrings.ReadString(9712), CType(EmbeddedData.ReadInt32(11760), MessageBoxButtons), CType(EmbeddedData.ReadInt32(11764), MessageBoxIcon))
                         Return
                     End If
-                    _settings.PathText = RowValueReader.Run(PathTextBox)
+                    _settings.SourceRollNum = RowValueReader.Run(PathTextBox)
                     Dim tagType As String = _settings.Profile.TagType
                     Dim separators As Char()
                     ' Tag types are tested in order and the first match sets Status. The first
@@ -266,6 +266,7 @@ Partial Public Class frmInitializeNEW
                     _pendingLabel = Nothing
                     _batchStopwatch = StopwatchFactory.Invoke()
                     SingletonHolder137.Run(_batchStopwatch)
+                    RefreshTimer.Start()
                     Dim focused As Boolean = Holder081.Run(ActionButton)
                 Finally
                     If waitForm IsNot Nothing Then
@@ -280,6 +281,7 @@ Partial Public Class frmInitializeNEW
                 ' confirm caption is set back to the start text, so the next press starts
                 ' again.
                 SingletonHolder097.Run(_batchStopwatch)
+                RefreshTimer.Stop()
                 StaticHolder096.Run(SidePanel, EmbeddedData.ReadInt32(12184) <> 0)
                 Holder121.Run(ActionButton, EmbeddedStrings.ReadString(7460))
                 _isBusy = EmbeddedData.ReadInt32(12188) <> 0

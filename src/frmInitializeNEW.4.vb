@@ -51,7 +51,7 @@ Partial Public Class frmInitializeNEW
                     status = _mercuryComm.GetTagReads(MetaDataFlags.All, tags)
                     ' Only the first tag is used when several are read.
                     _currentTag = tags(0)
-                    _initialLabel = _currentTag.EPC
+                    _initialLabel = _currentTag.epcString
                     NoteLabel.Text = "Tag: " & _initialLabel
                     Return True
                 End If
@@ -60,7 +60,7 @@ Partial Public Class frmInitializeNEW
             _lastUpdateTime = Date.Now.AddMilliseconds(timeoutMs)
             Do
                 'look for a tag
-                If _cprComm.GetTransponderData(_transponders) Then
+                If _cprComm.Inventory(_transponders) Then
                     'got a tag
                     _initialLabel = _transponders(0).UID
                     NoteLabel.Text = "Tag: " & _initialLabel
@@ -129,7 +129,7 @@ Partial Public Class frmInitializeNEW
 
                     LoadSummaryLabel()
 
-                    If My.Settings.UseRsiDevice Then
+                    If My.Settings.UsePLC Then
 
                         ' Connect is tried once, then Reconnect up to twice. After the third
                         ' failure _isBusy is set, and the machine still runs states 3 and 4 and
@@ -201,7 +201,7 @@ Partial Public Class frmInitializeNEW
 
                     End If
 
-                    If My.Settings.UseRsiDevice Then
+                    If My.Settings.UsePLC Then
 
                         Try
 
@@ -249,7 +249,7 @@ Partial Public Class frmInitializeNEW
                     LocaleLabel.Text = CStr(_settings.Processed)
 
                     ' When this is true the sub returns here, before the skip check and the delay.
-                    If _settings.HasRemaining Then
+                    If Not _settings.HasRemaining Then
                         _configApplied = True
                         WriteLabelFromProfile(New Object(), EventArgs.Empty)
                         Exit Sub
@@ -261,7 +261,7 @@ Partial Public Class frmInitializeNEW
 
                     ' Answering Yes clears the skip count and scanning goes on. No ends the loop
                     ' after this pass's delay.
-                    If _settings.Skipped >= My.Settings.MaxSkipped Then
+                    If _settings.Skipped >= My.Settings.MaxSequential Then
 
                         If MessageBox.Show("Skipped labels: " & _settings.Skipped & ". Reset the counter?", "Skipped Labels", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
                             _settings.ResetSkipped()

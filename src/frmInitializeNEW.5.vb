@@ -69,7 +69,7 @@ Partial Class frmInitializeNEW
                 attempt = _settings.Profile.ScanRetries
                 _constantText = Singletons.Holder092.Invoke(_tagData)
             Else
-                result = ScanDefaultTag()
+                result = VerifyTag()
             End If
             If result Then
                 Dim logged As Boolean = _dbManager.InsertTagActivityEntry(_settings, _initialLabel, _constantText)

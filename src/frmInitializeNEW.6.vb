@@ -35,7 +35,7 @@ Partial Public Class frmInitializeNEW
             dataText = ArrayEx.AsString(Of Byte)(writeData, EmbeddedStrings.ReadString(10124), "")
             ' The converted form is what gets written to the label and compared on read-back.
             ' _constantText also keeps the converted text.
-            writeData = ConvertBlockData(writeData)
+            writeData = ConvertBlock(writeData)
             dataText = ArrayEx.AsString(Of Byte)(writeData, EmbeddedStrings.ReadString(10124), "")
             StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(12488), LogLevel), Holder072.Invoke(EmbeddedStrings.ReadString(10985), dataText), New Object(EmbeddedData.ReadInt32(12492) - 1) {})
             _constantText = dataText
@@ -54,7 +54,7 @@ Partial Public Class frmInitializeNEW
                         StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(12536), LogLevel), EmbeddedStrings.ReadString(11071), New Object(EmbeddedData.ReadInt32(12540) - 1) {})
                         ' _readBuffer is converted here only to build the displayed text. The
                         ' comparison above uses the raw bytes.
-                        dataText = ArrayEx.AsString(Of Byte)(ConvertBlockData(_readBuffer), EmbeddedStrings.ReadString(10124), "")
+                        dataText = ArrayEx.AsString(Of Byte)(ConvertBlock(_readBuffer), EmbeddedStrings.ReadString(10124), "")
                         SingletonHolder109.Invoke(ArrayEx.AsString(Of Byte)(identityBytes, EmbeddedStrings.ReadString(10124), ""))
                         SingletonHolder109.Invoke(Holder072.Invoke(EmbeddedStrings.ReadString(11150), dataText))
                         If _filterEnabled Then

@@ -73,27 +73,27 @@ Partial Public Class frmInitializeNEW
                 Case 1
                     ' Only the first entry of _transponders is written, so the list must hold at
                     ' least one transponder.
-                    If _cprComm.SelectTransponder(_transponders(0).UID) Then
-                        If _cprComm.WriteMultipleBlocks(ISOMode.Selected, 0UL, 0, _currentTagDataHf.DataBlockLength, _currentTagDataHf.BlockSize, _currentTagDataHf.DataAsByteArray) Then
+                    If _cprComm.SelectTag(_transponders(0).ID) Then
+                        If _cprComm.WriteBlocks(ISOMode.Selected, 0UL, 0, _currentTagDataHf.DataBlockLength, _currentTagDataHf.BlockSize, _currentTagDataHf.DataAsByteArray) Then
                             stage += 1
                             attempt = 0
                         Else
                             attempt += 1
-                            Logger.Log(Logger.LogLevel.Warning, "Label {0}: writing the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
+                            Logger.Log(Logger.LogLevel.Warning, "Label {0}: writing the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.StatusText)
                         End If
                     Else
                         attempt += 1
-                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: selecting the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
+                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: selecting the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.StatusText)
                         ResultList.Items.Insert(0, "Transponder not found.")
                     End If
 
                 Case 2
                     ' The transponder is selected again before the read-back, so verification runs
                     ' in Selected mode like the write.
-                    If _cprComm.SelectTransponder(_transponders(0).UID) Then
+                    If _cprComm.SelectTag(_transponders(0).ID) Then
                         Dim securityStatus As Byte() = Nothing
                         ' CByte throws an OverflowException if BlockCount is above 255.
-                        If _cprComm.ReadMultipleBlocks(ISOMode.Selected, 0UL, 0, CByte(_currentTagDataHf.DataBlockLength), _readBuffer, securityStatus) Then
+                        If _cprComm.ReadBlocks(ISOMode.Selected, 0UL, 0, CByte(_currentTagDataHf.DataBlockLength), _readBuffer, securityStatus) Then
                             If NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_currentTagDataHf.DataAsByteArray, _readBuffer) = 0 Then
                                 Return True
                             End If
@@ -103,16 +103,39 @@ Partial Public Class frmInitializeNEW
                             Return False
                         End If
                         attempt += 1
-                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: reading the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
+                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: reading the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.StatusText)
                     Else
                         attempt += 1
-                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: selecting the transponder for verification failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
+                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: selecting the transponder for verification failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.StatusText)
                     End If
             End Select
         End While
         ' Reached only when some stage has used up all its retries.
         Return False
 
+    End Function
+
+    ''' <summary>
+    ''' The reader's status byte as text for the log, with its number.
+    ''' </summary>
+    Private Function GetStatusText(ByVal status As Byte) As String
+        Dim text As String
+        Select Case status
+            Case &H0 : text = "OK"
+            Case &H1 : text = "No transponder"
+            Case &H2 : text = "Data false"
+            Case &H3 : text = "Write error"
+            Case &H4 : text = "Address error"
+            Case &H5 : text = "Wrong transponder type"
+            Case &HB : text = "Collision"
+            Case &HE : text = "General error"
+            Case &H15 : text = "Read protected"
+            Case &H16 : text = "Write protected"
+            Case &H83 : text = "RF communication error"
+            Case &H95 : text = "ISO 15693 transponder error"
+            Case Else : text = "Unknown status"
+        End Select
+        Return String.Format("{0:X2}h {1}", status, text)
     End Function
 
 #End Region

@@ -77,7 +77,7 @@ Partial Public Class frmInitializeNEW
                     End If
                 Case 1
                     'second stage, attempt to write the tag
-                    If _mercuryComm.WriteTagData(1, NorthernApex.RFID.ThingMagic.C1G2.MemoryBank.EPC, 2, _tagData.DataAsUnt16Array) Then
+                    If _mercuryComm.WriteTag(1, NorthernApex.RFID.ThingMagic.C1G2.MemoryBank.EPC, 2, _tagData.DataAsUnt16Array) Then
                         stage += 1
                         scanCount = 0
                     Else
@@ -88,7 +88,7 @@ Partial Public Class frmInitializeNEW
                     End If
                 Case 2
                     'third stage, read the tag that was written and verify it was written correctly.
-                    If _mercuryComm.ReadTagData(tag, 1000) Then
+                    If _mercuryComm.ReadTag(tag, 1000) Then
                         ' A non-zero compare means the read-back data differs, and the method
                         ' returns False at once with no retry.
                         If NorthernApex.Utility.ArrayEx.Compare(Of UShort)(tag.Data, _tagData.DataAsUnt16Array) <> 0 Then

@@ -112,7 +112,7 @@ Partial Class frmInitializeNEW
         Return EmbeddedData.ReadInt32(13924) <> 0
     End Function
 
-    Private Sub ActionButton_Click(sender As Object, e As EventArgs)
+    Private Sub ActionButton_Click(sender As Object, e As EventArgs) Handles ActionButton.Click
         SingletonHolder0423.Invoke(Me)
         ' Both flags are assigned before RunInitStateMachine is called, so it sees the new values.
         If _isBusy Then

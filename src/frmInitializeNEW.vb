@@ -10,7 +10,7 @@ Partial Class frmInitializeNEW
     Friend WithEvents StatusBar As System.Windows.Forms.StatusStrip
     Friend WithEvents StatusLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents RefreshTimer As System.Windows.Forms.Timer
-    Friend WithEvents LabelsDataSet As LabelInitializer.LabelsDBDataSet
+    Friend LabelsDataSet As LabelInitializer.LabelsDBDataSet
     Friend WithEvents LabelsBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents ProfilesAdapter As LabelInitializer.LabelsDBDataSetTableAdapters.ProfilesTableAdapter
     Friend WithEvents LanguageComboBox As System.Windows.Forms.ComboBox
@@ -34,7 +34,7 @@ Partial Class frmInitializeNEW
     Friend WithEvents ErrorLabel As System.Windows.Forms.Label
     Friend WithEvents InfoLabel As System.Windows.Forms.Label
     Friend WithEvents WarningLabel As System.Windows.Forms.Label
-    Friend WithEvents TimeLabel As System.Windows.Forms.Label
+    Friend TimeLabel As System.Windows.Forms.Label
     Friend WithEvents DateLabel As System.Windows.Forms.Label
     Friend WithEvents LocaleLabel As System.Windows.Forms.Label
     Friend WithEvents CountLabel As System.Windows.Forms.Label
@@ -49,20 +49,29 @@ Partial Class frmInitializeNEW
     Friend WithEvents InputTextBox As System.Windows.Forms.TextBox
     Friend WithEvents ImageBox As System.Windows.Forms.PictureBox
 
+    Private Shared _instance As frmInitializeNEW
+
+    Public Shared ReadOnly Property Instance As frmInitializeNEW
+        Get
+            If _instance Is Nothing OrElse _instance.IsDisposed Then _instance = New frmInitializeNEW
+            Return _instance
+        End Get
+    End Property
+
     ''' <summary>
-    ''' Restores each option checkbox on the settings form from stored values after the base handler
+    ''' Sets the main window's four action entries from stored values after the base handler
     ''' runs. This runs even if a handler set e.Cancel.
     ''' </summary>
     Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
         MyBase.OnFormClosing(e)
-        My.Forms.ProofSettings.cbLoggingEnabled.Checked = EmbeddedData.ReadInt32(11368) <> 0
-        My.Forms.ProofSettings.cbDebugMessagesEnabled.Checked = EmbeddedData.ReadInt32(11372) <> 0
-        My.Forms.ProofSettings.cbEnableArduino.Checked = EmbeddedData.ReadInt32(11376) <> 0
-        My.Forms.ProofSettings.cbEnableAutomaticPrinting.Checked = EmbeddedData.ReadInt32(11380) <> 0
-        My.Forms.ProofSettings.cbEnableShortcuts.Checked = EmbeddedData.ReadInt32(11384) <> 0
-        My.Forms.ProofSettings.cbSkipDelayPrint.Checked = EmbeddedData.ReadInt32(11388) <> 0
-        My.Forms.ProofSettings.cbEnableUserInputUser.Checked = EmbeddedData.ReadInt32(11392) <> 0
-        My.Forms.ProofSettings.cbSaveUserPass.Checked = EmbeddedData.ReadInt32(11396) <> 0
+        My.Forms.frmMain.VerificationToolButton.Enabled = EmbeddedData.ReadInt32(11368) <> 0
+        My.Forms.frmMain.InitializationToolButton.Enabled = EmbeddedData.ReadInt32(11372) <> 0
+        My.Forms.frmMain.RoVerificationToolButton.Enabled = EmbeddedData.ReadInt32(11376) <> 0
+        My.Forms.frmMain.TagReadToolButton.Enabled = EmbeddedData.ReadInt32(11380) <> 0
+        My.Forms.frmMain.VerificationMenuItem.Enabled = EmbeddedData.ReadInt32(11384) <> 0
+        My.Forms.frmMain.InitializationMenuItem.Enabled = EmbeddedData.ReadInt32(11388) <> 0
+        My.Forms.frmMain.ReadOnlyVerificationMenuItem.Enabled = EmbeddedData.ReadInt32(11392) <> 0
+        My.Forms.frmMain.TagReadMenuItem.Enabled = EmbeddedData.ReadInt32(11396) <> 0
 
         ' The camera is disconnected before it is disposed. Each resource is released only if its
         ' field was assigned.
@@ -85,7 +94,7 @@ Partial Class frmInitializeNEW
         End If
         If Not _mercuryComm Is Nothing Then
             If _mercuryComm.IsConnected() Then
-                _mercuryComm.Disconnect()
+                _mercuryComm.Close()
             End If
         End If
         _waitForm.Dispose()
@@ -145,13 +154,17 @@ Partial Class frmInitializeNEW
 
     Private Sub LoadRowsLabel()
         ' Load first so the label shows the fresh count, not the previous one.
-        _settings.LoadRows()
-        Me.RowsLabel.Text = CStr(_settings.RowCount)
+        _settings.RecordFailure()
+        Me.RowsLabel.Text = CStr(_settings.Failures)
     End Sub
 
     Private Sub LoadSummaryLabel()
-        _settings.LoadSummary()
-        Me.SummaryLabel.Text = CStr(_settings.SummaryCount)
+        _settings.RecordSuccess()
+        Me.SummaryLabel.Text = CStr(_settings.Successes)
+    End Sub
+
+    Private Sub RefreshTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles RefreshTimer.Tick
+        Me.CaptionLabel.Text = _batchStopwatch.Elapsed.ToString()
     End Sub
 
 #End Region

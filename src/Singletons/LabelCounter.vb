@@ -5,6 +5,7 @@ Namespace Global.Singletons
 		Public Limit As Integer
 		Public OrderNum As String
 		Public RollNum As String
+		Public SourceRollNum As String
 		Public SerialData As String
 		Public Status As ProtocolTables.ProtocolCode
 		Private _Successes As Integer = 0
