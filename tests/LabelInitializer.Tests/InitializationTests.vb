@@ -1,0 +1,32 @@
+Imports System.Data.SqlClient
+
+' Action > Initialization (frmInitializeNEW): the batch-count rule and the Tags row a started batch stores per label.
+Public Class InitializationTests
+
+    Private Shared ReadOnly ConnectionString As String = Configuration.ConfigurationManager.ConnectionStrings("LabelInitializer.My.MySettings.LabelsDBConnectionString").ConnectionString
+
+    <Fact>
+    Public Sub BatchEndsWhenPassedAndFailedLabelsReachTheCount()
+        Dim counter As New Singletons.LabelCounter With {.Limit = 2}
+        counter.RecordSuccess()
+        Assert.True(counter.HasRemaining)
+        counter.RecordFailure()
+        Assert.False(counter.HasRemaining)
+    End Sub
+
+    <Fact>
+    Public Sub EncodedLabelIsStoredWithTheBatchOrderRollAndSourceRoll()
+        Dim tagId = Guid.NewGuid().ToString("N").Substring(0, 16).ToUpperInvariant()
+        Dim counter As New Singletons.LabelCounter With {.Profile = New ProfileRecord With {.ProfileName = "Init"}, .OrderNum = "O-7", .RollNum = "R-3", .SourceRollNum = "S-1"}
+        Assert.True(New DBManager(ConnectionString).InsertTagActivityEntry(counter, tagId, "00000001"))
+        Using connection As New SqlConnection(ConnectionString), command As New SqlCommand("SELECT ProfileName, OrderNum, RollNum, SourceRollNum, SerialData FROM Tags WHERE TagID = @TagID", connection)
+            command.Parameters.AddWithValue("@TagID", tagId)
+            connection.Open()
+            Using reader = command.ExecuteReader()
+                Assert.True(reader.Read())
+                Assert.Equal({"Init", "O-7", "R-3", "S-1", "00000001"}, Enumerable.Range(0, 5).Select(Function(i) reader.GetString(i)).ToArray())
+            End Using
+        End Using
+    End Sub
+
+End Class
