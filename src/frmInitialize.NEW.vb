@@ -50,7 +50,7 @@ Partial Public Class frmInitializeNEW
 						Dim symbol As CvsSymbolicTag = _camera.SymbolicTags(_profileName & "VS_RF_Data")
 						Dim loc As CvsCellLocation = Nothing
 						If (symbol IsNot Nothing) Then
-							loc = symbol.Address
+							loc = symbol.CellLocation
 						Else
 							' A missing symbolic tag ends the run at once without using a
 							' retry.
@@ -61,7 +61,7 @@ Partial Public Class frmInitializeNEW
 							Dim cell As CvsCell = resultSet.Cells.Item(loc)
 							' error_message carries the OCR text into stage 1, where it is
 							' also logged if the match fails.
-							error_message = cell.Text
+							error_message = cell.Value
 							stage += 1
 							tries = 0
 						Else

@@ -30,7 +30,7 @@ Partial Public Class frmInitializeNEW
             Select Case stage
                 Case 0
                     _camera.ManualAcquire(True)
-                    Dim results As CvsResultSet = _camera.GetResults()
+                    Dim results As CvsResultSet = _camera.Results
 
                     If results IsNot Nothing Then
                         Dim newTag As CvsSymbolicTag = _camera.SymbolicTags(_selectedPort & ".LabelCode")
@@ -38,7 +38,7 @@ Partial Public Class frmInitializeNEW
                         Dim location As New CvsCellLocation
                         ' The image is shown before the tag check, so the operator sees the
                         ' picture even when the symbolic tag is missing.
-                        ImageBox.Image = results.Image.GetBitmap()
+                        ImageBox.Image = results.Image.ToBitmap()
 
                         If newTag IsNot Nothing Then
                             location = newTag.CellLocation
