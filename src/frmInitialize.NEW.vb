@@ -105,12 +105,12 @@ Partial Public Class frmInitializeNEW
 							tries = 0
 						Else
 							tries += 1
-							statusCode = CByte(_cprComm.Status)
+							statusCode = CByte(_cprComm.LastResponseFromReader)
 							Logger.Log(Logger.LogLevel.Error, LOGCAT & "Failed to write label data [ Transponder: {0}, Result Code: {1}, Reader Port: {2} ].", _transponders(0).ToString(), statusCode.ToString(), _cprComm.ID)
 						End If
 					Else
 						tries += 1
-						statusCode = CByte(_cprComm.Status)
+						statusCode = CByte(_cprComm.LastResponseFromReader)
 						Logger.Log(Logger.LogLevel.Error, LOGCAT & "Failed to select the tag [ Transponder: {0}, Result Code: {1}, Reader Port: {2} ].", _transponders(0).ToString(), statusCode.ToString(), _cprComm.ID)
 						ResultList.Items.Insert(0, "Failed to select the RFID tag. Retrying...")
 					End If
@@ -125,12 +125,12 @@ Partial Public Class frmInitializeNEW
 							tries = 0
 						Else
 							tries += 1
-							statusCode = CByte(_cprComm.Status)
+							statusCode = CByte(_cprComm.LastResponseFromReader)
 							Logger.Log(Logger.LogLevel.Error, LOGCAT & "Failed to write init command [ Transponder: {0}, Result Code: {1}, Reader Port: {2} ].", _transponders(0).ToString(), statusCode.ToString(), _cprComm.ID)
 						End If
 					Else
 						tries += 1
-						statusCode = CByte(_cprComm.Status)
+						statusCode = CByte(_cprComm.LastResponseFromReader)
 						Logger.Log(Logger.LogLevel.Error, LOGCAT & "Failed to select the tag [ Transponder: {0}, Result Code: {1}, Reader Port: {2} ].", _transponders(0).ToString(), statusCode.ToString(), _cprComm.ID)
 					End If
 
@@ -159,11 +159,11 @@ Partial Public Class frmInitializeNEW
 							Return False
 						End If
 						tries += 1
-						statusCode = CByte(_cprComm.Status)
+						statusCode = CByte(_cprComm.LastResponseFromReader)
 						Logger.Log(Logger.LogLevel.Error, LOGCAT & "Failed to read the tag [ Transponder: {0}, Result Code: {1}, Reader Port: {2} ].", _transponders(0).ToString(), statusCode.ToString(), _cprComm.ID)
 					Else
 						tries += 1
-						statusCode = CByte(_cprComm.Status)
+						statusCode = CByte(_cprComm.LastResponseFromReader)
 						Logger.Log(Logger.LogLevel.Error, LOGCAT & "Failed to select the tag [ Transponder: {0}, Result Code: {1}, Reader Port: {2} ].", _transponders(0).ToString(), statusCode.ToString(), _cprComm.ID)
 					End If
 			End Select

@@ -79,11 +79,11 @@ Partial Public Class frmInitializeNEW
                             attempt = 0
                         Else
                             attempt += 1
-                            Logger.Log(Logger.LogLevel.Warning, "Label {0}: writing the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.StatusText)
+                            Logger.Log(Logger.LogLevel.Warning, "Label {0}: writing the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
                         End If
                     Else
                         attempt += 1
-                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: selecting the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.StatusText)
+                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: selecting the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
                         ResultList.Items.Insert(0, "Transponder not found.")
                     End If
 
@@ -103,10 +103,10 @@ Partial Public Class frmInitializeNEW
                             Return False
                         End If
                         attempt += 1
-                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: reading the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.StatusText)
+                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: reading the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
                     Else
                         attempt += 1
-                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: selecting the transponder for verification failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.StatusText)
+                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: selecting the transponder for verification failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
                     End If
             End Select
         End While
