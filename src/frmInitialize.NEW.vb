@@ -12,6 +12,8 @@ Partial Public Class frmInitializeNEW
 
 #Region " INTELLIGENT CAMERA OCR "
 
+	Private Const LOGCAT As String = "Camera OCR: "
+
 	''' <summary>
 	''' Reads the OCR text, matches it with the label data and writes it to the RFID tag.
 	''' </summary>
@@ -36,7 +38,7 @@ Partial Public Class frmInitializeNEW
 		error_message = Nothing
 
 		' Loop until successful...
-		Do While tries < ScanSettingsHolder.Current.ScanRetries
+		Do While tries < _settings.Profile.ScanRetries
 			Dim statusCode As Byte
 			Select Case stage
 				Case 0
@@ -76,7 +78,7 @@ Partial Public Class frmInitializeNEW
 
 				Case 1
 					' Store the text and match it with the label data.
-					If (Not _dbManager.RetrieveiProofData(ScanSettingsHolder.Current.ProfileName, error_message, _proofData)) Then
+					If (Not _dbManager.RetrieveiProofData(_settings.Profile.ProfileName, error_message, _proofData)) Then
 						_constantText = _proofData.ID
 						' A stored TagId ends the run with success before any RFID write or
 						' verification.
@@ -147,7 +149,7 @@ Partial Public Class frmInitializeNEW
 								' Only the first two bytes of the init-command block are
 								' checked.
 								If (_readBuffer(32) = _initCommandBytes(0) AndAlso _readBuffer(33) = _initCommandBytes(1)) Then
-									_dbManager.UpdateiProofTable(ScanSettingsHolder.Current.ProfileName, _proofData, _transponders(0).ToString())
+									_dbManager.UpdateiProofTable(_settings.Profile.ProfileName, _proofData, _transponders(0).ToString())
 									Return True
 								End If
 								Logger.Log(Logger.LogLevel.Error, LOGCAT & "Init command not found on tag [ Transponder: {0} ].", _transponders(0).ToString())
