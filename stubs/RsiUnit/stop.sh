@@ -9,5 +9,4 @@ done
 sleep 0.3
 [ -f $RUN/rsiunit.port ] && [ -L "$(cat $RUN/rsiunit.port)" ] && rm -f "$(cat $RUN/rsiunit.port)"
 rm -f $RUN/rsiunit.port $RUN/rsiunit.end
-grep -q 'stubs/RsiUnit/start.sh' "$HOME/.mono/config" 2>/dev/null && rm -f "$HOME/.mono/config"
 exit 0
