@@ -10,6 +10,8 @@ Public Class frmMain
 
     Protected Overrides Sub OnLoad(e As System.EventArgs)
         MyBase.OnLoad(e)
+        ' The logo panel fills the client area too; behind the MDI client it leaves the child windows visible.
+        Me.MainPanel.SendToBack()
         Logger.Initialize()
         ' Runs after MyBase.OnLoad, so any Load handler runs before the logger exists. Initialize
         ' must come before the settings update, which sets the level to Debug.
