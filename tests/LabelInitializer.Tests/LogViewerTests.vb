@@ -3,8 +3,7 @@ Public Class LogViewerTests
     Private ReadOnly _other As String = "L" & Guid.NewGuid().ToString("N").Substring(0, 20)
 
     Shared Sub New()
-        Dim settings = CType(GetType(frmLogViewer).Assembly.GetType("LabelInitializer.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
-        settings("LabelsDBConnectionString") = ConnectionString
+        LabelInitializer.My.Settings("LabelsDBConnectionString") = ConnectionString
     End Sub
 
     Private Shared ReadOnly Property ConnectionString As String

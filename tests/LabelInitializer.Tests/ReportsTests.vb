@@ -2,8 +2,7 @@ Public Class ReportsTests
     Private ReadOnly _profile As String = "R" & Guid.NewGuid().ToString("N").Substring(0, 20)
 
     Shared Sub New()
-        Dim settings = CType(GetType(frmRptViewer).Assembly.GetType("LabelInitializer.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
-        settings("LabelsDBConnectionString") = ConnectionString
+        LabelInitializer.My.Settings("LabelsDBConnectionString") = ConnectionString
     End Sub
 
     Private Shared ReadOnly Property ConnectionString As String
