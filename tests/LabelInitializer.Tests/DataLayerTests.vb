@@ -3,10 +3,7 @@ Imports LabelInitializer.LabelsDBDataSetTableAdapters
 Public Class DataLayerTests
 
     Shared Sub New()
-        ' Under the test host Mono's settings provider finds no entry assembly and so no config file:
-        ' the program's connection string is handed over from the test config.
-        Dim settings = CType(GetType(LabelsDBDataSet).Assembly.GetType("LabelInitializer.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
-        settings("LabelsDBConnectionString") = Configuration.ConfigurationManager.ConnectionStrings("LabelInitializer.My.MySettings.LabelsDBConnectionString").ConnectionString
+        UseProgramConnection()
     End Sub
 
     Private Shared Function FindProfile(name As String) As LabelsDBDataSet.ProfilesRow

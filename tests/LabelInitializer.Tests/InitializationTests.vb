@@ -3,8 +3,6 @@ Imports System.Data.SqlClient
 ' Action > Initialization (frmInitializeNEW): the batch-count rule and the Tags row a started batch stores per label.
 Public Class InitializationTests
 
-    Private Shared ReadOnly ConnectionString As String = Configuration.ConfigurationManager.ConnectionStrings("LabelInitializer.My.MySettings.LabelsDBConnectionString").ConnectionString
-
     <Fact>
     Public Sub BatchEndsWhenPassedAndFailedLabelsReachTheCount()
         Dim counter As New Singletons.LabelCounter With {.Limit = 2}
@@ -18,7 +16,10 @@ Public Class InitializationTests
     Public Sub EncodedLabelIsStoredWithTheBatchOrderRollAndSourceRoll()
         Dim tagId = Guid.NewGuid().ToString("N").Substring(0, 16).ToUpperInvariant()
         Dim counter As New Singletons.LabelCounter With {.Profile = New ProfileRecord With {.ProfileName = "Init"}, .OrderNum = "O-7", .RollNum = "R-3", .SourceRollNum = "S-1"}
-        Assert.True(New DBManager(ConnectionString).InsertTagActivityEntry(counter, tagId, "00000001"))
+        Dim db As New DBManager(ConnectionString)
+        Assert.False(db.IsTagEncoded("Init", tagId))
+        Assert.True(db.InsertTagActivityEntry(counter, tagId, "00000001"))
+        Assert.True(db.IsTagEncoded("Init", tagId))
         Using connection As New SqlConnection(ConnectionString), command As New SqlCommand("SELECT ProfileName, OrderNum, RollNum, SourceRollNum, SerialData FROM Tags WHERE TagID = @TagID", connection)
             command.Parameters.AddWithValue("@TagID", tagId)
             connection.Open()

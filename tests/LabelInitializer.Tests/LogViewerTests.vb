@@ -3,14 +3,8 @@ Public Class LogViewerTests
     Private ReadOnly _other As String = "L" & Guid.NewGuid().ToString("N").Substring(0, 20)
 
     Shared Sub New()
-        LabelInitializer.My.Settings("LabelsDBConnectionString") = ConnectionString
+        UseProgramConnection()
     End Sub
-
-    Private Shared ReadOnly Property ConnectionString As String
-        Get
-            Return Configuration.ConfigurationManager.ConnectionStrings("LabelInitializer.My.MySettings.LabelsDBConnectionString").ConnectionString
-        End Get
-    End Property
 
     Public Sub New()
         Using connection As New SqlClient.SqlConnection(ConnectionString)

@@ -3,9 +3,7 @@ Imports LabelInitializer.LabelsDBDataSetTableAdapters
 Public Class ProfilesTests
 
     Shared Sub New()
-        ' Under the test host Mono's settings provider finds no config file: hand over the connection string.
-        Dim settings = CType(GetType(LabelsDBDataSet).Assembly.GetType("LabelInitializer.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
-        settings("LabelsDBConnectionString") = Configuration.ConfigurationManager.ConnectionStrings("LabelInitializer.My.MySettings.LabelsDBConnectionString").ConnectionString
+        UseProgramConnection()
     End Sub
 
     Private Shared Function NewName() As String
