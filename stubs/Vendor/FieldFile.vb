@@ -1,4 +1,4 @@
-' Stands in for what is in front of the readers and the camera: the plain text "field file" (syntax in FIELD.md)
+' Stands in for what is in front of the readers and the camera: the plain text "field file" (syntax in the README)
 ' that the FEIG, ThingMagic and In-Sight stand-ins read on every operation and write back after a change.
 Imports System.IO
 
