@@ -97,6 +97,15 @@ Public Class frmMain
         profiles.Show()
     End Sub
 
+    ''' <summary>
+    ''' Closing an action window re-enables the four entry points together.
+    ''' </summary>
+    Friend Sub EnableActionEntries()
+        For Each entry As ToolStripItem In New ToolStripItem() {VerificationToolButton, InitializationToolButton, RoVerificationToolButton, TagReadToolButton, VerificationMenuItem, InitializationMenuItem, ReadOnlyVerificationMenuItem, TagReadMenuItem}
+            entry.Enabled = True
+        Next
+    End Sub
+
     Private Sub ReadVerify_Click(sender As Object, e As EventArgs) Handles ReadOnlyVerificationMenuItem.Click, RoVerificationToolButton.Click
         Me.VerificationToolButton.Enabled = False
         Me.InitializationToolButton.Enabled = False

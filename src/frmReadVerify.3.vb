@@ -44,14 +44,7 @@ Partial Public Class frmReadVerify
         My.Settings.CountVerifies = False
         My.Settings.CountPasses = False
         My.Settings.CountFails = False
-        My.Forms.frmMain.VerificationToolButton.Enabled = True
-        My.Forms.frmMain.InitializationToolButton.Enabled = True
-        My.Forms.frmMain.RoVerificationToolButton.Enabled = True
-        My.Forms.frmMain.TagReadToolButton.Enabled = True
-        My.Forms.frmMain.VerificationMenuItem.Enabled = True
-        My.Forms.frmMain.InitializationMenuItem.Enabled = True
-        My.Forms.frmMain.ReadOnlyVerificationMenuItem.Enabled = True
-        My.Forms.frmMain.TagReadMenuItem.Enabled = True
+        My.Forms.frmMain.EnableActionEntries()
 
         ' Each reader is disconnected only if it was created and is connected. The Mercury reader
         ' is created only by DetectBaudRate.

@@ -59,14 +59,7 @@ Partial Public Class frmVerify
         'RemoveHandler ThingMagicRFIDData.WriteFailed, AddressOf ThingMagicRFIDData_WriteFailed
         ' A running verification ends at its next pass.
         _isBusy = True
-        My.Forms.frmMain.VerificationToolButton.Enabled = True
-        My.Forms.frmMain.InitializationToolButton.Enabled = True
-        My.Forms.frmMain.RoVerificationToolButton.Enabled = True
-        My.Forms.frmMain.TagReadToolButton.Enabled = True
-        My.Forms.frmMain.VerificationMenuItem.Enabled = True
-        My.Forms.frmMain.InitializationMenuItem.Enabled = True
-        My.Forms.frmMain.ReadOnlyVerificationMenuItem.Enabled = True
-        My.Forms.frmMain.TagReadMenuItem.Enabled = True
+        My.Forms.frmMain.EnableActionEntries()
 
         ' The port is closed only when a connection object exists and is open, so closing a form
         ' that never opened the port skips this step.
