@@ -15,6 +15,8 @@ Public Class LR200Tests
         UseField("hf-port " & Port)
         LabelInitializer.My.Settings.LR200ReaderPort = ""
         LabelInitializer.My.Settings.MaxBlocksPerWriteLR200 = 16
+        ' A fresh main window, whatever an earlier test left open in the last one.
+        LabelInitializer.My.Forms.frmMain = Nothing
         Dim main = LabelInitializer.My.Forms.frmMain
         main.Show()
         main.Tilr200MenuItem.PerformClick()

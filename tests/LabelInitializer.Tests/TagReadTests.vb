@@ -14,6 +14,8 @@ Public Class TagReadTests
     Public Sub ReadCountsEachTagUntilStopAndClosingReenablesTheActionEntries()
         UseField("hf-port " & Port, "hf E004010000000001", "hf E004010000000002", "hf E004010000000003")
         LabelInitializer.My.Settings.LR200ReaderPort = Port
+        ' A fresh main window, whatever an earlier test left open in the last one.
+        LabelInitializer.My.Forms.frmMain = Nothing
         Dim main = LabelInitializer.My.Forms.frmMain
         main.Show()
         main.TagReadMenuItem.PerformClick()

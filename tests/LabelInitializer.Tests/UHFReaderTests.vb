@@ -14,6 +14,8 @@ Public Class UHFReaderTests
     Public Sub AutoFindsTheReaderAt115200AndTheSavedPortIsSelectedOnReopen()
         UseField("uhf-port " & Port & " 115200")
         LabelInitializer.My.Settings.RFIDReaderPort = ""
+        ' A fresh main window, whatever an earlier test left open in the last one.
+        LabelInitializer.My.Forms.frmMain = Nothing
         Dim main = LabelInitializer.My.Forms.frmMain
         main.Show()
         main.UhfReaderMenuItem.PerformClick()
