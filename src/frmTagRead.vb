@@ -31,14 +31,7 @@ Public Class frmTagRead
         ' Ends the ReadTags loop after its current pass.
         mStopScanning = True
         ' Restore the main window's action entries
-        My.Forms.frmMain.VerificationToolButton.Enabled = True
-        My.Forms.frmMain.InitializationToolButton.Enabled = True
-        My.Forms.frmMain.RoVerificationToolButton.Enabled = True
-        My.Forms.frmMain.TagReadToolButton.Enabled = True
-        My.Forms.frmMain.VerificationMenuItem.Enabled = True
-        My.Forms.frmMain.InitializationMenuItem.Enabled = True
-        My.Forms.frmMain.ReadOnlyVerificationMenuItem.Enabled = True
-        My.Forms.frmMain.TagReadMenuItem.Enabled = True
+        My.Forms.frmMain.EnableActionEntries()
         ' Close the reader (if we haven't already)
         If Not (mPRComm Is Nothing) Then
             If mPRComm.IsOpen Then

@@ -1,5 +1,4 @@
 ' File > Setup > LR2000 (frmLR200) against the FEIG reader stand-in and a field file the test writes.
-<Collection("Field file")>
 Public Class LR200Tests
 
     Private Shared ReadOnly Port As String = IO.Ports.SerialPort.GetPortNames().Max()

@@ -1,5 +1,4 @@
 ' Action > Tag Read (frmTagRead) against the FEIG reader stand-in and a field file the test writes.
-<Collection("Field file")>
 Public Class TagReadTests
 
     Private Shared ReadOnly Port As String = IO.Ports.SerialPort.GetPortNames().Min()

@@ -1,5 +1,4 @@
 ' File > Setup > 6C/G (frmUHFReader) against the ThingMagic reader stand-in and a field file the test writes.
-<Collection("Field file")>
 Public Class UHFReaderTests
 
     Private Shared ReadOnly Port As String = IO.Ports.SerialPort.GetPortNames().Max()
