@@ -71,7 +71,7 @@ Partial Public Class frmInitialize
                     End If
 
                 Case 1
-                    Dim tmpValid As Boolean = _database.RetrieveiProofData(_errorText, labelToCheck, _proofData)
+                    Dim tmpValid As Boolean = Not _database.RetrieveiProofData(_errorText, labelToCheck, _proofData)
 
                     If tmpValid Then
                         _labelText = _proofData.ToString

@@ -116,26 +116,10 @@ Partial Public Class frmInitializeNEW
     End Function
 
     ''' <summary>
-    ''' The reader's status byte as text for the log, with its number.
+    ''' The reader's status byte for the log; its meaning follows in the reader's error message.
     ''' </summary>
     Private Function GetStatusText(ByVal status As Byte) As String
-        Dim text As String
-        Select Case status
-            Case &H0 : text = "OK"
-            Case &H1 : text = "No transponder"
-            Case &H2 : text = "Data false"
-            Case &H3 : text = "Write error"
-            Case &H4 : text = "Address error"
-            Case &H5 : text = "Wrong transponder type"
-            Case &HB : text = "Collision"
-            Case &HE : text = "General error"
-            Case &H15 : text = "Read protected"
-            Case &H16 : text = "Write protected"
-            Case &H83 : text = "RF communication error"
-            Case &H95 : text = "ISO 15693 transponder error"
-            Case Else : text = "Unknown status"
-        End Select
-        Return String.Format("{0:X2}h {1}", status, text)
+        Return String.Format("status {0:X2}h", status)
     End Function
 
 #End Region

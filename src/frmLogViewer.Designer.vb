@@ -309,6 +309,7 @@ Partial Class frmLogViewer
         CType(Me.LogTableDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LogTableBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LabelsDBDataSet, System.ComponentModel.ISupportInitialize).EndInit()
+        ' After EndInit: Mono's BindingSource refuses a sort before its list is bound.
         Me.LogTableBindingSource.Sort = "recID DESC"
         Me.FilterGroupBox.ResumeLayout(False)
         Me.FilterGroupBox.PerformLayout()

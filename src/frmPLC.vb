@@ -9,7 +9,7 @@ Public Class frmPLC
 
     Public Shared ReadOnly Property Instance As frmPLC
         Get
-            If _instance Is Nothing OrElse _instance.IsDisposed Then _instance = New frmPLC()
+            If _instance Is Nothing OrElse _instance.IsDisposed Then _instance = New frmPLC
             Return _instance
         End Get
     End Property

@@ -139,6 +139,7 @@ Partial Class frmProfiles
                         End Using
                     Catch ex As Exception
                     End Try
+                    ' The profile also leaves the list; the next Save deletes its row from the table.
                     ProfilesBindingSource.RemoveCurrent()
 
                 End If

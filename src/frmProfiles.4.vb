@@ -11,6 +11,7 @@ Partial Public Class frmProfiles
     ''' </summary>
     Private Sub OnPositionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfilesBindingSource.PositionChanged
         If _isFeatureEnabled = True Then Return
+        ' Mono raises PositionChanged at -1 while the list refills; there is no current row then.
         If ProfilesBindingSource.Position < 0 Then Return
         Dim _currentProfile As LabelsDBDataSet.ProfilesRow = CType(Singletons.StaticHolder053.Invoke(CType(Singletons.StaticHolder052.Invoke(ProfilesBindingSource), System.Data.DataRowView)), LabelsDBDataSet.ProfilesRow)
         ' The ID box state and description are reset before the tag-kind tests, so any branch that

@@ -43,6 +43,7 @@ Partial Class frmProfiles
             .AddNewItem = Me.AddNewButton
             .BindingSource = Me.ProfilesBindingSource
         End With
+        ' Mono's AddNew leaves the position where it was; the new row is the last one.
         AddHandler Me.AddNewButton.Click, Sub() Me.ProfilesBindingSource.MoveLast()
 
         Me.OptionsGroup = New System.Windows.Forms.GroupBox() With {.Text = "Search", .Bounds = New System.Drawing.Rectangle(4, 30, 210, 380)}

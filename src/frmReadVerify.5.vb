@@ -171,10 +171,9 @@ Partial Public Class frmReadVerify
     End Function
 
     ''' <summary>
-    ''' Reads label after label until Stop, the roll quantity or too many labels in a row without a
-    ''' new tag: WaitForTag leaves the ID of the tag it read in _defaultValue, so an ID other than the
-    ''' last one is a verified tag and a pass without one a missed tag. The label unit marks the
-    ''' label good or bad, and the next label is waited for.
+    ''' Reads label after label until Stop, the roll quantity or MaxSequential labels in a row without
+    ''' a new tag. WaitForTag leaves the ID it read in _defaultValue, so an ID other than the last one
+    ''' is a verified tag.
     ''' </summary>
     Private Sub RunVerification()
         Dim verified As Boolean

@@ -281,6 +281,7 @@ Partial Class frmRptViewer
         CType(Me.TagDetailBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ProfilesBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LabelsDBDataSet, System.ComponentModel.ISupportInitialize).EndInit()
+        ' After EndInit: Mono's BindingSource refuses a sort before its list is bound.
         Me.ProfilesBindingSource.Sort = "ProfileName"
         CType(Me.OrdersBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.RollsBindingSource, System.ComponentModel.ISupportInitialize).EndInit()

@@ -32,6 +32,12 @@ Public Class frmTagRead
         mStopScanning = True
         ' Restore the main window's action entries
         My.Forms.frmMain.EnableActionEntries()
+        ' Puts the settings window back on C270.
+        ' (The main window has no tag-type choice to put back.)
+        'My.Forms.ProofSettings.rdoC270.Checked = True
+        'My.Forms.ProofSettings.rdoLegacy.Checked = False
+        'My.Forms.ProofSettings.rdoLocation.Checked = False
+        'My.Forms.ProofSettings.rdoProduct.Checked = False
         ' Close the reader (if we haven't already)
         If Not (mPRComm Is Nothing) Then
             If mPRComm.IsOpen Then

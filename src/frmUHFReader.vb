@@ -10,6 +10,7 @@ Public Class frmUHFReader
             Return _instance
         End Get
     End Property
+
     ''' <summary>
     ''' Baud rates are tried in this order and the first one that connects wins, so each rate ahead
     ''' of the reader's real rate costs one failed connect attempt.

@@ -193,10 +193,8 @@ Partial Public Class frmVerify
     End Function
 
     ''' <summary>
-    ''' Verifies label after label until Stop, Pause, the roll quantity or too many failed labels in
-    ''' a row: a new tag under the reader is looked up in Tags, the UID it answers with is compared
-    ''' with the stored one and its verified time stored; the label device marks the label good or
-    ''' bad, and the next label is waited for.
+    ''' Verifies label after label until Stop, Pause, the roll quantity or MaxSequential failed
+    ''' labels in a row.
     ''' </summary>
     Private Sub RunVerification()
         Dim passed As Boolean
@@ -255,8 +253,7 @@ Partial Public Class frmVerify
     End Sub
 
     Private Sub SaveLogEntry()
-        LabelsData.LogTable.AddLogTableRow(_profileName, "Verify", SearchBox.Text, _labelSpeedSetting, _labelLengthSetting, Now, _pauseStopwatch.Elapsed.ToString())
-        LogTableAdapter.Update(LabelsData.LogTable)
+        LogTableAdapter.Insert(_profileName, "Verify", SearchBox.Text, _labelSpeedSetting, _labelLengthSetting, Now, _pauseStopwatch.Elapsed.ToString())
     End Sub
 
 #End Region
