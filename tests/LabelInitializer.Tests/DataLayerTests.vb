@@ -6,37 +6,9 @@ Public Class DataLayerTests
         UseProgramConnection()
     End Sub
 
-    Private Shared Function FindProfile(name As String) As LabelsDBDataSet.ProfilesRow
-        Dim data As New LabelsDBDataSet()
-        Call New ProfilesTableAdapter().Fill(data.Profiles)
-        Return data.Profiles.FirstOrDefault(Function(r) r.ProfileName = name)
-    End Function
-
-    <Fact>
-    Public Sub ProfileIsAddedChangedAndDeleted()
-        Dim name As String = "T" & Guid.NewGuid().ToString("N")
-        Dim data As New LabelsDBDataSet()
-        Dim adapter As New ProfilesTableAdapter()
-        adapter.Fill(data.Profiles)
-
-        Dim row = data.Profiles.AddProfilesRow(name, Nothing, "HF", 50, 10, 3, 2, 500, 20, False, Nothing, 0, 8, Nothing, "00112233")
-        Assert.Equal(1, adapter.Update(data.Profiles))
-        Assert.Equal(FindProfile(name).ProfileID, row.ProfileID)
-
-        row.LabelSpeed = 42
-        row.ProfileDescription = "changed"
-        Assert.Equal(1, adapter.Update(data.Profiles))
-        Assert.Equal(42, FindProfile(name).LabelSpeed)
-        Assert.Equal("changed", FindProfile(name).ProfileDescription)
-
-        row.Delete()
-        Assert.Equal(1, adapter.Update(data.Profiles))
-        Assert.Null(FindProfile(name))
-    End Sub
-
     <Fact>
     Public Sub ProfileChangedElsewhereIsNotOverwritten()
-        Dim name As String = "T" & Guid.NewGuid().ToString("N")
+        Dim name As String = UniqueName("T")
         Dim mine As New LabelsDBDataSet()
         Dim adapter As New ProfilesTableAdapter()
         Dim row = mine.Profiles.AddProfilesRow(name, Nothing, "HF", 50, 10, 3, 2, 500, 20, False, Nothing, 0, 8, Nothing, "00")
@@ -49,7 +21,7 @@ Public Class DataLayerTests
 
         row.ScanRetries = 5
         Assert.Throws(Of DBConcurrencyException)(Sub() adapter.Update(mine.Profiles))
-        Assert.Equal(9, FindProfile(name).ScanRetries)
+        Assert.Equal(9, SavedProfile(name).ScanRetries)
 
         mine.Profiles.Clear()
         adapter.Fill(mine.Profiles)
@@ -59,7 +31,7 @@ Public Class DataLayerTests
 
     <Fact>
     Public Sub LogRowIsAddedWithPercentFailed()
-        Dim profile As String = "T" & Guid.NewGuid().ToString("N").Substring(0, 20)
+        Dim profile As String = UniqueName("T")
         Dim data As New LabelsDBDataSet()
         Dim row = data.LogTable.NewLogTableRow()
         row.ProfileName = profile

@@ -3,21 +3,12 @@ Public Class LR200Tests
 
     Private Shared ReadOnly Port As String = IO.Ports.SerialPort.GetPortNames().Max()
 
-    Private Shared Sub UseField(ParamArray lines() As String)
-        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "lr200-field.txt")
-        IO.File.WriteAllLines(path, lines)
-        Environment.SetEnvironmentVariable("LABELINIT_FIELD", path)
-    End Sub
-
     <Fact>
     Public Sub AutoConfigFindsTheReaderAndOkSavesItsPortAndBlocks()
         UseField("hf-port " & Port)
         LabelInitializer.My.Settings.LR200ReaderPort = ""
         LabelInitializer.My.Settings.MaxBlocksPerWriteLR200 = 16
-        ' A fresh main window, whatever an earlier test left open in the last one.
-        LabelInitializer.My.Forms.frmMain = Nothing
-        Dim main = LabelInitializer.My.Forms.frmMain
-        main.Show()
+        Dim main = ShownMainWindow()
         main.Tilr200MenuItem.PerformClick()
         Dim setup = frmLR200.Instance
         setup.AutoConfigButton.PerformClick()

@@ -1,6 +1,6 @@
 Public Class LogViewerTests
-    Private ReadOnly _profile As String = "L" & Guid.NewGuid().ToString("N").Substring(0, 20)
-    Private ReadOnly _other As String = "L" & Guid.NewGuid().ToString("N").Substring(0, 20)
+    Private ReadOnly _profile As String = UniqueName("L")
+    Private ReadOnly _other As String = UniqueName("L")
 
     Shared Sub New()
         UseProgramConnection()

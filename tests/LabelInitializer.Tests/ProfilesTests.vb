@@ -1,18 +1,8 @@
-Imports LabelInitializer.LabelsDBDataSetTableAdapters
-
 Public Class ProfilesTests
 
     Shared Sub New()
         UseProgramConnection()
     End Sub
-
-    Private Shared Function NewName() As String
-        Return "T" & Guid.NewGuid().ToString("N").Substring(0, 12)
-    End Function
-
-    Private Shared Function SavedRow(name As String) As LabelsDBDataSet.ProfilesRow
-        Return New ProfilesTableAdapter().GetData().SingleOrDefault(Function(r) r.ProfileName = name)
-    End Function
 
     Private Shared Sub AddSavedProfile(frm As frmProfiles, name As String, readOnlyProfile As Boolean)
         frm.LabelsData.Profiles.AddProfilesRow(name, "", "ISO", 100, 20, 5, 3, 500, 0, readOnlyProfile, Nothing, 0, 0, Nothing, "")
@@ -22,7 +12,7 @@ Public Class ProfilesTests
 
     <Fact>
     Public Sub EditedProfileIsSavedAndReadBack()
-        Dim name = NewName()
+        Dim name = UniqueName("T")
         Using frm As New frmProfiles()
             frm.Show()
             AddSavedProfile(frm, name, False)
@@ -30,14 +20,14 @@ Public Class ProfilesTests
             frm.ColorTextBox.Text = "120"
             frm.SaveItemButton.PerformClick()
         End Using
-        Dim row = SavedRow(name)
+        Dim row = SavedProfile(name)
         Assert.Equal("edited", row.ProfileDescription)
         Assert.Equal(120, row.LabelLength)
     End Sub
 
     <Fact>
     Public Sub DeleteAsksTwiceAndRefusesAReadOnlyProfile()
-        Dim removable = NewName(), kept = NewName()
+        Dim removable = UniqueName("T"), kept = UniqueName("T")
         Dim prompts = 0
         Using frm As New frmProfiles(), answer As New Timer() With {.Interval = 200}
             frm.Show()
@@ -57,8 +47,8 @@ Public Class ProfilesTests
             Assert.Equal(2, prompts)
             frm.SaveItemButton.PerformClick()
         End Using
-        Assert.Null(SavedRow(removable))
-        Assert.NotNull(SavedRow(kept))
+        Assert.Null(SavedProfile(removable))
+        Assert.NotNull(SavedProfile(kept))
     End Sub
 
     <Fact>

@@ -1,5 +1,5 @@
 Public Class ReportsTests
-    Private ReadOnly _profile As String = "R" & Guid.NewGuid().ToString("N").Substring(0, 20)
+    Private ReadOnly _profile As String = UniqueName("R")
 
     Shared Sub New()
         UseProgramConnection()
@@ -38,6 +38,7 @@ Public Class ReportsTests
             Assert.Equal({"R1", "R2"}, viewer.TagDetails.Rolls.Select(Function(r) r.RollNum).OrderBy(Function(r) r))
             Assert.Equal({"E00401", "E00402", "E00403", "E00404"}, viewer.TagDetails.Tags.Select(Function(r) r.TagID).OrderBy(Function(t) t))
             viewer.OrderDetailReportRadio.Checked = True
+            Assert.Equal("LabelInitializer.OrderDetailReport.rdlc", viewer.ReportDisplay.LocalReport.ReportEmbeddedResource)
         End Using
     End Sub
 

@@ -3,20 +3,11 @@ Public Class TagReadTests
 
     Private Shared ReadOnly Port As String = IO.Ports.SerialPort.GetPortNames().Min()
 
-    Private Shared Sub UseField(ParamArray lines() As String)
-        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "tagread-field.txt")
-        IO.File.WriteAllLines(path, lines)
-        Environment.SetEnvironmentVariable("LABELINIT_FIELD", path)
-    End Sub
-
     <Fact>
     Public Sub ReadCountsEachTagUntilStopAndClosingReenablesTheActionEntries()
         UseField("hf-port " & Port, "hf E004010000000001", "hf E004010000000002", "hf E004010000000003")
         LabelInitializer.My.Settings.LR200ReaderPort = Port
-        ' A fresh main window, whatever an earlier test left open in the last one.
-        LabelInitializer.My.Forms.frmMain = Nothing
-        Dim main = LabelInitializer.My.Forms.frmMain
-        main.Show()
+        Dim main = ShownMainWindow()
         main.TagReadMenuItem.PerformClick()
         Dim tagRead = frmTagRead.Instance
         Dim ticks = 0

@@ -3,20 +3,11 @@ Public Class UHFReaderTests
 
     Private Shared ReadOnly Port As String = IO.Ports.SerialPort.GetPortNames().Max()
 
-    Private Shared Sub UseField(ParamArray lines() As String)
-        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "uhf-field.txt")
-        IO.File.WriteAllLines(path, lines)
-        Environment.SetEnvironmentVariable("LABELINIT_FIELD", path)
-    End Sub
-
     <Fact>
     Public Sub AutoFindsTheReaderAt115200AndTheSavedPortIsSelectedOnReopen()
         UseField("uhf-port " & Port & " 115200")
         LabelInitializer.My.Settings.RFIDReaderPort = ""
-        ' A fresh main window, whatever an earlier test left open in the last one.
-        LabelInitializer.My.Forms.frmMain = Nothing
-        Dim main = LabelInitializer.My.Forms.frmMain
-        main.Show()
+        Dim main = ShownMainWindow()
         main.UhfReaderMenuItem.PerformClick()
         Dim setup = frmUHFReader.Instance
         setup.BtnAutoConfig.PerformClick()
