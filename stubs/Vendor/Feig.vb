@@ -1,7 +1,8 @@
-' Stands in for the FEIG HF (ISO 15693) reader library NorthernApex.RFID.FEIG: CPRComm on a serial port, its
+' Stands in for the HF (ISO 15693) reader library NorthernApex.RFID.FEIG: CPRComm on a serial port, its
 ' transponder and system-info types and Helpers. The reader sits on the field file's hf-port and sees its hf tags.
 Imports System.IO
 Imports System.IO.Ports
+Imports NorthernApex.Utility
 
 Namespace NorthernApex.RFID.FEIG
 
@@ -57,7 +58,7 @@ Namespace NorthernApex.RFID.FEIG
         Friend Sub New(line As FieldLine)
             Me.Line = line
             Data = New OBIDComm.ISOTransponderData(line.Words(1).ToUpperInvariant())
-            Memory = FieldFile.HexToBytes(If(line.Words.Length > 2, line.Words(2), ""))
+            Memory = If(line.Words.Length > 2, line.Words(2), "").AsHexBytes()
             ' A memory that ends inside a block is filled up with zero bytes.
             ReDim Preserve Memory(CInt(Math.Ceiling(Memory.Length / BlockSize)) * BlockSize - 1)
             For Each word In line.Words.Skip(3)
@@ -77,7 +78,7 @@ Namespace NorthernApex.RFID.FEIG
         End Property
 
         Friend Sub Save(field As FieldFile)
-            field.Store(Line.Index, String.Format("hf {0} {1} afi={2:X2}{3}", Data.UID, FieldFile.ToHex(Memory), Afi,
+            field.Store(Line.Index, String.Format("hf {0} {1} afi={2:X2}{3}", Data.UID, ArrayEx.AsString(Memory, "X2", ""), Afi,
                                                    If(Locked.Count > 0, " locked=" & String.Join(",", Locked), "")))
         End Sub
     End Class
@@ -156,7 +157,7 @@ Namespace NorthernApex.RFID.FEIG
                 Return True
             End If
             Dim line = StoredConfig(FieldFile.Load(), block)
-            data = If(line Is Nothing, New Byte(ConfigSize - 1) {}, FieldFile.HexToBytes(line.Words(2)))
+            data = If(line Is Nothing, New Byte(ConfigSize - 1) {}, line.Words(2).AsHexBytes())
             Array.Copy(data, buffer, Math.Min(buffer.Length, data.Length))
             Return True
         End Function
@@ -184,7 +185,7 @@ Namespace NorthernApex.RFID.FEIG
             End If
             Dim field = FieldFile.Load()
             Dim line = StoredConfig(field, block)
-            field.Store(If(line Is Nothing, -1, line.Index), String.Format("hf-cfg {0} {1}", block, FieldFile.ToHex(data)))
+            field.Store(If(line Is Nothing, -1, line.Index), String.Format("hf-cfg {0} {1}", block, ArrayEx.AsString(data, "X2", "")))
             Return True
         End Function
 

@@ -1,5 +1,5 @@
 ' Stands in for what is in front of the readers and the camera: the plain text "field file" (syntax in the README)
-' that the FEIG, ThingMagic and In-Sight stand-ins read on every operation and write back after a change.
+' that the FEIG, ThingMagic and InSight stand-ins read on every operation and write back after a change.
 Imports System.IO
 
 Friend NotInheritable Class FieldFile
@@ -39,15 +39,6 @@ Friend NotInheritable Class FieldFile
         If index < 0 Then _lines.Add(text) Else _lines(index) = text
         File.WriteAllLines(FilePath, _lines)
     End Sub
-
-    Friend Shared Function HexToBytes(hex As String) As Byte()
-        If hex.Length Mod 2 <> 0 Then Throw New FormatException("Field file: odd number of hex digits in " & hex)
-        Return Enumerable.Range(0, hex.Length \ 2).Select(Function(i) Convert.ToByte(hex.Substring(i * 2, 2), 16)).ToArray()
-    End Function
-
-    Friend Shared Function ToHex(data As IEnumerable(Of Byte)) As String
-        Return String.Concat(data.Select(Function(b) b.ToString("X2")))
-    End Function
 End Class
 
 Friend Class FieldLine

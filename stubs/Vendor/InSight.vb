@@ -1,4 +1,4 @@
-' Stands in for the Cognex In-Sight camera SDK (Cognex.InSight): the camera answers when the field file names its
+' Stands in for the camera SDK Cognex.InSight: the camera answers when the field file names its
 ' job's symbolic tags (camera-tag lines); each acquisition reads the next camera line as the label text.
 Imports System.Drawing
 

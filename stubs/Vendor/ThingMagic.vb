@@ -1,5 +1,7 @@
-' Stands in for the ThingMagic Mercury UHF (EPC Gen2) reader library NorthernApex.RFID.ThingMagic: MercuryComm,
+' Stands in for the UHF (EPC Gen2) reader library NorthernApex.RFID.ThingMagic: MercuryComm,
 ' its enums and C1G2.RFIDTag. The reader sits on the field file's uhf-port at its baud rate and sees its uhf tags.
+Imports NorthernApex.Utility
+
 Namespace NorthernApex.RFID.ThingMagic
 
     Public Enum RegionCodes
@@ -35,13 +37,12 @@ Namespace NorthernApex.RFID.ThingMagic
                 Me.EPC = epc
             End Sub
 
-            ''' <summary>The EPC words.</summary>
             Public ReadOnly Property EPC As UShort()
 
             ''' <summary>The EPC as hex text.</summary>
             Public ReadOnly Property epcString As String
                 Get
-                    Return String.Concat(EPC.Select(Function(w) w.ToString("X4")))
+                    Return ArrayEx.AsString(EPC, "X4", "")
                 End Get
             End Property
 
@@ -130,7 +131,7 @@ Namespace NorthernApex.RFID.ThingMagic
         Public Function StartReading() As Boolean
             If Not Ready() Then Return False
             _readBuffer.Clear()
-            _readBuffer.AddRange(UhfTags(FieldFile.Load()).Select(Function(l) New C1G2.RFIDTag(Words(l))))
+            _readBuffer.AddRange(UhfTags(FieldFile.Load()).Select(Function(l) New C1G2.RFIDTag(l.Words(1).AsHex16Array())))
             Return True
         End Function
 
@@ -158,7 +159,7 @@ Namespace NorthernApex.RFID.ThingMagic
                 Threading.Thread.Sleep(timeoutMs)
                 Return Done(ErrNoTag)
             End If
-            tag = New C1G2.RFIDTag(Words(line))
+            tag = New C1G2.RFIDTag(line.Words(1).AsHex16Array())
             Return True
         End Function
 
@@ -170,11 +171,11 @@ Namespace NorthernApex.RFID.ThingMagic
             Dim line = UhfTags(field).FirstOrDefault()
             If line Is Nothing Then Return Done(ErrNoTag)
             If bank <> C1G2.MemoryBank.EPC OrElse wordAddress < 2 Then Return Done(ErrNotWritable)
-            Dim epc = Words(line)
+            Dim epc = line.Words(1).AsHex16Array()
             Dim at = CInt(wordAddress) - 2
             ReDim Preserve epc(Math.Max(epc.Length, at + data.Length) - 1)
             Array.Copy(data, 0, epc, at, data.Length)
-            field.Store(line.Index, "uhf " & String.Concat(epc.Select(Function(w) w.ToString("X4"))))
+            field.Store(line.Index, "uhf " & ArrayEx.AsString(epc, "X4", ""))
             Return True
         End Function
 
@@ -191,13 +192,6 @@ Namespace NorthernApex.RFID.ThingMagic
 
         Private Shared Function UhfTags(field As FieldFile) As IEnumerable(Of FieldLine)
             Return field.Find("uhf").Where(Function(l) l.Words.Length > 1)
-        End Function
-
-        ''' <summary>The EPC of a uhf line: 4 hex digits a word.</summary>
-        Private Shared Function Words(line As FieldLine) As UShort()
-            Dim b = FieldFile.HexToBytes(line.Words(1))
-            If b.Length Mod 2 <> 0 Then Throw New FormatException("Field file: an EPC needs 4 hex digits a word: " & line.Words(1))
-            Return Enumerable.Range(0, b.Length \ 2).Select(Function(i) CUShort(b(2 * i) * 256 + b(2 * i + 1))).ToArray()
         End Function
     End Class
 

@@ -5,32 +5,14 @@ Imports System.Runtime.CompilerServices
 
 Namespace NorthernApex.Utility
 
-    ''' <summary>
-    ''' Result of <see cref="ArrayEx.Compare"/>: reads as an Integer (0 = equal, else -1/1 like a sort
-    ''' comparison) and as a Boolean (True = equal).
-    ''' </summary>
+    ''' <summary>Result of <see cref="ArrayEx.Compare"/>: compares with an Integer (0 = equal, else -1/1 like a sort
+    ''' comparison); Not is True when the arrays differ.</summary>
     Public Structure CompareResult
         Private ReadOnly _value As Integer
 
         Friend Sub New(value As Integer)
             _value = value
         End Sub
-
-        Public Shared Widening Operator CType(r As CompareResult) As Integer
-            Return r._value
-        End Operator
-
-        Public Shared Widening Operator CType(r As CompareResult) As Boolean
-            Return r._value = 0
-        End Operator
-
-        Public Shared Operator IsTrue(r As CompareResult) As Boolean
-            Return r._value = 0
-        End Operator
-
-        Public Shared Operator IsFalse(r As CompareResult) As Boolean
-            Return r._value <> 0
-        End Operator
 
         Public Shared Operator Not(r As CompareResult) As Boolean
             Return r._value <> 0
@@ -42,14 +24,6 @@ Namespace NorthernApex.Utility
 
         Public Shared Operator <>(r As CompareResult, value As Integer) As Boolean
             Return r._value <> value
-        End Operator
-
-        Public Shared Operator =(r As CompareResult, value As Boolean) As Boolean
-            Return (r._value = 0) = value
-        End Operator
-
-        Public Shared Operator <>(r As CompareResult, value As Boolean) As Boolean
-            Return (r._value = 0) <> value
         End Operator
     End Structure
 
