@@ -11,7 +11,6 @@ Module Program
     ' Label geometry as set by LABEL_LENGTH#x.., LABEL_STOP#x.., LABEL_FEED#x..
     Private ReadOnly Geometry As New Dictionary(Of String, Double)
     Private Fed As Integer
-    Private AtFocus As Boolean
 
     Sub Main(args As String())
         Using port As New SerialPort(args(0), 9600, Parity.None, 8, StopBits.One)
@@ -29,18 +28,13 @@ Module Program
 
     Function Answer(command As String) As String
         Select Case command
-            Case "WHOS_THERE"
-                ' Resets the terminal: the label goes back from the focus point; the geometry stays.
-                AtFocus = False
+            Case "WHOS_THERE", "RSI_98813_4_002"
+                ' A reset (the geometry stays) or a move to the focus point.
                 Return ACK
             Case "RSTART_NR", "RSTART_GR"
                 ' A label can't be fed without its length; GR (bad tag) feeds an extra label.
                 If Not Geometry.ContainsKey("LABEL_LENGTH") Then Return ERR
                 Fed += If(command = "RSTART_GR", 2, 1)
-                AtFocus = False
-                Return ACK
-            Case "RSI_98813_4_002"
-                AtFocus = True
                 Return ACK
         End Select
         Dim parts As String() = command.Split("#"c)
