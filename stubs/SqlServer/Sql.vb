@@ -168,16 +168,13 @@ Partial Friend Class TdsSession
         If declared = "" Then
             If values.Count = 0 OrElse TypeOf values(0) Is Long Then declared = "int"
             If values.Count > 0 AndAlso TypeOf values(0) Is Double Then declared = "float"
-            If values.Count > 0 AndAlso TypeOf values(0) Is Byte() Then declared = "blob"
         End If
         Select Case True
-            Case declared = "bigint" : Return "bigint"
             Case declared.Contains("int")
                 Return If(values.All(Function(v) Not TypeOf v Is Long OrElse (CLng(v) >= Integer.MinValue AndAlso CLng(v) <= Integer.MaxValue)), "int", "bigint")
             Case declared = "bit" : Return "bit"
-            Case declared.Contains("date") OrElse declared.Contains("time") : Return "datetime"
-            Case declared.Contains("real") OrElse declared.Contains("floa") OrElse declared.Contains("doub") OrElse declared.Contains("dec") OrElse declared.Contains("num") : Return "float"
-            Case declared.Contains("bin") OrElse declared.Contains("blob") OrElse declared.Contains("image") : Return "binary"
+            Case declared.Contains("date") : Return "datetime"
+            Case declared = "float" : Return "float"
             Case Else : Return "string"
         End Select
     End Function

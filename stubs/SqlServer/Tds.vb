@@ -205,27 +205,18 @@ Partial Friend Class TdsSession
     Private Shared Function ReadParameter(r As BinaryReader) As Object
         Dim type = r.ReadByte()
         Select Case type
-            Case &H26, &H68, &H6D, &H6F
+            Case &H26, &H68, &H6F
                 r.ReadByte()
                 Dim b = r.ReadBytes(r.ReadByte())
                 If b.Length = 0 Then Return DBNull.Value
                 Select Case type
                     Case &H26 : Return If(b.Length = 1, b(0), If(b.Length = 2, BitConverter.ToInt16(b, 0), If(b.Length = 4, BitConverter.ToInt32(b, 0), BitConverter.ToInt64(b, 0))))
                     Case &H68 : Return CLng(b(0))
-                    Case &H6D : Return If(b.Length = 4, CDbl(BitConverter.ToSingle(b, 0)), BitConverter.ToDouble(b, 0))
                     Case Else : Return DateText(Epoch.AddDays(BitConverter.ToInt32(b, 0)).AddTicks((BitConverter.ToUInt32(b, 4) * 100000L + 1) \ 3))
                 End Select
-            Case &H6A, &H6C
-                r.ReadBytes(2)
-                Dim scale = r.ReadByte()
-                Dim b = r.ReadBytes(r.ReadByte())
-                If b.Length = 0 Then Return DBNull.Value
-                Dim m(15) As Byte
-                Array.Copy(b, 1, m, 0, b.Length - 1)
-                Return CDbl(New Decimal(BitConverter.ToInt32(m, 0), BitConverter.ToInt32(m, 4), BitConverter.ToInt32(m, 8), b(0) = 0, scale))
-            Case &HE7, &HEF, &HA7, &HAF, &HA5, &HAD
+            Case &HE7, &HA7
                 Dim max = r.ReadUInt16()
-                If type <> &HA5 AndAlso type <> &HAD Then r.ReadBytes(5)
+                r.ReadBytes(5)
                 Dim b As Byte()
                 If max = &HFFFF Then
                     b = ReadPlp(r)
@@ -233,23 +224,10 @@ Partial Friend Class TdsSession
                     Dim n = r.ReadUInt16()
                     b = If(n = &HFFFF, Nothing, r.ReadBytes(n))
                 End If
-                Return Bytes(type, b)
-            Case &H63, &H23, &H22
-                r.ReadInt32()
-                If type <> &H22 Then r.ReadBytes(5)
-                Dim n = r.ReadInt32()
-                Return Bytes(type, If(n = -1, Nothing, r.ReadBytes(n)))
+                If b Is Nothing Then Return DBNull.Value
+                Return If(type = &HE7, Encoding.Unicode, AnsiText).GetString(b)
             Case Else
                 Throw New NotSupportedException("Parameter type 0x" & type.ToString("X2") & " is not supported.")
-        End Select
-    End Function
-
-    Private Shared Function Bytes(type As Byte, b As Byte()) As Object
-        If b Is Nothing Then Return DBNull.Value
-        Select Case type
-            Case &HE7, &HEF, &H63 : Return Encoding.Unicode.GetString(b)
-            Case &HA7, &HAF, &H23 : Return AnsiText.GetString(b)
-            Case Else : Return b
         End Select
     End Function
 
@@ -320,9 +298,9 @@ Partial Friend Class TdsSession
                 _w.Write(NullableTypes(fixedType))
                 _w.Write(FixedSizes(fixedType))
             Else
-                _w.Write(CByte(If(c.Kind = "binary", &HA5, &HE7)))
+                _w.Write(CByte(&HE7))
                 _w.Write(CUShort(8000))
-                If c.Kind = "string" Then _w.Write(Collation)
+                _w.Write(Collation)
             End If
             BVarChar(_w, c.Name)
         Next
@@ -356,7 +334,7 @@ Partial Friend Class TdsSession
             Dim v = values(i)
             Dim kind = columns(i).Kind
             If v Is DBNull.Value Then
-                If kind = "string" OrElse kind = "binary" Then _w.Write(UShort.MaxValue) Else _w.Write(CByte(0))
+                If kind = "string" Then _w.Write(UShort.MaxValue) Else _w.Write(CByte(0))
                 Continue For
             End If
             Dim fixedType = Array.IndexOf(FixedKinds, kind)
@@ -371,9 +349,6 @@ Partial Friend Class TdsSession
                     If Not TryDate(Convert.ToString(v, Globalization.CultureInfo.InvariantCulture), d) Then Throw New FormatException("Conversion failed when converting date and/or time from character string.")
                     Dim t = Ticks300(d) - Ticks300(Epoch)
                     _w.Write(CInt(t \ 25920000)) : _w.Write(CUInt(t Mod 25920000))
-                Case "binary"
-                    Dim b = If(TypeOf v Is Byte(), DirectCast(v, Byte()), Encoding.UTF8.GetBytes(Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))
-                    _w.Write(CUShort(b.Length)) : _w.Write(b)
                 Case Else
                     Dim b = Encoding.Unicode.GetBytes(Convert.ToString(v, Globalization.CultureInfo.InvariantCulture))
                     _w.Write(CUShort(b.Length)) : _w.Write(b)
