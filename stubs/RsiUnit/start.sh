@@ -7,7 +7,9 @@ cd "$(dirname "$0")"
 RUN=../../run
 PORT=${RSI_PORT:-/dev/ttyUSB7}
 EXE=bin/Debug/net48/RsiUnit.exe
-[ -f $EXE ] || dotnet build RsiUnit.vbproj -v q -nologo >&2
+if [ ! -f $EXE ] || [ -n "$(find . -maxdepth 1 \( -name '*.vb' -o -name '*.vbproj' \) -newer $EXE)" ]; then
+  dotnet build RsiUnit.vbproj -v q -nologo >&2
+fi
 mkdir -p $RUN
 # Mono's SerialPort.Open sets DTR/RTS by an ioctl that a pseudo-terminal refuses (ENOTTY; Mono
 # forgives only EINVAL), so the user's Mono config sends that one call to libc abs(), which returns
