@@ -84,7 +84,7 @@ Namespace Global.Singletons
 
         Public ReadOnly Property WordsText As String
             Get
-                Return NorthernApex.Utility.ArrayEx.AsString(Of UInt32)(BuildWords(_kind), ", ", "")
+                Return NorthernApex.Utility.ArrayEx.AsString(Of UInt32)(BuildWords(_kind), "", ", ")
             End Get
         End Property
 
