@@ -2,6 +2,15 @@ Public Class ProfilesTests
 
     Shared Sub New()
         UseProgramConnection()
+        ' Under Mono the first row added to an empty table under the bound window moves the position inside the
+        ' table's index update, and the index breaks; so the window is tested over a table that holds a profile.
+        Dim data As New LabelsDBDataSet()
+        Dim adapter As New LabelsDBDataSetTableAdapters.ProfilesTableAdapter()
+        adapter.Fill(data.Profiles)
+        If data.Profiles.Count = 0 Then
+            data.Profiles.AddProfilesRow(UniqueName("T"), "", "ISO", 100, 20, 5, 3, 500, 0, False, Nothing, 0, 0, Nothing, "")
+            adapter.Update(data.Profiles)
+        End If
     End Sub
 
     Private Shared Sub AddSavedProfile(frm As frmProfiles, name As String, readOnlyProfile As Boolean)
