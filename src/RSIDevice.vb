@@ -186,30 +186,6 @@ Public Class RSIDevice
         Me.LabelStopPosition = Value
     End Sub
 
-    Public ReadOnly Property LineSpeed() As Integer
-        Get
-            Return Me.LabelFeedTime
-        End Get
-    End Property
-
-    Public ReadOnly Property LabelPitch() As Integer
-        Get
-            Return Me.LabelLength
-        End Get
-    End Property
-
-    Public ReadOnly Property PulseLength() As Integer
-        Get
-            Return Me.LabelLength
-        End Get
-    End Property
-
-    Public ReadOnly Property PulsePeriod() As Integer
-        Get
-            Return Me.LabelFeedTime
-        End Get
-    End Property
-
 
     Public ReadOnly Property isConnected() As Boolean
         Get

@@ -70,7 +70,7 @@ Partial Public Class frmReadVerify
                     ' The pass count grows with line speed and shrinks with label pitch, and CInt
                     ' rounds the result. A LabelPitch of zero makes the quotient infinite, and
                     ' CInt then throws.
-                    _passCount = CInt(_rsiDevice.LineSpeed / EmbeddedData.ReadDouble(22292) / (_rsiDevice.LabelPitch / EmbeddedData.ReadDouble(22300)) * EmbeddedData.ReadDouble(22308) + EmbeddedData.ReadDouble(22316))
+                    _passCount = CInt(_rsiDevice.LabelFeedTime / EmbeddedData.ReadDouble(22292) / (_rsiDevice.LabelLength / EmbeddedData.ReadDouble(22300)) * EmbeddedData.ReadDouble(22308) + EmbeddedData.ReadDouble(22316))
                 Else
                     _passCount = My.Settings.DefaultTagAdvanceTime
                 End If

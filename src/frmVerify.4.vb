@@ -85,7 +85,7 @@ Partial Public Class frmVerify
                 If My.Settings.UsePLC Then
                     ' This is derived from the device's pulse length and period. CInt rounds
                     ' halves to the nearest even number.
-                    _partialFailedCount = CInt(_rsiDevice.PulseLength / EmbeddedData.ReadDouble(26136) / (_rsiDevice.PulsePeriod / EmbeddedData.ReadDouble(26144)) * EmbeddedData.ReadDouble(26152) + EmbeddedData.ReadDouble(26160))
+                    _partialFailedCount = CInt(_rsiDevice.LabelLength / EmbeddedData.ReadDouble(26136) / (_rsiDevice.LabelFeedTime / EmbeddedData.ReadDouble(26144)) * EmbeddedData.ReadDouble(26152) + EmbeddedData.ReadDouble(26160))
                 Else
                     _partialFailedCount = My.Settings.DefaultTagAdvanceTime
                 End If
