@@ -9,7 +9,7 @@ dotnet build tests/LabelInitializer.Tests -nologo -v q || exit 1
 stubs/SqlServer/start.sh || exit 1
 stubs/RsiUnit/start.sh >/dev/null || exit 1
 trap 'stubs/RsiUnit/stop.sh; stubs/SqlServer/stop.sh' EXIT
-xvfb-run -a dotnet test tests/LabelInitializer.Tests --no-build -nologo 2>&1 | tee run/test.log
+timeout 1200 xvfb-run -a dotnet test tests/LabelInitializer.Tests --no-build -nologo 2>&1 | tee run/test.log
 status=${PIPESTATUS[0]}
 passed=$(grep -oE 'Passed: +[0-9]+' run/test.log | grep -oE '[0-9]+' | tail -1)
 failed=$(grep -oE 'Failed: +[0-9]+' run/test.log | grep -oE '[0-9]+' | tail -1)
