@@ -24,6 +24,7 @@ Public Class frmTagRead
 
     Public Sub New()
         Me.InitializeComponent()
+        Me.ReadButton.BringToFront()
     End Sub
 
 
@@ -149,6 +150,7 @@ Public Class frmTagRead
             End If
             Me.ReadButton.Enabled = False
             Me.StopButton.Enabled = True
+            Me.StopButton.BringToFront()
             Me.OptionsPanel.Enabled = False
 
             ' Set the tag type
@@ -185,6 +187,7 @@ Public Class frmTagRead
         ' Reset the buttons
         Me.ReadButton.Enabled = True
         Me.StopButton.Enabled = False
+        Me.ReadButton.BringToFront()
         Me.OptionsPanel.Enabled = True
     End Sub
 End Class

@@ -10,10 +10,14 @@ Public Class TagReadTests
         Dim main = ShownMainWindow()
         main.TagReadMenuItem.PerformClick()
         Dim tagRead = frmTagRead.Instance
+        Dim spot = tagRead.ReadButton.Location + New Drawing.Size(2, 2)
+        Assert.Same(tagRead.ReadButton, tagRead.GetChildAtPoint(spot))
+        Dim onTopDuringRead As Control = Nothing
         Dim ticks = 0
         Using stopper As New Timer() With {.Interval = 50}
             AddHandler stopper.Tick, Sub()
                                          ticks += 1
+                                         onTopDuringRead = tagRead.GetChildAtPoint(spot)
                                          If ticks > 200 OrElse (tagRead.TagListView.Items.Count = 3 AndAlso tagRead.TagListView.Items.Cast(Of ListViewItem).All(Function(i) CInt(i.SubItems(1).Text) >= 3)) Then tagRead.StopButton.PerformClick()
                                      End Sub
             stopper.Start()
@@ -22,6 +26,8 @@ Public Class TagReadTests
         Assert.Equal({"E004010000000001", "E004010000000002", "E004010000000003"}, tagRead.TagListView.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t))
         Assert.True(tagRead.TagListView.Items.Cast(Of ListViewItem).All(Function(i) CInt(i.SubItems(1).Text) >= 3))
         Assert.True(tagRead.ReadButton.Enabled)
+        Assert.Same(tagRead.StopButton, onTopDuringRead)
+        Assert.Same(tagRead.ReadButton, tagRead.GetChildAtPoint(spot))
         tagRead.ClearButton.PerformClick()
         Assert.Empty(tagRead.TagListView.Items)
         Assert.False(main.TagReadMenuItem.Enabled)
