@@ -68,7 +68,7 @@ Public Class DBManager
         End Try
         Return bRet
 fi:
-        Return True
+        Return False
     End Function
 
     Friend Function InsertTagActivityEntry(ByVal Counter As Singletons.LabelCounter, ByVal TagId As String, ByVal SerialData As String) As Boolean
@@ -96,7 +96,7 @@ fi:
         End Try
         Return bRet
 fi:
-        Return True
+        Return False
     End Function
 
     Public Function RetrieveiProofData(ByVal ProfileName As String, ByVal QRCode As String, ByRef iProofValue As iProofData) As Boolean
@@ -136,7 +136,7 @@ fi:
         If (False = IsOpen()) Then
             mDBMgrWasOpen = False
             Open(mConnectionString)
-            If (False = IsOpen()) Then Return True
+            If (False = IsOpen()) Then Return False
         End If
         Dim bRet As Boolean
         Try
@@ -154,7 +154,7 @@ fi:
         End Try
         Return bRet
 fi:
-        Return True
+        Return False
     End Function
 
 End Class

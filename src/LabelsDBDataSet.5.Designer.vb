@@ -121,7 +121,7 @@ Partial Public Class LabelsDBDataSet
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Private Sub SetTableNamespace()
-            Me.PFailedColumn.Expression = ""
+            Me.PFailedColumn.Expression = "IIF((Passed + Failed) = 0, 0, Failed * 100.0 / (Passed + Failed))"
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

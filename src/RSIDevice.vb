@@ -55,7 +55,9 @@ Public Class RSIDevice
 
     Public Sub StatusCheck()
         '# Run Startup Command
+        Me.RSIConnected = False
         Me.CheckResponse(Me.SerialWrite(CYCLE_STARTUP))
+        Me.RSIConnected = True
     End Sub
 
     Public Sub Connect()
@@ -234,7 +236,7 @@ Public Class RSIDevice
             ' ApplicationException.
             Me.mSerialPort.Close()
 
-            Logger.Log(Logger.LogLevel.Error, "The Serial Port has thrown an Exception: {1}", ex.Message)
+            Logger.Log(Logger.LogLevel.Error, "The Serial Port has thrown an Exception: {0}", ex.Message)
             Throw New ApplicationException(String.Format("Failed to Write to the Serial Port [{0}].", Me.mSerialPort.PortName))
         End Try
 
@@ -257,14 +259,14 @@ Public Class RSIDevice
     Private Sub mSerialPort_DataReceived(ByVal sender As Object,
                                             ByVal e As SerialDataReceivedEventArgs) Handles mSerialPort.DataReceived
 
-        ' Runs on the port's event thread for data that arrives outside SerialWrite.
+        ' Runs on the port's event thread for data that arrives outside SerialWrite. Nothing on that
+        ' thread catches an exception, so a failure is logged and not thrown.
         If Me.mSerialPort.BytesToRead > 0 Then
             Try
                 Me.CheckResponse(Me.mSerialPort.ReadTo(ETX))
             Catch ex As Exception
 
-                Logger.Log(Logger.LogLevel.Error, "The RSI Encountered an error when reading the data returned from the serial port: {1}", ex.Message)
-                Throw New ApplicationException("Failed to Read from the Serial Port.")
+                Logger.Log(Logger.LogLevel.Error, "The RSI Encountered an error when reading the data returned from the serial port: {0}", ex.Message)
             End Try
 
         End If

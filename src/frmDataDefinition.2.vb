@@ -24,10 +24,10 @@ Partial Public Class frmDataDefinition
             ' A red group box marks the block for locking.
             If LabelPanel.Controls(EmbeddedStrings.ReadString(5893) & CStr(i + StartIndex)).BackColor = Color.Red Then
                 If SourceText <> "" Then
-                    ' Records the unshifted index i, not i + StartIndex.
-                    SourceText = SourceText & EmbeddedStrings.ReadString(5930) & CStr(i)
+                    ' Records i + StartIndex, the number in the block's control names that the restore uses.
+                    SourceText = SourceText & EmbeddedStrings.ReadString(5930) & CStr(i + StartIndex)
                 Else
-                    SourceText = CStr(i)
+                    SourceText = CStr(i + StartIndex)
                 End If
             End If
             ' The pattern is tested on the text after the removal above.

@@ -95,12 +95,11 @@ Partial Public Class frmInitialize
                 End If
             End If
 
+            Return connectResult
         Catch ex As Exception
             LabelList.Items.Add(Messages.Mercury.ConnectionFailed)
             Return False
         End Try
-
-        Return True
     End Function
 
     Private Function ConnectFeig() As Boolean

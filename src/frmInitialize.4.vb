@@ -33,11 +33,11 @@ Partial Public Class frmInitialize
                         SingletonHolder071.Invoke(EmbeddedStrings.ReadString(8612), EmbeddedStrings.ReadString(8723), CType(EmbeddedData.ReadInt32(7888), MessageBoxButtons), CType(EmbeddedData.ReadInt32(7892), MessageBoxIcon))
                         Exit Sub
                     ElseIf SingletonHolder089.Invoke(category, EmbeddedStrings.ReadString(8756), EmbeddedData.ReadInt32(7896) <> 0) = EmbeddedData.ReadInt32(7900) Then
+                        _aspTag = Nothing
                         If Not Holder054.Invoke(SingletonHolder0333.InvokeOn(profile)) Then
                             _aspTag = SingletonHolder0833.Invoke(SingletonHolder0333.InvokeOn(profile))
                         End If
-                        ' The state chosen here depends on whether a tag object is present, not on
-                        ' whether it was parsed on this start.
+                        ' The state chosen here depends on whether a tag was parsed on this start.
                         If _aspTag IsNot Nothing Then
                             _currentState = CType(EmbeddedData.ReadInt32(7904), ProtocolTables.ProtocolCode)
                         Else
@@ -242,6 +242,8 @@ Partial Public Class frmInitialize
             End If
 
         Catch ex As Exception
+            Logger.Log(Logger.LogLevel.Error, "Starting or stopping the batch failed: {0}", ex)
+            LabelList.Items.Insert(0, ex.Message)
         End Try
     End Sub
 End Class

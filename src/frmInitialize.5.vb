@@ -50,11 +50,14 @@ Partial Public Class frmInitialize
                 ReadResult = _mercuryComm.GetTagCount(ParameterLength, CUShort(EmbeddedData.ReadInt32(8256)))
                 If (ReadResult = True) AndAlso ParameterLength > EmbeddedData.ReadInt32(8260) Then
                     ReadResult = _mercuryComm.GetTagReads(CType(EmbeddedData.ReadInt32(8264), MetaDataFlags), Tags)
-                    ' Only the first tag in the buffer is used, even when several are present.
-                    _currentTag = Tags(0)
-                    _labelName = _currentTag.epcString
-                    PriceLabel.Text = System.String.Format("{0}", _labelName)
-                    Return True
+                    ' Only the first tag in the buffer is used, even when several are present; a
+                    ' failed read polls again.
+                    If ReadResult AndAlso Tags IsNot Nothing AndAlso Tags.Count > 0 Then
+                        _currentTag = Tags(0)
+                        _labelName = _currentTag.epcString
+                        PriceLabel.Text = System.String.Format("{0}", _labelName)
+                        Return True
+                    End If
                 End If
 
             Loop Until Now > _lastReadTime

@@ -120,9 +120,10 @@ Partial Public Class frmInitialize
 
       result = EmbeddedData.ReadInt32(8700) <> 0
     Catch ex As Exception
+      Logger.Log(LogLevel.Error, "Initializing the label failed: {0}", ex)
     End Try
 
-    ' Any exception in the Try block is swallowed, and result keeps its default of False.
+    ' Any exception in the Try block is logged, and result keeps its default of False.
     Return result
   End Function
 

@@ -8,9 +8,9 @@ Partial Public Class frmInitialize
 
 #Region "ProcessLabelResult"
     ''' <summary>
-    ''' Every exit returns True, so callers cannot tell success from failure by the result; the
-    ''' outcome is only in the log and LabelList. If _itemCount is zero or less, the loop never runs
-    ''' and nothing is read or written.
+    ''' Returns False when the camera gives nothing, a step fails or its tries run out, and True for
+    ''' a written and saved label or one already valid or set; details are in the log and LabelList.
+    ''' If _itemCount is zero or less, the loop never runs and nothing is read or written.
     ''' </summary>
     Private Function ProcessLabelResult() As Boolean
         ' Returns at once when there is no camera or it is already online, before any read or
@@ -26,8 +26,8 @@ Partial Public Class frmInitialize
         Dim labelToCheck As String = Nothing
 
         ' cnt is the current step, from 0 to 4. startCount counts retries of that step and goes
-        ' back to 0 each time a step succeeds, so each step gets up to _itemCount tries. When they
-        ' run out, the loop ends without finishing.
+        ' back to 0 each time a step after the match succeeds, so the picture and match share up to
+        ' _itemCount tries and each later step gets its own. When they run out, False is returned.
         While startCount < _itemCount
             Dim result4Label As Cognex.InSight.CvsResultSet
             Dim cellToFind As Cognex.InSight.CvsCellLocation
@@ -42,7 +42,7 @@ Partial Public Class frmInitialize
                     If result4Label Is Nothing Then
                         L.W(LogLevel.Error, "pic_get_ResultDragTo is nothing")
                         LabelList.Items.Insert(0, "pic_get_ResultDragTo is nothing")
-                        Return True
+                        Return False
                     End If
 
                     Dim cd = _cameraDevice.SymbolicTags
@@ -55,7 +55,7 @@ Partial Public Class frmInitialize
                         cellToFind = tag.CellLocation
                     Else
                         LabelList.Items.Insert(0, "No such tag: " & _jobName)
-                        Return True
+                        Return False
                     End If
 
                     ' Only an OK overall status moves on. Any other status retries the read.
@@ -63,7 +63,6 @@ Partial Public Class frmInitialize
                         Dim tempResultsCell As Cognex.InSight.Cell.CvsCell = result4Label.Cells(cellToFind)
                         labelToCheck = tempResultsCell.Value
                         cnt += 1
-                        startCount = 0
                     Else
                         labelToCheck = Nothing
                         LabelList.Items.Insert(0, "Can't Find Result String")
@@ -90,6 +89,8 @@ Partial Public Class frmInitialize
                     Else
 
                         startCount = startCount + 1
+                        ' The next try takes a new picture.
+                        cnt = 0
                         L.W(LogLevel.Warning, "Not Valid in DB: {0}", labelToCheck)
                         LabelList.Items.Insert(0, "Not Valid in DB")
                     End If
@@ -142,13 +143,13 @@ Partial Public Class frmInitialize
                                 'check if it is a good tag and if not already set it to good and save it to the database
                                 If _responseBuffer(8) = 0 AndAlso _responseBuffer(9) = 0 Then
                                     Dim saved As Boolean = _database.UpdateiProofTable(_errorText, _proofData, GetLogString(_transponders(0)))
-                                    Return True
+                                    Return saved
                                 End If
                                 L.W(LogLevel.Warning, "Tag Already Set: {0}", GetLogString(_transponders(0)))
                                 Return True
                             End If
                             L.W(LogLevel.Warning, "Tag Compare Failed: {0}", GetLogString(_transponders(0)))
-                            Return True
+                            Return False
                         End If
 
                         ' Only a failed select or read is retried here.
@@ -163,7 +164,7 @@ Partial Public Class frmInitialize
 
         End While
 
-        Return True
+        Return False
     End Function
 
     Private Function GetLogString(ByVal transponder As OBIDComm.ISOTransponderData) As String

@@ -145,8 +145,8 @@ Partial Public Class frmInitialize
                                    _responseBuffer(EmbeddedData.ReadInt32(9452)) = EmbeddedData.ReadInt32(9456) Then
                                     ' The database record is written only after the data match and
                                     ' the two byte checks.
-                                    _database.UpdateiProofTable(_errorText, _proofData,
-                                                        _transponders(EmbeddedData.ReadInt32(9460)).ToString())
+                                    If Not _database.UpdateiProofTable(_errorText, _proofData,
+                                                        _transponders(EmbeddedData.ReadInt32(9460)).ToString()) Then Return False
                                     Return EmbeddedData.ReadInt32(9464) <> 0
                                 End If
 

@@ -28,8 +28,8 @@ Partial Public Class frmInitializeNEW
 		End If
 
 		Dim error_message As String
-		' Every stage advance resets tries to 0, so ScanRetries limits the retries of each
-		' stage separately, not of the whole run. With ScanRetries of 0 or less the loop never
+		' Every stage advance after the match resets tries to 0, so ScanRetries limits the retries
+		' of the picture and match together, then of each later stage separately. With ScanRetries of 0 or less the loop never
 		' runs and the result is False.
 		Dim tries As Integer = 0
 		' Stages run in order: 0 takes the picture, 1 matches the text, 2 writes the label
@@ -63,7 +63,6 @@ Partial Public Class frmInitializeNEW
 							' also logged if the match fails.
 							error_message = cell.Value
 							stage += 1
-							tries = 0
 						Else
 							' Retry later.
 							error_message = Nothing
@@ -91,6 +90,8 @@ Partial Public Class frmInitializeNEW
 						tries = 0
 					Else
 						tries += 1
+						' The next try takes a new picture.
+						stage = 0
 						Logger.Log(Logger.LogLevel.Error, LOGCAT & "Failed to capture data from camera. Reading [{0}]", error_message)
 						ResultList.Items.Insert(0, "Cognex Error: the label ID could not be matched.")
 					End If
@@ -149,8 +150,7 @@ Partial Public Class frmInitializeNEW
 								' Only the first two bytes of the init-command block are
 								' checked.
 								If (_readBuffer(32) = _initCommandBytes(0) AndAlso _readBuffer(33) = _initCommandBytes(1)) Then
-									_dbManager.UpdateiProofTable(_settings.Profile.ProfileName, _proofData, _transponders(0).ToString())
-									Return True
+									Return _dbManager.UpdateiProofTable(_settings.Profile.ProfileName, _proofData, _transponders(0).ToString())
 								End If
 								Logger.Log(Logger.LogLevel.Error, LOGCAT & "Init command not found on tag [ Transponder: {0} ].", _transponders(0).ToString())
 								Return False

@@ -104,11 +104,11 @@ Partial Public Class frmInitializeNEW
                     SingletonHolder0893.Execute(_mercuryComm)
                 End If
             End If
+            Return isInitialized
         Catch ex As Exception
             Holder022.Execute(Holder113.Execute(ResultList), EmbeddedStrings.ReadString(8225))
             Return EmbeddedData.ReadInt32(11556) <> 0
         End Try
-        Return EmbeddedData.ReadInt32(11560) <> 0
     End Function
 #End Region
 

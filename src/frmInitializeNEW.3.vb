@@ -59,9 +59,9 @@ Partial Public Class frmInitializeNEW
                             Return
                         End If
                         If SingletonHolder089.Invoke(tagType, EmbeddedStrings.ReadString(8756), EmbeddedData.ReadInt32(11804) <> 0) = EmbeddedData.ReadInt32(11808) Then
-                            ' When the check on the profile field is true, _aspTagReader is
-                            ' not assigned. It then keeps whatever the field held from an
-                            ' earlier run, and the status below follows that value.
+                            ' When the check on the profile field is true, _aspTagReader stays
+                            ' Nothing, and the status below follows that.
+                            _aspTagReader = Nothing
                             If Not Holder054.Invoke(SingletonHolder0333.Run(profileRow)) Then
                                 _aspTagReader = SingletonHolder0833.Invoke(SingletonHolder0333.Run(profileRow))
                             End If

@@ -49,11 +49,13 @@ Partial Public Class frmInitializeNEW
                 If status AndAlso tagCount > 0 Then
                     'got a tag
                     status = _mercuryComm.GetTagReads(MetaDataFlags.All, tags)
-                    ' Only the first tag is used when several are read.
-                    _currentTag = tags(0)
-                    _initialLabel = _currentTag.epcString
-                    NoteLabel.Text = "Tag: " & _initialLabel
-                    Return True
+                    ' Only the first tag is used when several are read; a failed read polls again.
+                    If status AndAlso tags IsNot Nothing AndAlso tags.Count > 0 Then
+                        _currentTag = tags(0)
+                        _initialLabel = _currentTag.epcString
+                        NoteLabel.Text = "Tag: " & _initialLabel
+                        Return True
+                    End If
                 End If
             Loop While Date.Now.CompareTo(_lastUpdateTime) <= 0
         Else
@@ -77,7 +79,7 @@ Partial Public Class frmInitializeNEW
 
     ''' <summary>
     ''' States run in order: 0 scan for a tag, 1 scan the label, 2 connect the imager and reload
-    ''' profiles, 3 constant data and imager trigger, 4 show counts and wait. The loop ends when
+    ''' profiles, 3 serial number line and imager trigger, 4 show counts and wait. The loop ends when
     ''' _initDone is set or an Exit Sub is reached.
     ''' </summary>
     Private Sub RunInitStateMachine()
@@ -181,25 +183,9 @@ Partial Public Class frmInitializeNEW
 
                     LoadRowsLabel()
 
+                    ' TryScanLabel has already moved the block buffer and _constantText on to the
+                    ' next serial number for the label that passed.
                     ResultList.Items.Insert(0, "Starting Serial Number " & _constantText)
-
-                    If _isScanning Then
-                        _blockBuffer = TransformBytes(_blockBuffer, _settings.Profile.ConstantBytes)
-
-                        ' With no constant data the loop is marked done, but the rest of this pass
-                        ' and state 4 still run.
-                        If _blockBuffer Is Nothing Then
-                            WriteLabelFromProfile(New Object(), EventArgs.Empty)
-                            _initDone = True
-                            MessageBox.Show("Constant serial number data is not available.", "Serial Number Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        End If
-                        _constantText = ArrayEx.AsString(_blockBuffer, "X2", "")
-                        If _autoAdvanceEnabled Then
-                            ' Only the Mercury path stores the constant text in _tagData.
-                            _tagData.DataStr = _constantText
-                        End If
-
-                    End If
 
                     If My.Settings.UsePLC Then
 

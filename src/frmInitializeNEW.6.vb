@@ -108,6 +108,7 @@ Partial Public Class frmInitializeNEW
             ' This is the shared exit for the logged failure paths above.
             Return EmbeddedData.ReadInt32(12684) <> 0
         Catch ex As Exception
+            NorthernApex.Logger.Log(LogLevel.Error, "Programming the label failed: {0}", ex)
         End Try
         Return False
     End Function

@@ -49,7 +49,7 @@ Partial Public Class frmInitializeNEW
                             Return False
                         End If
 
-                        If results.Status = CvsResultSetStatus.LocateFailed Then
+                        If results.Status <> CvsResultSetStatus.LocateFailed Then
                             Dim codeCell As Cognex.InSight.Cell.CvsCell = results.Cells(location)
                             Dim codeReadString As String = codeCell.Value
 

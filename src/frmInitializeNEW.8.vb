@@ -19,8 +19,8 @@ Partial Public Class frmInitializeNEW
 
     ''' <summary>
     ''' Runs three stages in order (camera read of the serial number, tag write, read-back compare)
-    ''' using one shared retry counter. Returns False on a lost camera connection or a read-back
-    ''' mismatch.
+    ''' using one shared retry counter. Returns False on a lost camera connection, a read-back
+    ''' mismatch or when the retries run out.
     ''' </summary>
     Private Function ScanTags() As Boolean
         ' With no camera or an offline one, nothing is scanned or written, and True is returned
@@ -94,15 +94,15 @@ Partial Public Class frmInitializeNEW
                         If NorthernApex.Utility.ArrayEx.Compare(Of UShort)(tag.Data, _tagData.DataAsUnt16Array) <> 0 Then
                             Return False
                         End If
-                        scanCount += 1
                         Log(LogLevel.Information, "Tag data verified for serial number {0}", _tagData.DataStr)
+                        Return True
                     Else
                         scanCount += 1
                         Log(LogLevel.Error, "Read tag failed, try again.", CByte(_mercuryComm.ErrorCode).ToString(), _mercuryComm.ErrorMessage)
                     End If
             End Select
         End While
-        Return True
+        Return False
     End Function
 
 #End Region

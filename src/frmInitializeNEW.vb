@@ -60,10 +60,11 @@ Partial Class frmInitializeNEW
 
     ''' <summary>
     ''' Sets the main window's four action entries from stored values after the base handler
-    ''' runs. This runs even if a handler set e.Cancel.
+    ''' runs, and releases the devices. Nothing of this runs when a handler set e.Cancel.
     ''' </summary>
     Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
         MyBase.OnFormClosing(e)
+        If e.Cancel Then Return
         My.Forms.frmMain.VerificationToolButton.Enabled = EmbeddedData.ReadInt32(11368) <> 0
         My.Forms.frmMain.InitializationToolButton.Enabled = EmbeddedData.ReadInt32(11372) <> 0
         My.Forms.frmMain.RoVerificationToolButton.Enabled = EmbeddedData.ReadInt32(11376) <> 0

@@ -92,10 +92,12 @@ Public Class frmLR200
                     FEIG.Helpers.CloseCPRComm(Me.CPRComm)
                     Continue For
                 End If
+                ' The serial number is read first, so a port that fails here is neither stored nor reported.
+                Dim serialNumber As String = FEIG.Helpers.GetSerialInfo(Me.CPRComm).ToString()
                 My.Settings.LR200ReaderPort = port
                 Me.PortComboBox.SelectedIndex = Me.PortComboBox.FindStringExact(port)
                 Me.StatusListBox.Items.Add("Reader found on port " & port)
-                Me.StatusListBox.Items.Add("Serial Number" & ": " & FEIG.Helpers.GetSerialInfo(Me.CPRComm).ToString())
+                Me.StatusListBox.Items.Add("Serial Number" & ": " & serialNumber)
             Catch ex As Exception
                 ' Any failure on this port, whether opening or reading the serial number, moves on
                 ' to the next port.

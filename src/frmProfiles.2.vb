@@ -96,7 +96,7 @@ Partial Class frmProfiles
         If NameTextBox.Text = "" Then
             ProfilesBindingSource.RemoveFilter()
         Else
-            ProfilesBindingSource.Filter = EmbeddedStrings.ReadString(14866) & NameTextBox.Text & EmbeddedStrings.ReadString(24323)
+            ProfilesBindingSource.Filter = EmbeddedStrings.ReadString(14866) & NameTextBox.Text.Replace("'", "''") & EmbeddedStrings.ReadString(24323)
         End If
     End Sub
 
@@ -106,7 +106,8 @@ Partial Class frmProfiles
                 sqlDBConnection1.Open()
                 Dim cmd As SqlCommand = sqlDBConnection1.CreateCommand
                 With cmd
-                    .CommandText = EmbeddedStrings.ReadString(24328) & message & EmbeddedStrings.ReadString(24369) & message & EmbeddedStrings.ReadString(25345)
+                    .CommandText = EmbeddedStrings.ReadString(24328) & "@ProfileName" & EmbeddedStrings.ReadString(24369) & "@ProfileName" & EmbeddedStrings.ReadString(25345)
+                    .Parameters.AddWithValue("@ProfileName", message)
                 End With
                 cmd.ExecuteNonQuery()
             End Using
@@ -130,7 +131,8 @@ Partial Class frmProfiles
                         Using sqlDBConnection1 As SqlConnection = New SqlConnection(My.Settings.LabelsDBConnectionString)
                             sqlDBConnection1.Open()
                             Dim cmd As SqlCommand = sqlDBConnection1.CreateCommand
-                            cmd.CommandText = EmbeddedStrings.ReadString(25727) & NotesTextBox.Text & EmbeddedStrings.ReadString(25752)
+                            cmd.CommandText = EmbeddedStrings.ReadString(25727) & "@ProfileName" & EmbeddedStrings.ReadString(25752)
+                            cmd.Parameters.AddWithValue("@ProfileName", NotesTextBox.Text)
                             cmd.ExecuteNonQuery()
 
                             Me.Validate()
@@ -138,6 +140,7 @@ Partial Class frmProfiles
                             ProfilesAdapter.Update(LabelsData.Profiles)
                         End Using
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
                     ' The profile also leaves the list; the next Save deletes its row from the table.
                     ProfilesBindingSource.RemoveCurrent()

@@ -4,9 +4,8 @@ Partial Class frmProfiles
     Inherits System.Windows.Forms.Form
 
     Private Sub OnSaveClick(sender As Object, e As EventArgs) Handles ResetButton.Click
-        ' CInt throws InvalidCastException when the code or line box is empty or not numeric, so
-        ' the dialog never opens for such input.
-        Using frm As New frmDataDefinition(ProfileNameTextBox.Text, CInt(ProfileCodeTextBox.Text), CInt(LineTextBox.Text), HeightTextBox.Text)
+        ' Val reads an empty or non-numeric code or line box as 0, so the dialog opens for such input.
+        Using frm As New frmDataDefinition(ProfileNameTextBox.Text, CInt(Val(ProfileCodeTextBox.Text)), CInt(Val(LineTextBox.Text)), HeightTextBox.Text)
             With frm
                 ' A caption that matches no case leaves TagType as the dialog's own value. Paired
                 ' captions share one tag type.

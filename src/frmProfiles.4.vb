@@ -109,9 +109,9 @@ Partial Public Class frmProfiles
             Dim disposableIndex As ULong = CULng(CUInt(tag.DisposableType))
             Dim colorItems As System.Windows.Forms.ComboBox.ObjectCollection = Singletons.InstanceHolder003.Invoke(ColorComboBox)
             Dim colorCount As Integer = Singletons.InstanceHolder083.Invoke(colorItems)
-            ' A DisposableType greater than the colour item count selects the stored fallback
+            ' A DisposableType not below the colour item count selects the stored fallback
             ' index instead of its own value.
-            If CLng(disposableIndex) > colorCount Then
+            If CLng(disposableIndex) >= colorCount Then
                 Dim colorTarget As System.Windows.Forms.ComboBox = ColorComboBox
                 Singletons.ComboIndexHolder.Invoke(colorTarget, Singletons.EmbeddedData.ReadInt32(20136))
             Else
@@ -122,7 +122,7 @@ Partial Public Class frmProfiles
             Dim fontCount As Integer = Singletons.InstanceHolder083.Invoke(Singletons.InstanceHolder003.Invoke(FontComboBox))
             ' TreatmentType is checked against the font item count in the same way as the colour
             ' index above.
-            If CLng(treatmentIndex) > fontCount Then
+            If CLng(treatmentIndex) >= fontCount Then
                 Dim fontTarget As System.Windows.Forms.ComboBox = FontComboBox
                 Singletons.ComboIndexHolder.Invoke(fontTarget, Singletons.EmbeddedData.ReadInt32(20140))
             Else

@@ -110,12 +110,14 @@ Partial Public Class frmProfiles
             Using lConn As Data.SqlClient.SqlConnection = New Data.SqlClient.SqlConnection(My.Settings.LabelsDBConnectionString)
                 Call lConn.Open()
                 lCMD = lConn.CreateCommand()
-                lCMD.CommandText = EmbeddedStrings.ReadString(26068) & ProfileID & EmbeddedStrings.ReadString(26268)
+                lCMD.CommandText = EmbeddedStrings.ReadString(26068) & "@ProfileID" & EmbeddedStrings.ReadString(26268)
+                lCMD.Parameters.AddWithValue("@ProfileID", ProfileID)
                 lRdr = lCMD.ExecuteReader()
                 lInsertCMD = lConn.CreateCommand()
                 If Not lRdr.HasRows Then
                     lRdr.Close()
-                    lInsertCMD.CommandText = EmbeddedStrings.ReadString(24328) & ProfileID & EmbeddedStrings.ReadString(26285) & ProfileID & EmbeddedStrings.ReadString(26362)
+                    lInsertCMD.CommandText = EmbeddedStrings.ReadString(24328) & "@ProfileID" & EmbeddedStrings.ReadString(26285) & "@ProfileID" & EmbeddedStrings.ReadString(26362)
+                    lInsertCMD.Parameters.AddWithValue("@ProfileID", ProfileID)
                     Dim lRows As Integer = lInsertCMD.ExecuteNonQuery()
                 End If
             End Using
@@ -138,7 +140,7 @@ Partial Public Class frmProfiles
                     lCMD = lConn.CreateCommand()
                     Dim lFormat As String = EmbeddedStrings.ReadString(26890)
                     lSQL = String.Format(lFormat,
-                                         ProfileID,
+                                         "@ProfileID",
                                          CStr(lProof.ID),
                                          FormatSqlString(lProof.iProofID, EmbeddedData.ReadInt32(20728), EmbeddedData.ReadInt32(20732) <> 0),
                                          FormatSqlString(lProof.iProofBC, EmbeddedData.ReadInt32(20740), EmbeddedData.ReadInt32(20744) <> 0),
@@ -148,6 +150,7 @@ Partial Public Class frmProfiles
                                          FormatSqlString(lProof.TagId, EmbeddedData.ReadInt32(20772), EmbeddedData.ReadInt32(20776) <> 0),
                                          FormatSqlDate(lProof.TimeStamp, EmbeddedStrings.ReadString(885), EmbeddedData.ReadInt32(20784) <> 0))
                     lCMD.CommandText = lSQL
+                    lCMD.Parameters.AddWithValue("@ProfileID", ProfileID)
                     If (lCMD.ExecuteNonQuery() <> EmbeddedData.ReadInt32(20788)) Then
                         NorthernApex.Logger.Log(CType(EmbeddedData.ReadInt32(20792), NorthernApex.Logger.LogLevel), EmbeddedStrings.ReadString(27726), lSQL)
                     End If

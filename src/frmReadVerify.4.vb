@@ -86,12 +86,11 @@ Partial Public Class frmReadVerify
                     End If
                 End If
             End If
+            Return success
         Catch ex As Exception
             _resultList.Items.Add("Error detected while configuring the RFID reader.")
             Return False
         End Try
-
-        Return True
     End Function
 
 #End Region

@@ -85,7 +85,7 @@ Public Class frmTagRead
                 Return False
             End If
         Catch ex As Exception
-            Me.StatusMessageLabel.Text = "Setting up CPR-M for scanning failed"
+            Me.StatusMessageLabel.Text = "Setting up CPR-M for scanning failed: " & ex.Message
             Return False
         End Try
         Return True

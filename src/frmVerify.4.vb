@@ -32,6 +32,9 @@ Partial Public Class frmVerify
                 ' and reading .Row throws.
                 Dim row As ProfilesRow = CType(CType(ProfilesBindingSource.Current, DataRowView).Row, ProfilesRow)
                 Dim code As String = row.TagType
+                ' Cleared so that a device or label record of an earlier run's profile is not reused.
+                _avedroDevice = Nothing
+                _currentLabelRecord = Nothing
                 ' The profile code picks the protocol, and any unrecognised code falls through
                 ' to the default in the Else branch.
                 If code = EmbeddedStrings.ReadString(8583) OrElse code = EmbeddedStrings.ReadString(8592) Then

@@ -214,7 +214,7 @@ Namespace LabelsDBDataSetTableAdapters
          Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], true)>  _
         Public Overloads Overridable Function GetData() As LabelsDBDataSet.LogTableDataTable
             Me.Adapter.SelectCommand = Me.CommandCollection(0)
-            Dim dataTable As LabelsDBDataSet.LogTableDataTable = New LabelsDBDataSet.LogTableDataTable()
+            Dim dataTable As LabelsDBDataSet.LogTableDataTable = New LabelsDBDataSet.LogTableDataTable(true)
             Me.Adapter.Fill(dataTable)
             Return dataTable
         End Function
@@ -258,7 +258,7 @@ Namespace LabelsDBDataSetTableAdapters
             Else
                 Me.Adapter.SelectCommand.Parameters(1).Value = CType(RunName,String)
             End If
-            Dim dataTable As LabelsDBDataSet.LogTableDataTable = New LabelsDBDataSet.LogTableDataTable()
+            Dim dataTable As LabelsDBDataSet.LogTableDataTable = New LabelsDBDataSet.LogTableDataTable(true)
             Me.Adapter.Fill(dataTable)
             Return dataTable
         End Function

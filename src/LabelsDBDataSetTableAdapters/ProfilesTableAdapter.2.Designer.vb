@@ -170,12 +170,6 @@ Namespace LabelsDBDataSetTableAdapters
                 "eed, LabelStop, ScanRetries, ScanTimeOut, ReadPower, ReadOnlyProfile, ProfileOpt"& _ 
                 "ions, ConstantBytes, DataLength, LockBlocks, BlockData FROM Profiles"
             Me._commandArray(0).CommandType = Global.System.Data.CommandType.Text
-            Me._commandArray(1) = New Global.System.Data.SqlClient.SqlCommand()
-            Me._commandArray(1).Connection = Me.Connection
-            Me._commandArray(1).CommandText = "SELECT ProfileID, ProfileName, ProfileDescription, TagType, LabelLength, LabelSp"& _ 
-                "eed, LabelStop, ScanRetries, ScanTimeOut, ReadPower, ReadOnlyProfile, ProfileOpt"& _ 
-                "ions, ConstantBytes, DataLength, LockBlocks, BlockData FROM Profiles"
-            Me._commandArray(1).CommandType = Global.System.Data.CommandType.Text
             Me._commandArray(28) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandArray(28).Connection = Me.Connection
             Me._commandArray(28).CommandText = "SELECT CAST(@@IDENTITY AS INT)"
@@ -200,7 +194,7 @@ Namespace LabelsDBDataSetTableAdapters
          Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
          Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], true)>  _
         Public Overloads Overridable Function GetData() As LabelsDBDataSet.ProfilesDataTable
-            Me.Adapter.SelectCommand = Me.CommandCollection(1)
+            Me.Adapter.SelectCommand = Me.CommandCollection(0)
             Dim dataTable As LabelsDBDataSet.ProfilesDataTable = New LabelsDBDataSet.ProfilesDataTable()
             Me.Adapter.Fill(dataTable)
             Return dataTable

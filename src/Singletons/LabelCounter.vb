@@ -39,7 +39,7 @@ Namespace Global.Singletons
 		End Property
 		Public ReadOnly Property PercentDone As Double
 			Get
-				Return (CDbl(Failures) / CDbl(Processed))
+				Return (CDbl(Processed) / CDbl(Limit))
 			End Get
 		End Property
 		Public ReadOnly Property Skipped As Integer

@@ -6,10 +6,12 @@ Public Class InitializationTests
     <Fact>
     Public Sub BatchEndsWhenPassedAndFailedLabelsReachTheCount()
         Dim counter As New Singletons.LabelCounter With {.Limit = 2}
+        Assert.Equal("0%", counter.ProgressText)
         counter.RecordSuccess()
         Assert.True(counter.HasRemaining)
         counter.RecordFailure()
         Assert.False(counter.HasRemaining)
+        Assert.Equal("100%", counter.ProgressText)
     End Sub
 
     <Fact>
@@ -28,6 +30,14 @@ Public Class InitializationTests
                 Assert.Equal({"Init", "O-7", "R-3", "S-1", "00000001"}, Enumerable.Range(0, 5).Select(Function(i) reader.GetString(i)).ToArray())
             End Using
         End Using
+        counter.OrderNum = Nothing
+        Assert.False(db.InsertTagActivityEntry(counter, tagId, "00000002"))
+    End Sub
+
+    <Fact>
+    Public Sub ProofRecordUpdateOnAnUnreachableDatabaseIsAFailure()
+        Dim db As New DBManager("Data Source=127.0.0.1,1;Initial Catalog=LabelsDB;User ID=sa;Password=x;Connect Timeout=2")
+        Assert.False(db.UpdateiProofTable("Init", New iProofData With {.ID = 1}, "E004010000000001"))
     End Sub
 
 End Class

@@ -43,6 +43,12 @@ Public Class LogViewerTests
     End Sub
 
     <Fact>
+    Public Sub LogRowsReadWithoutTheWindowHaveTheirFailurePercentage()
+        Dim runs = New LabelsDBDataSetTableAdapters.LogTableTableAdapter().GetData().Where(Function(r) r.ProfileName = _profile)
+        Assert.Equal({0D, 10D, 50D, 50D}, runs.Select(Function(r) r.PFailed).OrderBy(Function(p) p))
+    End Sub
+
+    <Fact>
     Public Sub ClearFilterDropsTheProfileButKeepsTheRunType()
         Using viewer As New frmLogViewer()
             viewer.Show()

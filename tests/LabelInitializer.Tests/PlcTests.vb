@@ -9,6 +9,7 @@ Public Class PlcTests
             plc.AutoConfigButton.PerformClick()
             port = plc.PortComboBox.Text
             Assert.Equal("Connection successful on port " & port, plc.StatusListBox.Items(plc.StatusListBox.Items.Count - 1))
+            Assert.True(RSIDevice.Create(port).isConnected)
             plc.ApplyButton.PerformClick()
             Assert.False(plc.ApplyButton.Enabled)
             plc.Close()
@@ -17,6 +18,18 @@ Public Class PlcTests
             reopened.Show()
             Assert.Equal(port, reopened.PortComboBox.Text)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub OkAfterAConnectionClosesTheWindowThroughItsClosingSteps()
+        Dim main = ShownMainWindow()
+        main.PlcMenuItem.PerformClick()
+        Dim plc = frmPLC.Instance
+        plc.AutoConfigButton.PerformClick()
+        plc.OkButton.PerformClick()
+        Assert.True(plc.IsDisposed)
+        Assert.True(main.PlcMenuItem.Enabled)
+        main.Hide()
     End Sub
 
     <Fact>

@@ -34,30 +34,58 @@ Public Class ProfilesTests
         Assert.Equal(120, row.LabelLength)
     End Sub
 
+    ''' <summary>
+    ''' Answers Yes to every message box the window shows and records their captions.
+    ''' </summary>
+    Private Shared Function AnsweringYes(captions As List(Of String)) As Timer
+        Dim answer As New Timer() With {.Interval = 200}
+        AddHandler answer.Tick, Sub()
+                                    For Each prompt In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().DeclaringType Is GetType(MessageBox)).ToList()
+                                        captions.Add(prompt.Text)
+                                        prompt.DialogResult = DialogResult.Yes
+                                    Next
+                                End Sub
+        answer.Start()
+        Return answer
+    End Function
+
     <Fact>
     Public Sub DeleteAsksTwiceAndRefusesAReadOnlyProfile()
         Dim removable = UniqueName("T"), kept = UniqueName("T")
-        Dim prompts = 0
-        Using frm As New frmProfiles(), answer As New Timer() With {.Interval = 200}
+        Dim captions As New List(Of String)
+        Using frm As New frmProfiles()
             frm.Show()
             AddSavedProfile(frm, removable, False)
             AddSavedProfile(frm, kept, True)
-            AddHandler answer.Tick, Sub()
-                                        For Each prompt In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().DeclaringType Is GetType(MessageBox)).ToList()
-                                            prompts += 1
-                                            prompt.DialogResult = DialogResult.Yes
-                                        Next
-                                    End Sub
-            answer.Start()
-            frm.DeleteButton.PerformClick()
-            Assert.Equal(0, prompts)
-            frm.ProfilesBindingSource.Position = frm.ProfilesBindingSource.Count - 2
-            frm.DeleteButton.PerformClick()
-            Assert.Equal(2, prompts)
+            Using AnsweringYes(captions)
+                frm.DeleteButton.PerformClick()
+                Assert.Empty(captions)
+                frm.ProfilesBindingSource.Position = frm.ProfilesBindingSource.Count - 2
+                frm.DeleteButton.PerformClick()
+            End Using
+            Assert.Equal(2, captions.Where(Function(c) c = "DELETE").Count())
             frm.SaveItemButton.PerformClick()
         End Using
         Assert.Null(SavedProfile(removable))
         Assert.NotNull(SavedProfile(kept))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteWithTheDatabaseUnreachableShowsTheError()
+        Dim captions As New List(Of String)
+        Using frm As New frmProfiles()
+            frm.Show()
+            AddSavedProfile(frm, UniqueName("T"), False)
+            LabelInitializer.My.Settings("LabelsDBConnectionString") = "Data Source=127.0.0.1,1;Initial Catalog=LabelsDB;User ID=sa;Password=x;Connect Timeout=2"
+            Try
+                Using AnsweringYes(captions)
+                    frm.DeleteButton.PerformClick()
+                End Using
+            Finally
+                UseProgramConnection()
+            End Try
+        End Using
+        Assert.Equal({"DELETE", "DELETE", ""}, captions)
     End Sub
 
     <Fact>
