@@ -29,8 +29,8 @@ Partial Public Class frmInitializeNEW
 
 		Dim error_message As String
 		' Every stage advance after the match resets tries to 0, so ScanRetries limits the retries
-		' of the picture and match together, then of each later stage separately. With ScanRetries of 0 or less the loop never
-		' runs and the result is False.
+		' of the picture and match together, then of each later stage separately. With ScanRetries
+		' of 0 or less the loop never runs and the result is False.
 		Dim tries As Integer = 0
 		' Stages run in order: 0 takes the picture, 1 matches the text, 2 writes the label
 		' data, 3 writes the init command, 4 verifies.
