@@ -56,55 +56,55 @@ Partial Public Class frmInitialize
         ' My.Forms.ProofSettings creates its default instance if none exists, so closing this
         ' window can build the settings form just to reset these controls. Each control takes its
         ' own stored flag.
-        SingletonHolder019.Invoke(My.Forms.frmMain.VerificationToolButton, EmbeddedData.ReadInt32(7456) <> 0)
-        SingletonHolder019.Invoke(My.Forms.frmMain.InitializationToolButton, EmbeddedData.ReadInt32(7460) <> 0)
-        SingletonHolder019.Invoke(My.Forms.frmMain.RoVerificationToolButton, EmbeddedData.ReadInt32(7464) <> 0)
-        SingletonHolder019.Invoke(My.Forms.frmMain.TagReadToolButton, EmbeddedData.ReadInt32(7468) <> 0)
-        InstanceHolder141.Invoke(My.Forms.frmMain.VerificationMenuItem, EmbeddedData.ReadInt32(7472) <> 0)
-        InstanceHolder141.Invoke(My.Forms.frmMain.InitializationMenuItem, EmbeddedData.ReadInt32(7476) <> 0)
-        InstanceHolder141.Invoke(My.Forms.frmMain.ReadOnlyVerificationMenuItem, EmbeddedData.ReadInt32(7480) <> 0)
-        InstanceHolder141.Invoke(My.Forms.frmMain.TagReadMenuItem, EmbeddedData.ReadInt32(7484) <> 0)
+        ToolStripButtonEnabledSetter.Invoke(My.Forms.frmMain.VerificationToolButton, EmbeddedData.ReadInt32(7456) <> 0)
+        ToolStripButtonEnabledSetter.Invoke(My.Forms.frmMain.InitializationToolButton, EmbeddedData.ReadInt32(7460) <> 0)
+        ToolStripButtonEnabledSetter.Invoke(My.Forms.frmMain.RoVerificationToolButton, EmbeddedData.ReadInt32(7464) <> 0)
+        ToolStripButtonEnabledSetter.Invoke(My.Forms.frmMain.TagReadToolButton, EmbeddedData.ReadInt32(7468) <> 0)
+        MenuItemEnabledSetter.Invoke(My.Forms.frmMain.VerificationMenuItem, EmbeddedData.ReadInt32(7472) <> 0)
+        MenuItemEnabledSetter.Invoke(My.Forms.frmMain.InitializationMenuItem, EmbeddedData.ReadInt32(7476) <> 0)
+        MenuItemEnabledSetter.Invoke(My.Forms.frmMain.ReadOnlyVerificationMenuItem, EmbeddedData.ReadInt32(7480) <> 0)
+        MenuItemEnabledSetter.Invoke(My.Forms.frmMain.TagReadMenuItem, EmbeddedData.ReadInt32(7484) <> 0)
 
         ' Each connection is released only if its object exists. The database and both readers are
         ' also closed only when their state check returns true, so closing twice or without ever
         ' connecting does not call the close routines.
         If _cameraDevice IsNot Nothing Then
-            SingletonHolder075.Invoke(_cameraDevice)
-            SingletonHolder147.Invoke(_cameraDevice)
+            CameraDisconnector.Invoke(_cameraDevice)
+            CameraDisposer.Invoke(_cameraDevice)
         End If
         If _database IsNot Nothing Then
-            If ConnectionState2.Invoke(_database) Then
+            If DatabaseOpenChecker.Invoke(_database) Then
                 ConnectionCloser.Invoke(_database)
             End If
         End If
         If _cprComm IsNot Nothing Then
-            If SingletonHolder1162.Invoke(_cprComm) Then
-                SingletonHolder0273.Invoke(_cprComm)
+            If FeigConnectionChecker.Invoke(_cprComm) Then
+                FeigReaderDisconnector.Invoke(_cprComm)
             End If
         End If
         If _mercuryComm IsNot Nothing Then
-            If SingletonHolder0673.Invoke(_mercuryComm) Then
-                SingletonHolder0893.Invoke(_mercuryComm)
+            If MercuryConnectionChecker.Invoke(_mercuryComm) Then
+                MercuryReaderCloser.Invoke(_mercuryComm)
             End If
         End If
-        SingletonHolder146.Invoke(_waitForm)
+        ComponentDisposer.Invoke(_waitForm)
     End Sub
 
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         MyBase.OnLoad(e)
 
-        Dim returnVal As Integer = SingletonHolder0632.Invoke(ProfilesAdapter, Holder088.Invoke(LabelsData))
+        Dim returnVal As Integer = ProfilesTableFiller.Invoke(ProfilesAdapter, DataSetProfilesReader.Invoke(LabelsData))
         ' CancelButton is changed only when this count equals a stored value.
-        If Holder019.Invoke(Holder088.Invoke(LabelsData)) = EmbeddedData.ReadInt32(7488) Then
-            StaticHolder096.Invoke(CancelButton, EmbeddedData.ReadInt32(7492) <> 0)
+        If ProfilesTableCountReader.Invoke(DataSetProfilesReader.Invoke(LabelsData)) = EmbeddedData.ReadInt32(7488) Then
+            ControlEnabledSetter.Invoke(CancelButton, EmbeddedData.ReadInt32(7492) <> 0)
         End If
 
         ' The form gets one flag before the wait form calls and another after them.
-        StaticHolder096.Invoke(Me, EmbeddedData.ReadInt32(7496) <> 0)
-        Holder001.Invoke(_waitForm)
-        SingletonHolder1362.Invoke(_waitForm)
-        StaticHolder096.Invoke(Me, EmbeddedData.ReadInt32(7500) <> 0)
-        SingletonHolder003.Invoke(_waitForm)
+        ControlEnabledSetter.Invoke(Me, EmbeddedData.ReadInt32(7496) <> 0)
+        ControlShower.Invoke(_waitForm)
+        ControlRefresher.Invoke(_waitForm)
+        ControlEnabledSetter.Invoke(Me, EmbeddedData.ReadInt32(7500) <> 0)
+        ControlHider.Invoke(_waitForm)
     End Sub
 
     ''' <summary>
@@ -123,7 +123,7 @@ Partial Public Class frmInitialize
         Dim j As Integer = startIndex
         done = (EmbeddedData.ReadInt32(7516) And &HFF) <> 0
         ' The work runs on this copy; the input array is only read here.
-        SingletonHolder104.Execute(bytes, EmbeddedData.ReadInt32(7520), buffer, EmbeddedData.ReadInt32(7524), bytes.Length)
+        ArrayRangeCopier.Invoke(bytes, EmbeddedData.ReadInt32(7520), buffer, EmbeddedData.ReadInt32(7524), bytes.Length)
 
         ' Walks backward from index i, never past startIndex, until a byte is raised.
         While i >= j AndAlso Not done
@@ -148,14 +148,14 @@ Partial Public Class frmInitialize
 
     Private Sub IncrementSettingNumber()
         _settingNumber2 += EmbeddedData.ReadInt32(7548)
-        SingletonHolder0663.Invoke(MessageLabel, SingletonHolder1473.Execute(_settingNumber2))
+        LabelTextSetter.Invoke(MessageLabel, IntegerToStringConverter.Invoke(_settingNumber2))
         ' Unlike IncrementLogRecordId, this adds to _retryCount instead of resetting it.
         _retryCount += EmbeddedData.ReadInt32(7552)
     End Sub
 
     Private Sub IncrementLogRecordId()
         _logRecordId += EmbeddedData.ReadInt32(7556)
-        SingletonHolder0663.Invoke(ProgressLabel, SingletonHolder1473.Execute(_logRecordId))
+        LabelTextSetter.Invoke(ProgressLabel, IntegerToStringConverter.Invoke(_logRecordId))
         ' Each new log record resets _retryCount.
         _retryCount = EmbeddedData.ReadInt32(7560)
     End Sub

@@ -33,7 +33,7 @@ Partial Public Class frmInitialize
     Dim encodedText As String
 
     expectedText = ""
-    labelBytes = Holder048.Invoke(labelData)
+    labelBytes = HexBytesParser.Invoke(labelData)
     blockSize = CByte(EmbeddedData.ReadInt32(8500))
 
     Try
@@ -44,9 +44,9 @@ Partial Public Class frmInitialize
       Try
         ' The encoder gets a second try. If that also throws, the outer Catch takes it and the
         ' method returns False.
-        encodedData = SingletonHolder033.InvokeInstance(_aspTag, labelBytes)
+        encodedData = LorratorDataEncryptor.Invoke(_aspTag, labelBytes)
       Catch ex As Exception
-        encodedData = SingletonHolder033.InvokeInstance(_aspTag, labelBytes)
+        encodedData = LorratorDataEncryptor.Invoke(_aspTag, labelBytes)
       End Try
 
       encodedText = ArrayEx.AsString(encodedData, EmbeddedStrings.ReadString(10124), "")
@@ -54,38 +54,38 @@ Partial Public Class frmInitialize
       ' sides of the comparison are in the same form.
       encodedData = ReencodeBytes(encodedData)
       encodedText = ArrayEx.AsString(encodedData, EmbeddedStrings.ReadString(10124), "")
-      StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(8504), LogLevel), EmbeddedStrings.ReadString(10985) & encodedText, New Object(EmbeddedData.ReadInt32(8508) - 1) {})
+      LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8504), LogLevel), EmbeddedStrings.ReadString(10985) & encodedText, New Object(EmbeddedData.ReadInt32(8508) - 1) {})
 
       'Program memory
-      If Holder042.InvokeInstance(_cprComm, CType(EmbeddedData.ReadInt32(8512), ISOMode), SingletonHolder020.InvokeInstance(SingletonHolder054.InvokeInstance(_transponders, EmbeddedData.ReadInt32(8516))), CByte(EmbeddedData.ReadInt32(8520)), CInt(_blockCount / blockSize), blockSize, encodedData) Then
-        StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(8524), LogLevel), EmbeddedStrings.ReadString(11034) & Base64Encoder.InvokeInstance(SingletonHolder054.InvokeInstance(_transponders, EmbeddedData.ReadInt32(8528))), New Object(EmbeddedData.ReadInt32(8532) - 1) {})
+      If TagBlocksWriter.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(8512), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8516))), CByte(EmbeddedData.ReadInt32(8520)), CInt(_blockCount / blockSize), blockSize, encodedData) Then
+        LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8524), LogLevel), EmbeddedStrings.ReadString(11034) & TransponderTextReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8528))), New Object(EmbeddedData.ReadInt32(8532) - 1) {})
 
         'Read back what was written
         Dim securityStatus() As Byte = Nothing
         ' Same count as the write, but CByte throws OverflowException above 255 blocks, so a tag
         ' that writes may still fail here.
-        If InstanceHolder133.InvokeInstance(_cprComm, CType(EmbeddedData.ReadInt32(8536), ISOMode), SingletonHolder020.InvokeInstance(SingletonHolder054.InvokeInstance(_transponders, EmbeddedData.ReadInt32(8540))), CByte(EmbeddedData.ReadInt32(8544)), CByte(_blockCount / blockSize), _responseBuffer, securityStatus) Then
+        If TagBlocksReader.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(8536), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8540))), CByte(EmbeddedData.ReadInt32(8544)), CByte(_blockCount / blockSize), _responseBuffer, securityStatus) Then
           If ArrayEx.Compare(encodedData, _responseBuffer) = EmbeddedData.ReadInt32(8548) Then
-            StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(8552), LogLevel), EmbeddedStrings.ReadString(11071), New Object(EmbeddedData.ReadInt32(8556) - 1) {})
+            LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8552), LogLevel), EmbeddedStrings.ReadString(11071), New Object(EmbeddedData.ReadInt32(8556) - 1) {})
             encodedText = ArrayEx.AsString(ReencodeBytes(_responseBuffer), EmbeddedStrings.ReadString(10124), "")
-            SingletonHolder109.Invoke(ArrayEx.AsString(labelBytes, EmbeddedStrings.ReadString(10124), ""))
-            SingletonHolder109.Invoke(EmbeddedStrings.ReadString(11150) & encodedText)
-            SingletonHolder109.Invoke(EmbeddedStrings.ReadString(11189) & tagId)
+            MessageLogger.Invoke(ArrayEx.AsString(labelBytes, EmbeddedStrings.ReadString(10124), ""))
+            MessageLogger.Invoke(EmbeddedStrings.ReadString(11150) & encodedText)
+            MessageLogger.Invoke(EmbeddedStrings.ReadString(11189) & tagId)
 
             If _filterEnabled Then
               'Lock the listed blocks
               For Each excludedId As String In _excludedIds
                 ' Stops at the first block that fails to lock. Blocks already locked in this loop
                 ' are not unlocked by this method.
-                If Not InstanceHolder150.InvokeInstance(_cprComm, CType(EmbeddedData.ReadInt32(8564), ISOMode), SingletonHolder020.InvokeInstance(SingletonHolder054.InvokeInstance(_transponders, EmbeddedData.ReadInt32(8568))), InstanceHolder122.Invoke(excludedId), CByte(EmbeddedData.ReadInt32(8572))) Then
-                  StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(8576), LogLevel), EmbeddedStrings.ReadString(11228) & StaticHolder032.InvokeInstance(excludedId), New Object(EmbeddedData.ReadInt32(8580) - 1) {})
+                If Not TagBlockLocker.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(8564), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8568))), StringToByteConverter.Invoke(excludedId), CByte(EmbeddedData.ReadInt32(8572))) Then
+                  LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8576), LogLevel), EmbeddedStrings.ReadString(11228) & StringIdentityConverter.Invoke(excludedId), New Object(EmbeddedData.ReadInt32(8580) - 1) {})
                   Return EmbeddedData.ReadInt32(8584) <> 0
                 End If
-                StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(8588), LogLevel), EmbeddedStrings.ReadString(11271) & StaticHolder032.InvokeInstance(excludedId), New Object(EmbeddedData.ReadInt32(8592) - 1) {})
+                LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8588), LogLevel), EmbeddedStrings.ReadString(11271) & StringIdentityConverter.Invoke(excludedId), New Object(EmbeddedData.ReadInt32(8592) - 1) {})
               Next
 
               'Check the lock state of every block
-              If StaticHolder049.InvokeInstance(_cprComm, CType(EmbeddedData.ReadInt32(8600), ISOMode), SingletonHolder020.InvokeInstance(SingletonHolder054.InvokeInstance(_transponders, EmbeddedData.ReadInt32(8604))), CByte(EmbeddedData.ReadInt32(8608)), CByte(_blockCount / blockSize), readBlocks) Then
+              If SecurityStatusReader.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(8600), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8604))), CByte(EmbeddedData.ReadInt32(8608)), CByte(_blockCount / blockSize), readBlocks) Then
                 ' The upper bound is computed in Double and rounded by CInt, so it follows the
                 ' same rounding as the block count above.
                 For blockIndex As Integer = EmbeddedData.ReadInt32(8612) To CInt(_blockCount / blockSize - EmbeddedData.ReadDouble(8616)) Step EmbeddedData.ReadInt32(8652)
@@ -93,11 +93,11 @@ Partial Public Class frmInitialize
                     ' Ids are matched with Array.IndexOf, which uses exact string equality. The
                     ' text returned for a block number must therefore match the entries in
                     ' _excludedIds exactly.
-                    If Array.IndexOf(_excludedIds, SingletonHolder0192.Invoke(blockIndex)) <> EmbeddedData.ReadInt32(8628) Then
-                      StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(8632), LogLevel), EmbeddedStrings.ReadString(11298) & SingletonHolder0192.Invoke(blockIndex) & EmbeddedStrings.ReadString(11311), New Object(EmbeddedData.ReadInt32(8636) - 1) {})
+                    If Array.IndexOf(_excludedIds, IntegerTextFormatter.Invoke(blockIndex)) <> EmbeddedData.ReadInt32(8628) Then
+                      LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8632), LogLevel), EmbeddedStrings.ReadString(11298) & IntegerTextFormatter.Invoke(blockIndex) & EmbeddedStrings.ReadString(11311), New Object(EmbeddedData.ReadInt32(8636) - 1) {})
                       Return EmbeddedData.ReadInt32(8640) <> 0
                     End If
-                  ElseIf Array.IndexOf(_excludedIds, SingletonHolder0192.Invoke(blockIndex)) = EmbeddedData.ReadInt32(8644) Then
+                  ElseIf Array.IndexOf(_excludedIds, IntegerTextFormatter.Invoke(blockIndex)) = EmbeddedData.ReadInt32(8644) Then
                     Return EmbeddedData.ReadInt32(8648) <> 0
                   End If
                 Next
@@ -107,15 +107,15 @@ Partial Public Class frmInitialize
             Dim logArgs(EmbeddedData.ReadInt32(8660) - 1) As Object
             logArgs(EmbeddedData.ReadInt32(8664)) = ArrayEx.AsString(labelBytes, EmbeddedStrings.ReadString(10124), "")
             logArgs(EmbeddedData.ReadInt32(8668)) = ArrayEx.AsString(encodedData, EmbeddedStrings.ReadString(10124), "")
-            StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(8656), LogLevel), EmbeddedStrings.ReadString(11374), logArgs)
+            LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8656), LogLevel), EmbeddedStrings.ReadString(11374), logArgs)
             Return EmbeddedData.ReadInt32(8672) <> 0
           End If
-          StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(8676), LogLevel), EmbeddedStrings.ReadString(11445), New Object(EmbeddedData.ReadInt32(8680) - 1) {})
+          LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8676), LogLevel), EmbeddedStrings.ReadString(11445), New Object(EmbeddedData.ReadInt32(8680) - 1) {})
         Else
-          StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(8684), LogLevel), EmbeddedStrings.ReadString(11524), New Object(EmbeddedData.ReadInt32(8688) - 1) {})
+          LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8684), LogLevel), EmbeddedStrings.ReadString(11524), New Object(EmbeddedData.ReadInt32(8688) - 1) {})
         End If
       Else
-        StaticHolder072.Invoke(CType(EmbeddedData.ReadInt32(8692), LogLevel), EmbeddedStrings.ReadString(11591), New Object(EmbeddedData.ReadInt32(8696) - 1) {})
+        LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8692), LogLevel), EmbeddedStrings.ReadString(11591), New Object(EmbeddedData.ReadInt32(8696) - 1) {})
       End If
 
       result = EmbeddedData.ReadInt32(8700) <> 0
@@ -135,7 +135,7 @@ Partial Public Class frmInitialize
   Private Function WriteTreatmentData() As Boolean
     ' The treatment words depend on the selected transponder and on the device's country,
     ' disposable and treatment settings.
-    Dim treatmentWords() As UInteger = SingletonHolder1332.Invoke(SingletonHolder020.InvokeInstance(SingletonHolder054.InvokeInstance(_transponders, EmbeddedData.ReadInt32(8704))), _fenrivelDevice.CountryCode, _fenrivelDevice.DisposableType, _fenrivelDevice.TreatmentType)
+    Dim treatmentWords() As UInteger = AvedroDisposableWordsBuilder.Invoke(TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8704))), _fenrivelDevice.CountryCode, _fenrivelDevice.DisposableType, _fenrivelDevice.TreatmentType)
     Dim readWords() As UInteger = Nothing
 
     ' _labelText is set before any tag access, so it holds the words even when the write fails.
@@ -143,8 +143,8 @@ Partial Public Class frmInitialize
 
     ' There is no exception handling in this method, so a failure that throws reaches the caller
     ' instead of returning False.
-    If Holder107.InvokeInstance(_cprComm, SingletonHolder020.InvokeInstance(SingletonHolder054.InvokeInstance(_transponders, EmbeddedData.ReadInt32(8708))), CByte(EmbeddedData.ReadInt32(8712)), treatmentWords.Length, treatmentWords, SingletonHolder098.InvokeInstance(SingletonHolder008.Invoke())) Then
-      If BlockWriter.InvokeInstance(_cprComm, SingletonHolder020.InvokeInstance(SingletonHolder054.InvokeInstance(_transponders, EmbeddedData.ReadInt32(8716))), CByte(EmbeddedData.ReadInt32(8720)), CByte(EmbeddedData.ReadInt32(8724)), readWords, SingletonHolder098.InvokeInstance(SingletonHolder008.Invoke())) Then
+    If TagWordsWriter.Invoke(_cprComm, TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8708))), CByte(EmbeddedData.ReadInt32(8712)), treatmentWords.Length, treatmentWords, MaxBlocksPerWriteSettingReader.Invoke(CurrentSettingsReader.Invoke())) Then
+      If TagWordsReader.Invoke(_cprComm, TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8716))), CByte(EmbeddedData.ReadInt32(8720)), CByte(EmbeddedData.ReadInt32(8724)), readWords, MaxBlocksPerWriteSettingReader.Invoke(CurrentSettingsReader.Invoke())) Then
         If ArrayEx.Compare(treatmentWords, readWords) = EmbeddedData.ReadInt32(8728) Then
           Return EmbeddedData.ReadInt32(8732) <> 0
         End If
@@ -170,13 +170,13 @@ Partial Public Class frmInitialize
     ' _labelText is set before any tag access, so it holds the words even when a later step fails.
     _labelText = ArrayEx.AsString(words, EmbeddedStrings.ReadString(182), "")
 
-    If SystemInfoReader.InvokeInstance(_cprComm, CType(EmbeddedData.ReadInt32(8736), ISOMode), SingletonHolder020.InvokeInstance(SingletonHolder054.InvokeInstance(_transponders, EmbeddedData.ReadInt32(8740))), typeCode) Then
-      If Holder107.InvokeInstance(_cprComm, SingletonHolder020.InvokeInstance(SingletonHolder054.InvokeInstance(_transponders, EmbeddedData.ReadInt32(8744))), CByte(EmbeddedData.ReadInt32(8748)), words.Length, words, SingletonHolder098.InvokeInstance(SingletonHolder008.Invoke())) Then
+    If TagAfiWriter.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(8736), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8740))), typeCode) Then
+      If TagWordsWriter.Invoke(_cprComm, TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8744))), CByte(EmbeddedData.ReadInt32(8748)), words.Length, words, MaxBlocksPerWriteSettingReader.Invoke(CurrentSettingsReader.Invoke())) Then
         ' System information is read after the type code and the data have been written, so the
         ' AFI compared below reflects this write.
-        If SingletonHolder0352.InvokeInstance(_cprComm, CType(EmbeddedData.ReadInt32(8752), ISOMode), SingletonHolder020.InvokeInstance(SingletonHolder054.InvokeInstance(_transponders, EmbeddedData.ReadInt32(8756))), systemInfo) Then
+        If TagSystemInfoReader.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(8752), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8756))), systemInfo) Then
           ' CByte throws OverflowException for more than 255 words. This method does not catch it.
-          If BlockWriter.InvokeInstance(_cprComm, SingletonHolder020.InvokeInstance(SingletonHolder054.InvokeInstance(_transponders, EmbeddedData.ReadInt32(8760))), CByte(EmbeddedData.ReadInt32(8764)), CByte(words.Length), readWords, SingletonHolder098.InvokeInstance(SingletonHolder008.Invoke())) Then
+          If TagWordsReader.Invoke(_cprComm, TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8760))), CByte(EmbeddedData.ReadInt32(8764)), CByte(words.Length), readWords, MaxBlocksPerWriteSettingReader.Invoke(CurrentSettingsReader.Invoke())) Then
             ' Both the data and the AFI must match for success.
             If ArrayEx.Compare(words, readWords) = EmbeddedData.ReadInt32(8768) AndAlso typeCode = systemInfo.AFI Then
               Return EmbeddedData.ReadInt32(8772) <> 0

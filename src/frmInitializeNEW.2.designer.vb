@@ -12,10 +12,10 @@ Partial Class frmInitializeNEW
         Me.ResultList = New System.Windows.Forms.ListBox()
         Me.StatusBar = New System.Windows.Forms.StatusStrip()
         Me.StatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.RefreshTimer = SingletonHolder0603.Invoke(Me._components)
-        Me.LabelsDataSet = SingletonHolder1313.Invoke()
+        Me.RefreshTimer = FormsTimerFactory.Invoke(Me._components)
+        Me.LabelsDataSet = LabelsDataSetFactory.Invoke()
         Me.LabelsBindingSource = New System.Windows.Forms.BindingSource(Me._components)
-        Me.ProfilesAdapter = SingletonHolder052.Invoke()
+        Me.ProfilesAdapter = ProfilesAdapterFactory.Invoke()
         Me.LanguageComboBox = New System.Windows.Forms.ComboBox()
         Me.TitleLabel = New System.Windows.Forms.Label()
         Me.SubtitleLabel = New System.Windows.Forms.Label()
@@ -46,7 +46,7 @@ Partial Class frmInitializeNEW
         Me.SummaryLabel = New System.Windows.Forms.Label()
         Me.HintLabel = New System.Windows.Forms.Label()
         Me.CaptionLabel = New System.Windows.Forms.Label()
-        Me.LogAdapter = InstanceHolder108.Invoke()
+        Me.LogAdapter = LogAdapterFactory.Invoke()
         Me.MainPanel = New System.Windows.Forms.Panel()
         Me.SidePanel = New System.Windows.Forms.Panel()
         Me.FooterPanel = New System.Windows.Forms.Panel()
@@ -144,7 +144,7 @@ Partial Class frmInitializeNEW
         '
         'ConfirmButton
         '
-        SingletonHolder1003.Apply(Me.ConfirmButton, Holder009.Invoke())
+        ButtonBackColorSetter.Invoke(Me.ConfirmButton, LimeGreenColor.Invoke())
         Me.ConfirmButton.Font = New System.Drawing.Font(EmbeddedStrings.ReadString(1964), EmbeddedData.ReadSingle(10244), CType(EmbeddedData.ReadInt32(10248), System.Drawing.FontStyle), CType(EmbeddedData.ReadInt32(10252), System.Drawing.GraphicsUnit), CByte(EmbeddedData.ReadInt32(10256)))
         Me.ConfirmButton.Location = New System.Drawing.Point(EmbeddedData.ReadInt32(10260), EmbeddedData.ReadInt32(10264))
         Me.ConfirmButton.Name = EmbeddedStrings.ReadString(6535)
@@ -156,7 +156,7 @@ Partial Class frmInitializeNEW
         'ResultList
         '
         Me.ResultList.FormattingEnabled = EmbeddedData.ReadInt32(10284) <> 0
-        SingletonHolder0523.Apply(Me.ResultList, EmbeddedData.ReadInt32(10288) <> 0)
+        ListBoxScrollbarSetter.Invoke(Me.ResultList, EmbeddedData.ReadInt32(10288) <> 0)
         Me.ResultList.Location = New System.Drawing.Point(EmbeddedData.ReadInt32(10292), EmbeddedData.ReadInt32(10296))
         Me.ResultList.Name = EmbeddedStrings.ReadString(6563)
         Me.ResultList.Size = New System.Drawing.Size(EmbeddedData.ReadInt32(10300), EmbeddedData.ReadInt32(10304))
@@ -232,7 +232,7 @@ Partial Class frmInitializeNEW
         'NoteLabel
         '
         Me.NoteLabel.AutoSize = EmbeddedData.ReadInt32(10452) <> 0
-        Me.NoteLabel.BackColor = SingletonHolder1242.Invoke()
+        Me.NoteLabel.BackColor = ControlSystemColor.Invoke()
         Me.NoteLabel.Location = New System.Drawing.Point(EmbeddedData.ReadInt32(10456), EmbeddedData.ReadInt32(10460))
         Me.NoteLabel.Name = EmbeddedStrings.ReadString(6979)
         Me.NoteLabel.Size = New System.Drawing.Size(EmbeddedData.ReadInt32(10464), EmbeddedData.ReadInt32(10468))
@@ -241,7 +241,7 @@ Partial Class frmInitializeNEW
         '
         'OptionsGroup
         '
-        Me.OptionsGroup.BackColor = SingletonHolder1242.Invoke()
+        Me.OptionsGroup.BackColor = ControlSystemColor.Invoke()
         Me.OptionsGroup.Controls.Add(Me.InputTextBox)
         Me.OptionsGroup.Location = New System.Drawing.Point(EmbeddedData.ReadInt32(10476), EmbeddedData.ReadInt32(10480))
         Me.OptionsGroup.Name = EmbeddedStrings.ReadString(7011)
@@ -338,7 +338,7 @@ Partial Class frmInitializeNEW
         '
         'ActionButton
         '
-        StaticHolder096.Apply(Me.ActionButton, EmbeddedData.ReadInt32(10752) <> 0)
+        ControlEnabledSetter.Invoke(Me.ActionButton, EmbeddedData.ReadInt32(10752) <> 0)
         Me.ActionButton.Font = New System.Drawing.Font(EmbeddedStrings.ReadString(1964), EmbeddedData.ReadSingle(10756), CType(EmbeddedData.ReadInt32(10760), System.Drawing.FontStyle), CType(EmbeddedData.ReadInt32(10764), System.Drawing.GraphicsUnit), CByte(EmbeddedData.ReadInt32(10768)))
         Me.ActionButton.Location = New System.Drawing.Point(EmbeddedData.ReadInt32(10772), EmbeddedData.ReadInt32(10776))
         Me.ActionButton.Name = EmbeddedStrings.ReadString(7443)
@@ -410,7 +410,7 @@ Partial Class frmInitializeNEW
         '
         'LocaleLabel
         '
-        Me.LocaleLabel.BackColor = StaticHolder094.Invoke()
+        Me.LocaleLabel.BackColor = WhiteColor.Invoke()
         Me.LocaleLabel.BorderStyle = CType(EmbeddedData.ReadInt32(10964), System.Windows.Forms.BorderStyle)
         Me.LocaleLabel.Font = New System.Drawing.Font(EmbeddedStrings.ReadString(1964), EmbeddedData.ReadSingle(10968), CType(EmbeddedData.ReadInt32(10972), System.Drawing.FontStyle), CType(EmbeddedData.ReadInt32(10976), System.Drawing.GraphicsUnit), CByte(EmbeddedData.ReadInt32(10980)))
         Me.LocaleLabel.Location = New System.Drawing.Point(EmbeddedData.ReadInt32(10984), EmbeddedData.ReadInt32(10988))
@@ -422,7 +422,7 @@ Partial Class frmInitializeNEW
         '
         'CountLabel
         '
-        Me.CountLabel.BackColor = StaticHolder094.Invoke()
+        Me.CountLabel.BackColor = WhiteColor.Invoke()
         Me.CountLabel.BorderStyle = CType(EmbeddedData.ReadInt32(11008), System.Windows.Forms.BorderStyle)
         Me.CountLabel.Font = New System.Drawing.Font(EmbeddedStrings.ReadString(1964), EmbeddedData.ReadSingle(11012), CType(EmbeddedData.ReadInt32(11016), System.Drawing.FontStyle), CType(EmbeddedData.ReadInt32(11020), System.Drawing.GraphicsUnit), CByte(EmbeddedData.ReadInt32(11024)))
         Me.CountLabel.Location = New System.Drawing.Point(EmbeddedData.ReadInt32(11028), EmbeddedData.ReadInt32(11032))
@@ -434,7 +434,7 @@ Partial Class frmInitializeNEW
         '
         'RowsLabel
         '
-        Me.RowsLabel.BackColor = StaticHolder094.Invoke()
+        Me.RowsLabel.BackColor = WhiteColor.Invoke()
         Me.RowsLabel.BorderStyle = CType(EmbeddedData.ReadInt32(11052), System.Windows.Forms.BorderStyle)
         Me.RowsLabel.Font = New System.Drawing.Font(EmbeddedStrings.ReadString(1964), EmbeddedData.ReadSingle(11056), CType(EmbeddedData.ReadInt32(11060), System.Drawing.FontStyle), CType(EmbeddedData.ReadInt32(11064), System.Drawing.GraphicsUnit), CByte(EmbeddedData.ReadInt32(11068)))
         Me.RowsLabel.Location = New System.Drawing.Point(EmbeddedData.ReadInt32(11072), EmbeddedData.ReadInt32(11076))
@@ -446,7 +446,7 @@ Partial Class frmInitializeNEW
         '
         'SummaryLabel
         '
-        Me.SummaryLabel.BackColor = StaticHolder094.Invoke()
+        Me.SummaryLabel.BackColor = WhiteColor.Invoke()
         Me.SummaryLabel.BorderStyle = CType(EmbeddedData.ReadInt32(11096), System.Windows.Forms.BorderStyle)
         Me.SummaryLabel.Font = New System.Drawing.Font(EmbeddedStrings.ReadString(1964), EmbeddedData.ReadSingle(11100), CType(EmbeddedData.ReadInt32(11104), System.Drawing.FontStyle), CType(EmbeddedData.ReadInt32(11108), System.Drawing.GraphicsUnit), CByte(EmbeddedData.ReadInt32(11112)))
         Me.SummaryLabel.Location = New System.Drawing.Point(EmbeddedData.ReadInt32(11116), EmbeddedData.ReadInt32(11120))
@@ -467,7 +467,7 @@ Partial Class frmInitializeNEW
         '
         'CaptionLabel
         '
-        Me.CaptionLabel.BackColor = StaticHolder094.Invoke()
+        Me.CaptionLabel.BackColor = WhiteColor.Invoke()
         Me.CaptionLabel.BorderStyle = CType(EmbeddedData.ReadInt32(11164), System.Windows.Forms.BorderStyle)
         Me.CaptionLabel.Font = New System.Drawing.Font(EmbeddedStrings.ReadString(1964), EmbeddedData.ReadSingle(11168), CType(EmbeddedData.ReadInt32(11172), System.Drawing.FontStyle), CType(EmbeddedData.ReadInt32(11176), System.Drawing.GraphicsUnit), CByte(EmbeddedData.ReadInt32(11180)))
         Me.CaptionLabel.Location = New System.Drawing.Point(EmbeddedData.ReadInt32(11184), EmbeddedData.ReadInt32(11188))
@@ -483,7 +483,7 @@ Partial Class frmInitializeNEW
         '
         'MainPanel
         '
-        Me.MainPanel.BackColor = SingletonHolder1242.Invoke()
+        Me.MainPanel.BackColor = ControlSystemColor.Invoke()
         Me.MainPanel.BorderStyle = CType(EmbeddedData.ReadInt32(11212), System.Windows.Forms.BorderStyle)
         Me.MainPanel.Controls.Add(Me.HintLabel)
         Me.MainPanel.Controls.Add(Me.CaptionLabel)
@@ -502,7 +502,7 @@ Partial Class frmInitializeNEW
         '
         'SidePanel
         '
-        Me.SidePanel.BackColor = SingletonHolder1242.Invoke()
+        Me.SidePanel.BackColor = ControlSystemColor.Invoke()
         Me.SidePanel.BorderStyle = CType(EmbeddedData.ReadInt32(11236), System.Windows.Forms.BorderStyle)
         Me.SidePanel.Controls.Add(Me.PathTextBox)
         Me.SidePanel.Controls.Add(Me.NameTextBox)
@@ -519,7 +519,7 @@ Partial Class frmInitializeNEW
         '
         'FooterPanel
         '
-        Me.FooterPanel.BackColor = SingletonHolder1242.Invoke()
+        Me.FooterPanel.BackColor = ControlSystemColor.Invoke()
         Me.FooterPanel.BorderStyle = CType(EmbeddedData.ReadInt32(11260), System.Windows.Forms.BorderStyle)
         Me.FooterPanel.Controls.Add(Me.LanguageComboBox)
         Me.FooterPanel.Controls.Add(Me.SerialLabel)
@@ -550,14 +550,14 @@ Partial Class frmInitializeNEW
         Me.ImageBox.SizeMode = CType(EmbeddedData.ReadInt32(11300), System.Windows.Forms.PictureBoxSizeMode)
         Me.ImageBox.TabIndex = EmbeddedData.ReadInt32(11304)
         Me.ImageBox.TabStop = EmbeddedData.ReadInt32(11308) <> 0
-        SingletonHolder1322.Apply(Me.ImageBox, EmbeddedData.ReadInt32(11312) <> 0)
+        ControlVisibilitySetter.Invoke(Me.ImageBox, EmbeddedData.ReadInt32(11312) <> 0)
         '
         'frmInitializeNEW
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(EmbeddedData.ReadSingle(11316), EmbeddedData.ReadSingle(11320))
         Me.AutoScaleMode = CType(EmbeddedData.ReadInt32(11324), System.Windows.Forms.AutoScaleMode)
-        InstanceHolder055.Apply(Me, InstanceHolder049.Invoke())
-        Holder084.Apply(Me, SingletonHolder151.Invoke())
+        FormBackColorSetter.Invoke(Me, WindowSystemColor.Invoke())
+        ControlBackgroundImageSetter.Invoke(Me, ApexBackgroundImage.Invoke())
         Me.ClientSize = New System.Drawing.Size(EmbeddedData.ReadInt32(11328), EmbeddedData.ReadInt32(11332))
         Me.Controls.Add(Me.ImageBox)
         Me.Controls.Add(Me.NoteLabel)

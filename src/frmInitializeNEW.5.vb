@@ -9,21 +9,21 @@ Partial Class frmInitializeNEW
         End If
         ' The row is filled in fully before it is added to the table, and the table adapter then
         ' pushes the dataset to the log database.
-        Dim row As LabelsDBDataSet.LogTableRow = Singletons.InstanceHolder080.Invoke(Singletons.DataSetAccessor.Invoke(LabelsDataSet))
-        Singletons.InstanceHolder043.Invoke(row, _settings.Profile.ProfileName)
-        Singletons.InstanceHolder138.Invoke(row, Singletons.EmbeddedStrings.ReadString(10794))
+        Dim row As LabelsDBDataSet.LogTableRow = Singletons.LogTableRowFactory.Invoke(Singletons.DataSetLogTableReader.Invoke(LabelsDataSet))
+        Singletons.LogProfileNameSetter.Invoke(row, _settings.Profile.ProfileName)
+        Singletons.LogRunTypeSetter.Invoke(row, Singletons.EmbeddedStrings.ReadString(10794))
         ' The log code joins the search box text and the name box text around a fixed separator,
         ' so either box may be empty.
-        Singletons.LogCodeSetter.Invoke(row, Singletons.StaticHolder019.Run(Singletons.RowValueReader.Invoke(SearchTextBox), Singletons.EmbeddedStrings.ReadString(10823), Singletons.RowValueReader.Invoke(NameTextBox)))
-        Singletons.Holder145.Invoke(row, _settings.Successes)
-        Singletons.Holder056.Invoke(row, _settings.Failures)
+        Singletons.LogRunNameSetter.Invoke(row, Singletons.ThreeStringConcatenator.Invoke(Singletons.TextBoxTextReader.Invoke(SearchTextBox), Singletons.EmbeddedStrings.ReadString(10823), Singletons.TextBoxTextReader.Invoke(NameTextBox)))
+        Singletons.LogPassedSetter.Invoke(row, _settings.Successes)
+        Singletons.LogFailedSetter.Invoke(row, _settings.Failures)
         Dim logRow As LabelsDBDataSet.LogTableRow = row
-        Dim currentTime As DateTime = Singletons.Holder066.Run()
-        Singletons.InstanceHolder026.Invoke(logRow, Singletons.StaticHolder084.Run(Singletons.StaticHolder058.Run(currentTime)))
+        Dim currentTime As DateTime = Singletons.CurrentTimeReader.Invoke()
+        Singletons.LogStampSetter.Invoke(logRow, Singletons.StringToDateConverter.Invoke(Singletons.DateTextFormatter.Invoke(currentTime)))
         ' The batch stopwatch reading is stored as text, not as a number.
-        Singletons.StaticHolder016.Invoke(row, Singletons.InstanceHolder023.Invoke(_batchStopwatch).ToString())
-        Singletons.StaticHolder017.Invoke(Singletons.DataSetAccessor.Invoke(LabelsDataSet), row)
-        Dim updated As Integer = Singletons.Holder103.Invoke(LogAdapter, Singletons.DataSetAccessor.Invoke(LabelsDataSet))
+        Singletons.LogRunTimeSetter.Invoke(row, Singletons.StopwatchElapsedReader.Invoke(_batchStopwatch).ToString())
+        Singletons.LogRowAdder.Invoke(Singletons.DataSetLogTableReader.Invoke(LabelsDataSet), row)
+        Dim updated As Integer = Singletons.LogTableUpdater.Invoke(LogAdapter, Singletons.DataSetLogTableReader.Invoke(LabelsDataSet))
     End Sub
 
     ''' <summary>
@@ -36,8 +36,8 @@ Partial Class frmInitializeNEW
         ' replace it.
         If _autoAdvanceEnabled Then
             _pendingLabel = Singletons.EmbeddedStrings.ReadString(13515)
-        ElseIf Singletons.Holder126.Invoke(_dbManager, _settings.Profile.ProfileName, _initialLabel) Then
-            Singletons.Holder077.Invoke(Singletons.Holder113.Invoke(ResultList), Singletons.EmbeddedData.ReadInt32(12404), Singletons.Holder072.Run(_initialLabel, Singletons.EmbeddedStrings.ReadString(10826)))
+        ElseIf Singletons.EncodedTagChecker.Invoke(_dbManager, _settings.Profile.ProfileName, _initialLabel) Then
+            Singletons.ListBoxItemInserter.Invoke(Singletons.ListBoxItemsReader.Invoke(ResultList), Singletons.EmbeddedData.ReadInt32(12404), Singletons.TwoStringConcatenator.Invoke(_initialLabel, Singletons.EmbeddedStrings.ReadString(10826)))
             _pendingLabel = _initialLabel
             Return Singletons.EmbeddedData.ReadInt32(12408) <> 0
         End If
@@ -53,21 +53,21 @@ Partial Class frmInitializeNEW
                 result = ProgramLabel(_initialLabel)
             ElseIf _profileRecord IsNot Nothing Then
                 result = VerifyTagAfi()
-            ElseIf Not Singletons.StringChecker.Run(_profileName) Then
+            ElseIf Not Singletons.EmptyStringChecker.Invoke(_profileName) Then
                 result = ReadTagWithRetries()
                 ' Setting attempt to ScanRetries makes this branch a single try; it handles its
                 ' own retries.
                 attempt = _settings.Profile.ScanRetries
-            ElseIf Singletons.SingletonHolder089.Run(_settings.Profile.TagType, Singletons.EmbeddedStrings.ReadString(13321), Singletons.EmbeddedData.ReadInt32(12416) <> 0) = Singletons.EmbeddedData.ReadInt32(12420) Then
+            ElseIf Singletons.VbStringComparer.Invoke(_settings.Profile.TagType, Singletons.EmbeddedStrings.ReadString(13321), Singletons.EmbeddedData.ReadInt32(12416) <> 0) = Singletons.EmbeddedData.ReadInt32(12420) Then
                 result = TryInitializeLabel()
                 attempt = _settings.Profile.ScanRetries
                 ' The text shown and logged comes from the tag data filled in by the call above,
                 ' so it must be read after that call.
-                _constantText = Singletons.Holder043.Invoke(_currentTagDataHf)
-            ElseIf Singletons.SingletonHolder089.Run(_settings.Profile.TagType, Singletons.EmbeddedStrings.ReadString(13354), Singletons.EmbeddedData.ReadInt32(12424) <> 0) = Singletons.EmbeddedData.ReadInt32(12428) Then
+                _constantText = Singletons.HfTagDataTextReader.Invoke(_currentTagDataHf)
+            ElseIf Singletons.VbStringComparer.Invoke(_settings.Profile.TagType, Singletons.EmbeddedStrings.ReadString(13354), Singletons.EmbeddedData.ReadInt32(12424) <> 0) = Singletons.EmbeddedData.ReadInt32(12428) Then
                 result = ScanTags()
                 attempt = _settings.Profile.ScanRetries
-                _constantText = Singletons.Holder092.Invoke(_tagData)
+                _constantText = Singletons.TagDataTextReader.Invoke(_tagData)
             Else
                 result = VerifyTag()
             End If
@@ -75,18 +75,18 @@ Partial Class frmInitializeNEW
                 Dim logged As Boolean = _dbManager.InsertTagActivityEntry(_settings, _initialLabel, _constantText)
                 Dim statusTarget As System.Windows.Forms.ToolStripStatusLabel = StatusLabel
                 Dim statusText As String = Singletons.EmbeddedStrings.ReadString(10883)
-                Dim stamp As DateTime = Singletons.Holder066.Run()
-                Singletons.ControlTextSetter.Invoke(statusTarget, Singletons.InstanceHolder142.Run(statusText, Singletons.SingletonHolder0243.Run(stamp)))
-                Singletons.SingletonHolder097.Invoke(_scanStopwatch)
-                Dim items As System.Windows.Forms.ListBox.ObjectCollection = Singletons.Holder113.Invoke(ResultList)
+                Dim stamp As DateTime = Singletons.CurrentTimeReader.Invoke()
+                Singletons.ToolStripItemTextSetter.Invoke(statusTarget, Singletons.TwoStringConcatenator.Invoke(statusText, Singletons.LongTimeFormatter.Invoke(stamp)))
+                Singletons.StopwatchStopper.Invoke(_scanStopwatch)
+                Dim items As System.Windows.Forms.ListBox.ObjectCollection = Singletons.ListBoxItemsReader.Invoke(ResultList)
                 Dim position As Integer = Singletons.EmbeddedData.ReadInt32(12432)
                 Dim lineFormat As String = Singletons.EmbeddedStrings.ReadString(10922)
                 Dim values As Object() = New Object(Singletons.EmbeddedData.ReadInt32(12436) - 1) {}
                 values(Singletons.EmbeddedData.ReadInt32(12440)) = _settings.Processed
                 values(Singletons.EmbeddedData.ReadInt32(12444)) = _initialLabel
                 values(Singletons.EmbeddedData.ReadInt32(12448)) = _constantText
-                values(Singletons.EmbeddedData.ReadInt32(12452)) = Singletons.Holder074.Invoke(_scanStopwatch)
-                Singletons.Holder077.Invoke(items, position, Singletons.MessageFormatter.Run(lineFormat, values))
+                values(Singletons.EmbeddedData.ReadInt32(12452)) = Singletons.StopwatchMillisecondsReader.Invoke(_scanStopwatch)
+                Singletons.ListBoxItemInserter.Invoke(items, position, Singletons.MessageFormatter.Invoke(lineFormat, values))
                 If Not _autoAdvanceEnabled Then
                     _pendingLabel = _initialLabel
                 End If
@@ -95,13 +95,13 @@ Partial Class frmInitializeNEW
                     ' transformed with the profile's constant bytes each time.
                     _blockBuffer = TransformBytes(_blockBuffer, _settings.Profile.ConstantBytes)
                     If _blockBuffer Is Nothing Then
-                        WriteLabelFromProfile(Singletons.SingletonHolder0193.Run(Singletons.SingletonHolder064.Run()), Singletons.SingletonHolder139.Run())
+                        WriteLabelFromProfile(Singletons.ObjectValueCopier.Invoke(Singletons.PlainObjectFactory.Invoke()), Singletons.EmptyEventArgsFactory.Invoke())
                         _initDone = Singletons.EmbeddedData.ReadInt32(12456) <> 0
-                        Dim answer As System.Windows.Forms.DialogResult = Singletons.SingletonHolder071.Run(Singletons.EmbeddedStrings.ReadString(10436), Singletons.EmbeddedStrings.ReadString(10537), CType(Singletons.EmbeddedData.ReadInt32(12460), System.Windows.Forms.MessageBoxButtons), CType(Singletons.EmbeddedData.ReadInt32(12464), System.Windows.Forms.MessageBoxIcon))
+                        Dim answer As System.Windows.Forms.DialogResult = Singletons.MessageBoxShower.Invoke(Singletons.EmbeddedStrings.ReadString(10436), Singletons.EmbeddedStrings.ReadString(10537), CType(Singletons.EmbeddedData.ReadInt32(12460), System.Windows.Forms.MessageBoxButtons), CType(Singletons.EmbeddedData.ReadInt32(12464), System.Windows.Forms.MessageBoxIcon))
                     End If
                     _constantText = NorthernApex.Utility.ArrayEx.AsString(Of Byte)(_blockBuffer, Singletons.EmbeddedStrings.ReadString(10124), "")
                     If _autoAdvanceEnabled Then
-                        Singletons.SingletonHolder0953.Invoke(_tagData, _constantText)
+                        Singletons.TagDataTextSetter.Invoke(_tagData, _constantText)
                     End If
                 End If
                 Return Singletons.EmbeddedData.ReadInt32(12468) <> 0

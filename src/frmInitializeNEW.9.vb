@@ -18,15 +18,15 @@ Partial Class frmInitializeNEW
         Select Case CByte(_settings.Status) - EmbeddedData.ReadInt32(13644)
             Case 0
                 ' In cases 0 and 1 the transponder from _transponders goes first to
-                ' SingletonHolder0993. If that fails, no block call is made.
-                If SingletonHolder0993.Invoke(_cprComm, SingletonHolder020.Invoke(SingletonHolder054.Invoke(_transponders, EmbeddedData.ReadInt32(13788)))) Then
+                ' FeigTagSelector. If that fails, no block call is made.
+                If FeigTagSelector.Invoke(_cprComm, TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(13788)))) Then
                     ' CInt rounds a fractional quotient to the nearest even value, so 2.5 becomes
                     ' 2 and 3.5 becomes 4.
-                    If Holder042.Invoke(_cprComm, EmbeddedData.ReadInt32(13792), EmbeddedData.ReadInt32(13796), EmbeddedData.ReadInt32(13800), CInt(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13804))), EmbeddedData.ReadInt32(13812), _blockBuffer) Then
+                    If TagBlocksWriter.Invoke(_cprComm, EmbeddedData.ReadInt32(13792), EmbeddedData.ReadInt32(13796), EmbeddedData.ReadInt32(13800), CInt(NumberRounder.Invoke(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13804))), EmbeddedData.ReadInt32(13812), _blockBuffer) Then
                         f = Nothing
                         ' CByte throws OverflowException if the quotient rounds above 255. f is
                         ' reset to Nothing before each call.
-                        If InstanceHolder133.Invoke(_cprComm, EmbeddedData.ReadInt32(13816), EmbeddedData.ReadInt32(13820), EmbeddedData.ReadInt32(13824), CByte(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13828))), _readBuffer, f) Then
+                        If TagBlocksReader.Invoke(_cprComm, EmbeddedData.ReadInt32(13816), EmbeddedData.ReadInt32(13820), EmbeddedData.ReadInt32(13824), CByte(NumberRounder.Invoke(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13828))), _readBuffer, f) Then
                             ' _blockBuffer and _readBuffer are fields reused on every call, so
                             ' only this comparison decides the result.
                             If NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_blockBuffer, _readBuffer) = EmbeddedData.ReadInt32(13836) Then
@@ -37,11 +37,11 @@ Partial Class frmInitializeNEW
                 End If
 
             Case 1
-                If SingletonHolder0993.Invoke(_cprComm, SingletonHolder020.Invoke(SingletonHolder054.Invoke(_transponders, EmbeddedData.ReadInt32(13844)))) Then
-                    If Holder042.Invoke(_cprComm, EmbeddedData.ReadInt32(13848), EmbeddedData.ReadInt32(13852), EmbeddedData.ReadInt32(13856), CInt(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13860))), EmbeddedData.ReadInt32(13868), _blockBuffer) Then
+                If FeigTagSelector.Invoke(_cprComm, TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(13844)))) Then
+                    If TagBlocksWriter.Invoke(_cprComm, EmbeddedData.ReadInt32(13848), EmbeddedData.ReadInt32(13852), EmbeddedData.ReadInt32(13856), CInt(NumberRounder.Invoke(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13860))), EmbeddedData.ReadInt32(13868), _blockBuffer) Then
                         f = Nothing
                         ' AndAlso skips the comparison when the read call returns False.
-                        If InstanceHolder133.Invoke(_cprComm, EmbeddedData.ReadInt32(13872), EmbeddedData.ReadInt32(13876), EmbeddedData.ReadInt32(13880), CByte(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13884))), _readBuffer, f) AndAlso NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_blockBuffer, _readBuffer) = EmbeddedData.ReadInt32(13892) Then
+                        If TagBlocksReader.Invoke(_cprComm, EmbeddedData.ReadInt32(13872), EmbeddedData.ReadInt32(13876), EmbeddedData.ReadInt32(13880), CByte(NumberRounder.Invoke(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13884))), _readBuffer, f) AndAlso NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_blockBuffer, _readBuffer) = EmbeddedData.ReadInt32(13892) Then
                             Return EmbeddedData.ReadInt32(13896) <> 0
                         End If
                     End If
@@ -50,9 +50,9 @@ Partial Class frmInitializeNEW
             Case 2
                 ' Case 2 passes the transponder into each block call instead of making a separate
                 ' call first.
-                If Holder042.Invoke(_cprComm, EmbeddedData.ReadInt32(13648), SingletonHolder020.Invoke(SingletonHolder054.Invoke(_transponders, EmbeddedData.ReadInt32(13652))), EmbeddedData.ReadInt32(13656), CInt(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13660))), EmbeddedData.ReadInt32(13668), _blockBuffer) Then
+                If TagBlocksWriter.Invoke(_cprComm, EmbeddedData.ReadInt32(13648), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(13652))), EmbeddedData.ReadInt32(13656), CInt(NumberRounder.Invoke(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13660))), EmbeddedData.ReadInt32(13668), _blockBuffer) Then
                     f = Nothing
-                    If InstanceHolder133.Invoke(_cprComm, EmbeddedData.ReadInt32(13672), SingletonHolder020.Invoke(SingletonHolder054.Invoke(_transponders, EmbeddedData.ReadInt32(13676))), EmbeddedData.ReadInt32(13680), CByte(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13684))), _readBuffer, f) AndAlso NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_blockBuffer, _readBuffer) = EmbeddedData.ReadInt32(13692) Then
+                    If TagBlocksReader.Invoke(_cprComm, EmbeddedData.ReadInt32(13672), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(13676))), EmbeddedData.ReadInt32(13680), CByte(NumberRounder.Invoke(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13684))), _readBuffer, f) AndAlso NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_blockBuffer, _readBuffer) = EmbeddedData.ReadInt32(13692) Then
                         ' The filter checks run only after the block round trip has matched.
                         If _filterEnabled Then
                             Dim h As String() = _allowedIds
@@ -61,30 +61,30 @@ Partial Class frmInitializeNEW
                             ' h.Length throws NullReferenceException.
                             Do While g < h.Length
                                 c = h(g)
-                                ' Any listed identifier that InstanceHolder150 rejects ends the
+                                ' Any listed identifier that TagBlockLocker rejects ends the
                                 ' check before the block at 72 is read.
-                                If Not InstanceHolder150.Invoke(_cprComm, EmbeddedData.ReadInt32(13700), SingletonHolder020.Invoke(SingletonHolder054.Invoke(_transponders, EmbeddedData.ReadInt32(13704))), InstanceHolder122.Execute(c), CByte(EmbeddedData.ReadInt32(13708))) Then
+                                If Not TagBlockLocker.Invoke(_cprComm, EmbeddedData.ReadInt32(13700), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(13704))), StringToByteConverter.Invoke(c), CByte(EmbeddedData.ReadInt32(13708))) Then
                                     Return EmbeddedData.ReadInt32(13712) <> 0
                                 End If
                                 g += EmbeddedData.ReadInt32(13716)
                             Loop
 
-                            If StaticHolder049.Invoke(_cprComm, EmbeddedData.ReadInt32(13720), SingletonHolder020.Invoke(SingletonHolder054.Invoke(_transponders, EmbeddedData.ReadInt32(13724))), EmbeddedData.ReadInt32(13728), CByte(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13732))), a) Then
+                            If SecurityStatusReader.Invoke(_cprComm, EmbeddedData.ReadInt32(13720), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(13724))), EmbeddedData.ReadInt32(13728), CByte(NumberRounder.Invoke(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13732))), a) Then
                                 Dim start As Integer = EmbeddedData.ReadInt32(13740)
                                 ' The upper bound comes from DataLength, but a is sized from a
                                 ' fixed value, so the two are set separately.
-                                Dim i As Integer = CInt(MathHelper.Execute(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13744) - EmbeddedData.ReadDouble(13752)))
+                                Dim i As Integer = CInt(NumberRounder.Invoke(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13744) - EmbeddedData.ReadDouble(13752)))
                                 d = start
                                 ' Each position d is judged by its byte in a and by whether the
                                 ' identifier built from d is in _allowedIds. Either branch can end
                                 ' the loop early.
                                 Do While d <= i
                                     If a(d) = EmbeddedData.ReadInt32(13760) Then
-                                        If Array.IndexOf(_allowedIds, SingletonHolder0192.Execute(d)) <> EmbeddedData.ReadInt32(13764) Then
+                                        If Array.IndexOf(_allowedIds, IntegerTextFormatter.Invoke(d)) <> EmbeddedData.ReadInt32(13764) Then
                                             Return EmbeddedData.ReadInt32(13768) <> 0
                                         End If
                                     Else
-                                        If Array.IndexOf(_allowedIds, SingletonHolder0192.Execute(d)) = EmbeddedData.ReadInt32(13772) Then
+                                        If Array.IndexOf(_allowedIds, IntegerTextFormatter.Invoke(d)) = EmbeddedData.ReadInt32(13772) Then
                                             Return EmbeddedData.ReadInt32(13776) <> 0
                                         End If
                                     End If
@@ -100,9 +100,9 @@ Partial Class frmInitializeNEW
                 e = Nothing
                 ' Case 7 checks the tag against the data in _tagData. e is reset before being
                 ' filled by the next call.
-                If InstanceHolder051.Invoke(_mercuryComm, CUInt(EmbeddedData.ReadInt32(13900)), EmbeddedData.ReadInt32(13904), CUInt(EmbeddedData.ReadInt32(13908)), Holder026.Invoke(_tagData)) Then
-                    If SingletonHolder0282.Invoke(_mercuryComm, e, CUShort(EmbeddedData.ReadInt32(13912))) Then
-                        If NorthernApex.Utility.ArrayEx.Compare(Of UShort)(SingletonHolder023.Invoke(e), Holder026.Invoke(_tagData)) <> EmbeddedData.ReadInt32(13916) Then
+                If Gen2TagWriter.Invoke(_mercuryComm, CUInt(EmbeddedData.ReadInt32(13900)), EmbeddedData.ReadInt32(13904), CUInt(EmbeddedData.ReadInt32(13908)), TagDataWordsReader.Invoke(_tagData)) Then
+                    If Gen2TagReader.Invoke(_mercuryComm, e, CUShort(EmbeddedData.ReadInt32(13912))) Then
+                        If NorthernApex.Utility.ArrayEx.Compare(Of UShort)(TagEpcReader.Invoke(e), TagDataWordsReader.Invoke(_tagData)) <> EmbeddedData.ReadInt32(13916) Then
                             Return EmbeddedData.ReadInt32(13920) <> 0
                         End If
                     End If
@@ -113,21 +113,21 @@ Partial Class frmInitializeNEW
     End Function
 
     Private Sub ActionButton_Click(sender As Object, e As EventArgs) Handles ActionButton.Click
-        SingletonHolder0423.Invoke(Me)
+        ControlRefresher.Invoke(Me)
         ' Both flags are assigned before RunInitStateMachine is called, so it sees the new values.
         If _isBusy Then
             _isBusy = EmbeddedData.ReadInt32(13928) <> 0
             _initDone = EmbeddedData.ReadInt32(13932) <> 0
-            Holder121.Invoke(ActionButton, EmbeddedStrings.ReadString(7460))
+            ButtonTextSetter.Invoke(ActionButton, EmbeddedStrings.ReadString(7460))
             RunInitStateMachine()
         Else
-            Holder001.Invoke(_waitForm)
-            SingletonHolder1362.Invoke(_waitForm)
+            ControlShower.Invoke(_waitForm)
+            ControlRefresher.Invoke(_waitForm)
             _isBusy = EmbeddedData.ReadInt32(13936) <> 0
-            Holder121.Invoke(ActionButton, EmbeddedStrings.ReadString(10338))
+            ButtonTextSetter.Invoke(ActionButton, EmbeddedStrings.ReadString(10338))
         End If
         ' ConfirmButton is updated after either branch.
-        Holder081.Invoke(ConfirmButton)
+        ControlFocuser.Invoke(ConfirmButton)
     End Sub
 
     ''' <summary>
@@ -135,9 +135,9 @@ Partial Class frmInitializeNEW
     ''' the writer produces.
     ''' </summary>
     Private Function ConvertBlock(data As Byte()) As Byte()
-        Dim reader As NorthernApex.Utility.ByteReader = SingletonHolder0462.Execute(data)
-        Dim writer As NorthernApex.Utility.ByteWriter = SingletonHolder0412.Execute(EmbeddedData.ReadInt32(13940) <> 0)
-        StaticHolder023.Invoke(writer, SingletonHolder130.Invoke(reader, EmbeddedData.ReadInt32(13944)))
-        Return SingletonHolder119.Invoke(writer)
+        Dim reader As NorthernApex.Utility.ByteReader = ByteReaderFactory.Invoke(data)
+        Dim writer As NorthernApex.Utility.ByteWriter = ByteWriterFactory.Invoke(EmbeddedData.ReadInt32(13940) <> 0)
+        ByteChunkWriter.Invoke(writer, ByteChunkReader.Invoke(reader, EmbeddedData.ReadInt32(13944)))
+        Return ByteWriterResultReader.Invoke(writer)
     End Function
 End Class
