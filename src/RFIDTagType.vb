@@ -9,7 +9,7 @@ Public Enum RFIDTagType
     SLI_ISO = 1
     C270 = 2
     UID = 3
-    TI_ISO_FENRIVEL = 4
+    TI_ISO_AVEDRO = 4
     GAMMATAG = 5
     ISO14443A_MifareUltralight = 6
     UHFGen2 = 7

@@ -1,4 +1,4 @@
-Imports FenrivelRfid
+Imports AvedroRfid
 Imports NorthernApex
 Imports Singletons
 

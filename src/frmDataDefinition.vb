@@ -1,5 +1,5 @@
 Imports System.Text.RegularExpressions
-Imports FenrivelRfid.RFID
+Imports AvedroRfid.RFID
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmDataDefinition

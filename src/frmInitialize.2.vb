@@ -1,7 +1,7 @@
 Imports System.Media
 Imports System.Threading
 Imports NorthernApex.RFID.ThingMagic
-Imports FenrivelRfid
+Imports AvedroRfid
 Imports System.Drawing.Printing
 Imports NorthernApex.RFID.FEIG
 Imports Singletons

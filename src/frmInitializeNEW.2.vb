@@ -1,5 +1,5 @@
 Imports System.IO.Ports
-Imports Fenrivel.RFID
+Imports AvedroRfid.RFID
 Imports NorthernApex.RFID.ThingMagic
 Imports NorthernApex.RFID.FEIG
 Imports Cognex.InSight

@@ -5,7 +5,7 @@ Imports NorthernApex.RFID.ThingMagic
 Imports NorthernApex.RFID.ThingMagic.C1G2
 Imports Cognex.InSight
 Imports Cognex.InSight.Locator
-Imports FenrivelRfid.Utilities.Utility
+Imports AvedroRfid.Utilities.Utility
 Imports NorthernApex.Logger
 
 Partial Public Class frmInitializeNEW
