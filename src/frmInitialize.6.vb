@@ -9,8 +9,6 @@ Imports Singletons
 Partial Public Class frmInitialize
     Inherits System.Windows.Forms.Form
 
-    Private _fenrivelDevice As Avedro
-
     Private Sub SaveLogEntry()
         ' Skips logging when both the record ID and the second setting equal stored values, so no
         ' row is added for that pair.
@@ -49,7 +47,7 @@ Partial Public Class frmInitialize
 
             ' The first attached device in this order handles the write, and the others are
             ' ignored.
-            If _fenrivelDevice IsNot Nothing Then
+            If _avedroDevice IsNot Nothing Then
                 bShowMsgBox = WriteTreatmentData()
             ElseIf _aspTag IsNot Nothing Then
                 bShowMsgBox = InitializeLabel(_labelName)

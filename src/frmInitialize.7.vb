@@ -135,7 +135,7 @@ Partial Public Class frmInitialize
   Private Function WriteTreatmentData() As Boolean
     ' The treatment words depend on the selected transponder and on the device's country,
     ' disposable and treatment settings.
-    Dim treatmentWords() As UInteger = AvedroDisposableWordsBuilder.Invoke(TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8704))), _fenrivelDevice.CountryCode, _fenrivelDevice.DisposableType, _fenrivelDevice.TreatmentType)
+    Dim treatmentWords() As UInteger = AvedroDisposableWordsBuilder.Invoke(TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8704))), _avedroDevice.CountryCode, _avedroDevice.DisposableType, _avedroDevice.TreatmentType)
     Dim readWords() As UInteger = Nothing
 
     ' _labelText is set before any tag access, so it holds the words even when the write fails.
