@@ -58,7 +58,7 @@ Partial Public Class frmReadVerify
     ''' Returns Nothing on success and an error message otherwise. UsedBaudRate is written only when
     ''' a rate answers, so on failure or a blank connection string it keeps the caller's value.
     ''' </summary>
-    Private Function DetectBaudRate(ByVal ConnectionString As String, ByRef UsedBaudRate As Integer) As String
+    Private Function DetectBaudRate(ByVal portName As String, ByRef UsedBaudRate As Integer) As String
         If _mercuryReader Is Nothing Then
             _mercuryReader = New NorthernApex.RFID.ThingMagic.MercuryComm()
         Else
@@ -68,13 +68,13 @@ Partial Public Class frmReadVerify
         End If
         ' A blank connection string skips every attempt, so the result depends on the state left
         ' by the code above.
-        If String.IsNullOrWhiteSpace(ConnectionString) = False Then
+        If String.IsNullOrWhiteSpace(portName) = False Then
 
             ' Rates are tried in list order and the first one that connects wins, so put the
             ' likeliest rate first. BaudRateList must be filled before this runs, because the loop
             ' does not check for Nothing.
             For Each BaudRate In BaudRateList
-                _mercuryReader.Connect(ConnectionString, BaudRate)
+                _mercuryReader.Connect(portName, BaudRate)
                 If _mercuryReader.IsConnected() Then
                     UsedBaudRate = BaudRate
                     Exit For

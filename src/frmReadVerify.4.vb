@@ -29,14 +29,14 @@ Partial Public Class frmReadVerify
 
         Try
             'Declare variables
-            Dim comPortName As String = Nothing
+            Dim errMessage As String = Nothing
             Dim baudRate As Integer = 9600
             Dim success As Boolean
 
             'Detect the comport and baud rate on which the thingmagic reader is listening
-            comPortName = DetectBaudRate(My.Settings.RFIDReaderPort, baudRate)
+            errMessage = DetectBaudRate(My.Settings.RFIDReaderPort, baudRate)
 
-            If Not String.IsNullOrEmpty(comPortName) Then
+            If Not String.IsNullOrEmpty(errMessage) Then
                 _resultList.Items.Add("RFID reader was not detected.")
                 Return False
             Else

@@ -17,7 +17,7 @@ Partial Public Class frmReadVerify
                 ' A profile must be selected, because the current item is cast straight to a
                 ' ProfilesRow.
                 Dim profile As LabelsDBDataSet.ProfilesRow = CType(CType(ProfilesBindingSource.Current, DataRowView).Row, LabelsDBDataSet.ProfilesRow)
-                _readOptionEnabled = EmbeddedData.ReadInt32(22208) <> 0
+                _isMercuryMode = EmbeddedData.ReadInt32(22208) <> 0
                 Dim labelName As String = profile.TagType
                 If String.Compare(labelName, EmbeddedStrings.ReadString(9358), EmbeddedData.ReadInt32(22212) <> 0) = EmbeddedData.ReadInt32(22216) OrElse String.Compare(labelName, EmbeddedStrings.ReadString(9375), EmbeddedData.ReadInt32(22220) <> 0) = EmbeddedData.ReadInt32(22224) Then
                     ' CUShort throws OverflowException if RFID_Power is negative or above 65535,
@@ -29,12 +29,12 @@ Partial Public Class frmReadVerify
                     If _readPower > EmbeddedData.ReadInt32(22236) Then
                         _readPower = CUShort(EmbeddedData.ReadInt32(22240))
                     End If
-                    _readOptionEnabled = EmbeddedData.ReadInt32(22244) <> 0
+                    _isMercuryMode = EmbeddedData.ReadInt32(22244) <> 0
                 End If
 
                 ' Each Exit Sub inside this Try still runs the Finally block, so the wait form
                 ' closes when a reader or device check fails.
-                If _readOptionEnabled Then
+                If _isMercuryMode Then
                     If Not VerifyThingMagicReader() Then
                         Exit Sub
                     End If
@@ -67,21 +67,21 @@ Partial Public Class frmReadVerify
                     _currentReadMode = CType(CByte(EmbeddedData.ReadInt32(22288)), ProtocolTables.ProtocolCode)
                 End If
                 If My.Settings.UsePLC Then
-                    ' The pass count grows with line speed and shrinks with label pitch, and CInt
+                    ' The delay grows with line speed and shrinks with label pitch, and CInt
                     ' rounds the result. A LabelPitch of zero makes the quotient infinite, and
                     ' CInt then throws.
-                    _passCount = CInt(_rsiDevice.LabelFeedTime / EmbeddedData.ReadDouble(22292) / (_rsiDevice.LabelLength / EmbeddedData.ReadDouble(22300)) * EmbeddedData.ReadDouble(22308) + EmbeddedData.ReadDouble(22316))
+                    _delayMs = CInt(_rsiDevice.LabelFeedTime / EmbeddedData.ReadDouble(22292) / (_rsiDevice.LabelLength / EmbeddedData.ReadDouble(22300)) * EmbeddedData.ReadDouble(22308) + EmbeddedData.ReadDouble(22316))
                 Else
-                    _passCount = My.Settings.DefaultTagAdvanceTime
+                    _delayMs = My.Settings.DefaultTagAdvanceTime
                 End If
                 Me.ProfileNameComboBox.Enabled = EmbeddedData.ReadInt32(22324) <> 0
                 Me.PauseButton.Enabled = EmbeddedData.ReadInt32(22328) <> 0
                 Me.StartButton.Text = EmbeddedStrings.ReadString(10129)
                 _retryCount = EmbeddedData.ReadInt32(22332)
                 _failureCount = EmbeddedData.ReadInt32(22336)
-                _passedCount = EmbeddedData.ReadInt32(22340)
+                _failedCount = EmbeddedData.ReadInt32(22340)
                 Me.PassedLabel.Text = EmbeddedStrings.ReadString(2510)
-                _resultCode = EmbeddedData.ReadInt32(22344)
+                _passedCount = EmbeddedData.ReadInt32(22344)
                 Me.FailedLabel.Text = EmbeddedStrings.ReadString(2510)
                 Me.PFailedLabel.Text = EmbeddedStrings.ReadString(10138)
                 Me.TimeLabel.Text = EmbeddedStrings.ReadString(7836)
@@ -124,18 +124,18 @@ Partial Public Class frmReadVerify
     End Sub
 
     ''' <summary>
-    ''' FailedLabel shows _passedCount. _retryCount grows with each call until
+    ''' FailedLabel shows _failedCount. _retryCount grows with each call until
     ''' IncrementVerifiedCount resets it, so it counts the calls made since the last verified tag.
     ''' </summary>
-    Private Sub IncrementTagCount()
-        _passedCount += EmbeddedData.ReadInt32(22400)
-        Me.FailedLabel.Text = CStr(_passedCount)
+    Private Sub IncrementFailedCount()
+        _failedCount += EmbeddedData.ReadInt32(22400)
+        Me.FailedLabel.Text = CStr(_failedCount)
         _retryCount += EmbeddedData.ReadInt32(22404)
     End Sub
 
     Private Sub IncrementVerifiedCount()
-        _resultCode += EmbeddedData.ReadInt32(22408)
-        Me.PassedLabel.Text = CStr(_resultCode)
+        _passedCount += EmbeddedData.ReadInt32(22408)
+        Me.PassedLabel.Text = CStr(_passedCount)
         _retryCount = EmbeddedData.ReadInt32(22412)
     End Sub
 
@@ -145,8 +145,8 @@ Partial Public Class frmReadVerify
     ''' started near the deadline can run past it by almost another timeout.
     ''' </summary>
     Private Function WaitForTag(timeout As Integer) As Boolean
-        If _readOptionEnabled Then
-            Me._startTime = DateTime.Now.AddMilliseconds(timeout)
+        If _isMercuryMode Then
+            Me._deadline = DateTime.Now.AddMilliseconds(timeout)
             Do
                 ' CUShort throws if timeout is negative or above 65535 milliseconds.
                 If _mercuryReader.ReadTag(_currentTag, CUShort(timeout)) Then
@@ -154,9 +154,9 @@ Partial Public Class frmReadVerify
                     Me.TagIdLabel.Text = EmbeddedStrings.ReadString(10239) & _defaultValue
                     Return EmbeddedData.ReadInt32(22416) <> 0
                 End If
-            Loop While DateTime.Now.CompareTo(_startTime) <= EmbeddedData.ReadInt32(22420)
+            Loop While DateTime.Now.CompareTo(_deadline) <= EmbeddedData.ReadInt32(22420)
         Else
-            Me._startTime = DateTime.Now.AddMilliseconds(timeout)
+            Me._deadline = DateTime.Now.AddMilliseconds(timeout)
             Do
                 If _feigReader.Inventory(_transponderList) Then
                     ' Only one entry from the inventory result is used, even when several
@@ -165,7 +165,7 @@ Partial Public Class frmReadVerify
                     Me.TagIdLabel.Text = EmbeddedStrings.ReadString(10239) & _defaultValue
                     Return EmbeddedData.ReadInt32(22428) <> 0
                 End If
-            Loop While DateTime.Now.CompareTo(_startTime) <= EmbeddedData.ReadInt32(22432)
+            Loop While DateTime.Now.CompareTo(_deadline) <= EmbeddedData.ReadInt32(22432)
         End If
         Return EmbeddedData.ReadInt32(22436) <> 0
     End Function
@@ -184,30 +184,30 @@ Partial Public Class frmReadVerify
                 _lastValue = _defaultValue
                 IncrementVerifiedCount()
             Else
-                IncrementTagCount()
+                IncrementFailedCount()
             End If
-            TotalTagsLabel.Text = CStr(_resultCode + _passedCount)
-            PFailedLabel.Text = FormatPercent(_passedCount / (_resultCode + _passedCount))
+            TotalTagsLabel.Text = CStr(_passedCount + _failedCount)
+            PFailedLabel.Text = FormatPercent(_failedCount / (_passedCount + _failedCount))
             TimeLabel.Text = _scanTimer.Elapsed.ToString("hh\:mm\:ss")
             If My.Settings.UsePLC Then
                 If verified Then _rsiDevice.StartGoodTag() Else _rsiDevice.StartBadTag()
             End If
-            If _resultCode + _passedCount >= _expectedCount Then _isComplete = True
+            If _passedCount + _failedCount >= _expectedCount Then _isComplete = True
             If _isComplete OrElse _retryCount >= My.Settings.MaxSequential Then
                 VerifyButtonClick(StartButton, EventArgs.Empty)
                 Exit Sub
             End If
             ' The next label comes under the reader meanwhile; the deadline field is shared with
             ' WaitForTag.
-            _startTime = DateTime.Now.AddMilliseconds(_passCount)
+            _deadline = DateTime.Now.AddMilliseconds(_delayMs)
             Do
                 Application.DoEvents()
-            Loop While DateTime.Now.CompareTo(_startTime) <= 0
+            Loop While DateTime.Now.CompareTo(_deadline) <= 0
         Loop While _scanTimer.IsRunning AndAlso Not IsDisposed
     End Sub
 
     Private Sub SaveLogEntry()
         Dim profile As LabelsDBDataSet.ProfilesRow = CType(CType(ProfilesBindingSource.Current, DataRowView).Row, LabelsDBDataSet.ProfilesRow)
-        LogTableAdapter.Insert(profile.ProfileName, "-", VerificationNameTextBox.Text, _resultCode, _passedCount, DateTime.Now, _scanTimer.Elapsed.ToString())
+        LogTableAdapter.Insert(profile.ProfileName, "-", VerificationNameTextBox.Text, _passedCount, _failedCount, DateTime.Now, _scanTimer.Elapsed.ToString())
     End Sub
 End Class

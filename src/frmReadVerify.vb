@@ -68,7 +68,7 @@ Partial Public Class frmReadVerify
     ''' </summary>
     Dim _readPower As UShort = CUShort(Singletons.EmbeddedData.ReadInt32(22572))
     Dim _currentTag As NorthernApex.RFID.ThingMagic.C1G2.RFIDTag
-    Dim _readOptionEnabled As Boolean = (Singletons.EmbeddedData.ReadInt32(22576) <> 0)
+    Dim _isMercuryMode As Boolean = (Singletons.EmbeddedData.ReadInt32(22576) <> 0)
     Dim _defaultValue As String = Nothing
     Dim _feigReader As New NorthernApex.RFID.FEIG.CPRComm
     ''' <summary>
@@ -95,17 +95,17 @@ Partial Public Class frmReadVerify
     Dim _elapsedTimer As Stopwatch
     Dim _scanTimer As Stopwatch
     Dim _logMessage As String = ""
-    Dim _passCount As Integer
+    Dim _delayMs As Integer
     Dim _expectedCount As Integer = Singletons.EmbeddedData.ReadInt32(22604)
     Dim _failureCount As Integer = Singletons.EmbeddedData.ReadInt32(22608)
     Dim _retryCount As Integer = Singletons.EmbeddedData.ReadInt32(22612)
-    Dim _passedCount As Integer = Singletons.EmbeddedData.ReadInt32(22616)
-    Dim _resultCode As Integer = Singletons.EmbeddedData.ReadInt32(22620)
+    Dim _failedCount As Integer = Singletons.EmbeddedData.ReadInt32(22616)
+    Dim _passedCount As Integer = Singletons.EmbeddedData.ReadInt32(22620)
     Dim _labelLength As Integer = Singletons.EmbeddedData.ReadInt32(22624)
     ''' <summary>
     ''' This holds DateTime.MinValue until a run assigns a start time.
     ''' </summary>
-    Dim _startTime As New DateTime
+    Dim _deadline As New DateTime
 
 #End Region
 

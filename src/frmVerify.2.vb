@@ -58,7 +58,7 @@ Partial Public Class frmVerify
         'RemoveHandler ThingMagicRFIDData.WriteFinished, AddressOf ThingMagicRFIDData_WriteFinished
         'RemoveHandler ThingMagicRFIDData.WriteFailed, AddressOf ThingMagicRFIDData_WriteFailed
         ' A running verification ends at its next pass.
-        _isBusy = True
+        _stopRequested = True
         My.Forms.frmMain.EnableActionEntries()
 
         ' The port is closed only when a connection object exists and is open, so closing a form

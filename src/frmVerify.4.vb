@@ -75,7 +75,7 @@ Partial Public Class frmVerify
                 ' The tag type comes from the text box. Text that IsNumeric rejects stops the
                 ' start with a message.
                 If IsNumeric(ProfileNameBox.Text) Then
-                    _tagTypeValue = CInt(ProfileNameBox.Text)
+                    _rollQuantity = CInt(ProfileNameBox.Text)
                 Else
                     MessageBox.Show(EmbeddedStrings.ReadString(28192), EmbeddedStrings.ReadString(9712), CType(EmbeddedData.ReadInt32(26128), MessageBoxButtons), CType(EmbeddedData.ReadInt32(26132), MessageBoxIcon))
                     Return
@@ -88,43 +88,43 @@ Partial Public Class frmVerify
                 If My.Settings.UsePLC Then
                     ' This is derived from the device's pulse length and period. CInt rounds
                     ' halves to the nearest even number.
-                    _partialFailedCount = CInt(_rsiDevice.LabelLength / EmbeddedData.ReadDouble(26136) / (_rsiDevice.LabelFeedTime / EmbeddedData.ReadDouble(26144)) * EmbeddedData.ReadDouble(26152) + EmbeddedData.ReadDouble(26160))
+                    _delayMs = CInt(_rsiDevice.LabelLength / EmbeddedData.ReadDouble(26136) / (_rsiDevice.LabelFeedTime / EmbeddedData.ReadDouble(26144)) * EmbeddedData.ReadDouble(26152) + EmbeddedData.ReadDouble(26160))
                 Else
-                    _partialFailedCount = My.Settings.DefaultTagAdvanceTime
+                    _delayMs = My.Settings.DefaultTagAdvanceTime
                 End If
 
                 If _avedroDevice IsNot Nothing Then
-                    _failedCount = EmbeddedData.ReadInt32(26168)
+                    _scanTimeout = EmbeddedData.ReadInt32(26168)
                 Else
                     ' This is the profile's FailTime scaled down. CInt rounds halves to the
                     ' nearest even number.
-                    _failedCount = CInt(row.ScanTimeOut / EmbeddedData.ReadDouble(26172))
+                    _scanTimeout = CInt(row.ScanTimeOut / EmbeddedData.ReadDouble(26172))
                 End If
 
                 PrinterComboBox.Enabled = EmbeddedData.ReadInt32(26180) <> 0
                 PauseButton.Enabled = EmbeddedData.ReadInt32(26184) <> 0
                 ConfirmButton.Text = EmbeddedStrings.ReadString(10129)
-                _progressStep = EmbeddedData.ReadInt32(26188)
+                _failuresInRow = EmbeddedData.ReadInt32(26188)
                 _passedCount = EmbeddedData.ReadInt32(26192)
-                _labelLengthSetting = EmbeddedData.ReadInt32(26196)
+                _failedLabels = EmbeddedData.ReadInt32(26196)
                 LabelCountLabel.Text = EmbeddedStrings.ReadString(2510)
-                _labelSpeedSetting = EmbeddedData.ReadInt32(26200)
+                _passedLabels = EmbeddedData.ReadInt32(26200)
                 FailedLabel.Text = EmbeddedStrings.ReadString(2510)
                 ElapsedLabel.Text = EmbeddedStrings.ReadString(10138)
                 HintLabel.Text = EmbeddedStrings.ReadString(7836)
-                _labelStopSetting = EmbeddedData.ReadInt32(26204)
-                BadTagLabel.Text = CStr(_labelStopSetting)
-                _scanTimeoutSetting = EmbeddedData.ReadInt32(26208)
-                HeaderLabel.Text = CStr(_scanTimeoutSetting)
-                _retryLimit = EmbeddedData.ReadInt32(26212)
-                NoReadDataLabel.Text = CStr(_retryLimit)
-                _totalTagCount = EmbeddedData.ReadInt32(26216)
-                BadVerificationLabel.Text = CStr(_totalTagCount)
+                _noAnswerCount = EmbeddedData.ReadInt32(26204)
+                BadTagLabel.Text = CStr(_noAnswerCount)
+                _notInDatabaseCount = EmbeddedData.ReadInt32(26208)
+                HeaderLabel.Text = CStr(_notInDatabaseCount)
+                _noReadCount = EmbeddedData.ReadInt32(26212)
+                NoReadDataLabel.Text = CStr(_noReadCount)
+                _failedVerificationCount = EmbeddedData.ReadInt32(26216)
+                BadVerificationLabel.Text = CStr(_failedVerificationCount)
                 TagListBox.Items.Clear()
-                _logEnabled = EmbeddedData.ReadInt32(26220) <> 0
-                _isBusy = EmbeddedData.ReadInt32(26224) <> 0
-                _autoStartEnabled = EmbeddedData.ReadInt32(26228) <> 0
-                _currentProfileName = Nothing
+                _limitReached = EmbeddedData.ReadInt32(26220) <> 0
+                _stopRequested = EmbeddedData.ReadInt32(26224) <> 0
+                _isPaused = EmbeddedData.ReadInt32(26228) <> 0
+                _lastTagUid = Nothing
                 ProfileNameBox.Enabled = EmbeddedData.ReadInt32(26232) <> 0
                 SearchBox.Enabled = EmbeddedData.ReadInt32(26236) <> 0
                 ' Each run gets a fresh stopwatch, so the elapsed time never carries over from
@@ -144,15 +144,15 @@ Partial Public Class frmVerify
             ProfileNameBox.Enabled = EmbeddedData.ReadInt32(26240) <> 0
             SearchBox.Enabled = EmbeddedData.ReadInt32(26244) <> 0
             PauseButton.Text = EmbeddedStrings.ReadString(7460)
-            _isBusy = EmbeddedData.ReadInt32(26248) <> 0
+            _stopRequested = EmbeddedData.ReadInt32(26248) <> 0
             PrinterComboBox.Enabled = EmbeddedData.ReadInt32(26252) <> 0
             ConfirmButton.Text = EmbeddedStrings.ReadString(6552)
             PauseButton.Enabled = EmbeddedData.ReadInt32(26256) <> 0
-            ' A log entry is saved on every stop. The notice appears only when _logEnabled is
+            ' A log entry is saved on every stop. The notice appears only when _limitReached is
             ' set, and it is cleared first so the notice shows once.
             SaveLogEntry()
-            If _logEnabled Then
-                _logEnabled = EmbeddedData.ReadInt32(26260) <> 0
+            If _limitReached Then
+                _limitReached = EmbeddedData.ReadInt32(26260) <> 0
                 MessageBox.Show(EmbeddedStrings.ReadString(30682), EmbeddedStrings.ReadString(10204), CType(EmbeddedData.ReadInt32(26264), MessageBoxButtons), CType(EmbeddedData.ReadInt32(26268), MessageBoxIcon))
             End If
 
@@ -161,19 +161,19 @@ Partial Public Class frmVerify
     End Sub
 
     ''' <summary>
-    ''' _progressStep accumulates here, while AdvanceTimeCount sets it back to a fixed value.
+    ''' _failuresInRow accumulates here, while IncrementPassedCount sets it back to a fixed value.
     ''' </summary>
-    Private Sub AdvanceLabelCount()
-        _labelLengthSetting = _labelLengthSetting + EmbeddedData.ReadInt32(26272)
-        FailedLabel.Text = CStr(_labelLengthSetting)
-        _progressStep = _progressStep + EmbeddedData.ReadInt32(26276)
+    Private Sub IncrementFailedCount()
+        _failedLabels = _failedLabels + EmbeddedData.ReadInt32(26272)
+        FailedLabel.Text = CStr(_failedLabels)
+        _failuresInRow = _failuresInRow + EmbeddedData.ReadInt32(26276)
     End Sub
 
-    Private Sub AdvanceTimeCount()
-        _labelSpeedSetting = _labelSpeedSetting + EmbeddedData.ReadInt32(26280)
-        LabelCountLabel.Text = CStr(_labelSpeedSetting)
-        ' This assigns rather than adds, so it undoes any steps counted by AdvanceLabelCount.
-        _progressStep = EmbeddedData.ReadInt32(26284)
+    Private Sub IncrementPassedCount()
+        _passedLabels = _passedLabels + EmbeddedData.ReadInt32(26280)
+        LabelCountLabel.Text = CStr(_passedLabels)
+        ' This assigns rather than adds, so it undoes any steps counted by IncrementFailedCount.
+        _failuresInRow = EmbeddedData.ReadInt32(26284)
     End Sub
 
     ''' <summary>
@@ -205,58 +205,58 @@ Partial Public Class frmVerify
         Do
             passed = False
             _scanStopwatch = Stopwatch.StartNew()
-            If Not WaitForTag(_failedCount) Then
-                _retryLimit += 1
-                NoReadDataLabel.Text = CStr(_retryLimit)
+            If Not WaitForTag(_scanTimeout) Then
+                _noReadCount += 1
+                NoReadDataLabel.Text = CStr(_noReadCount)
                 result = "No tag read."
-            ElseIf _tagList(0).UID = _currentProfileName Then
+            ElseIf _tagList(0).UID = _lastTagUid Then
                 ' The label handled last is still under the reader.
                 Application.DoEvents()
                 Continue Do
             Else
-                _currentProfileName = _tagList(0).UID
-                _responseBuffer = NorthernApex.Utility.ArrayEx.HexToBytes(_currentProfileName)
+                _lastTagUid = _tagList(0).UID
+                _responseBuffer = NorthernApex.Utility.ArrayEx.HexToBytes(_lastTagUid)
                 If Not LookupTagRecord() Then
-                    _scanTimeoutSetting += 1
-                    HeaderLabel.Text = CStr(_scanTimeoutSetting)
-                    result = _currentProfileName & " is not in the database."
+                    _notInDatabaseCount += 1
+                    HeaderLabel.Text = CStr(_notInDatabaseCount)
+                    result = _lastTagUid & " is not in the database."
                 ElseIf Not _cprComm.GetSystemInfo(ISOMode.Addressed, _tagList(0).ID, _systemInfo) Then
-                    _labelStopSetting += 1
-                    BadTagLabel.Text = CStr(_labelStopSetting)
-                    result = _currentProfileName & " did not answer."
+                    _noAnswerCount += 1
+                    BadTagLabel.Text = CStr(_noAnswerCount)
+                    result = _lastTagUid & " did not answer."
                 ElseIf Not MatchesStoredTag() OrElse Not SaveTagRecord() Then
-                    _totalTagCount += 1
-                    BadVerificationLabel.Text = CStr(_totalTagCount)
-                    result = _currentProfileName & " failed verification."
+                    _failedVerificationCount += 1
+                    BadVerificationLabel.Text = CStr(_failedVerificationCount)
+                    result = _lastTagUid & " failed verification."
                 Else
                     passed = True
                     result = _pendingTagText & " verified in " & _scanStopwatch.ElapsedMilliseconds & " ms."
                 End If
             End If
             TagListBox.Items.Insert(0, result)
-            If passed Then AdvanceTimeCount() Else AdvanceLabelCount()
-            TotalTagsLabel.Text = CStr(_labelSpeedSetting + _labelLengthSetting)
-            ElapsedLabel.Text = FormatPercent(_labelLengthSetting / (_labelSpeedSetting + _labelLengthSetting))
+            If passed Then IncrementPassedCount() Else IncrementFailedCount()
+            TotalTagsLabel.Text = CStr(_passedLabels + _failedLabels)
+            ElapsedLabel.Text = FormatPercent(_failedLabels / (_passedLabels + _failedLabels))
             HintLabel.Text = _pauseStopwatch.Elapsed.ToString("hh\:mm\:ss")
             If My.Settings.UsePLC Then
                 If passed Then _rsiDevice.StartGoodTag() Else _rsiDevice.StartBadTag()
             End If
-            If _labelSpeedSetting + _labelLengthSetting >= _tagTypeValue Then _logEnabled = True
-            If _logEnabled OrElse _progressStep >= My.Settings.MaxSequential Then
+            If _passedLabels + _failedLabels >= _rollQuantity Then _limitReached = True
+            If _limitReached OrElse _failuresInRow >= My.Settings.MaxSequential Then
                 OnVerifyClick(ConfirmButton, EventArgs.Empty)
                 Exit Sub
             End If
             ' The next label comes under the reader meanwhile; the deadline field is shared with
             ' WaitForTag.
-            _lastScanTime = Now.AddMilliseconds(_partialFailedCount)
+            _lastScanTime = Now.AddMilliseconds(_delayMs)
             Do
                 Application.DoEvents()
             Loop While Now.CompareTo(_lastScanTime) <= 0
-        Loop While Not _isBusy AndAlso Not _autoStartEnabled
+        Loop While Not _stopRequested AndAlso Not _isPaused
     End Sub
 
     Private Sub SaveLogEntry()
-        LogTableAdapter.Insert(_profileName, "Verify", SearchBox.Text, _labelSpeedSetting, _labelLengthSetting, Now, _pauseStopwatch.Elapsed.ToString())
+        LogTableAdapter.Insert(_profileName, "Verify", SearchBox.Text, _passedLabels, _failedLabels, Now, _pauseStopwatch.Elapsed.ToString())
     End Sub
 
 #End Region

@@ -164,13 +164,13 @@ Partial Public Class frmVerify
     End Function
 
     ' Events
-    Private Sub HandleVerifyButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PauseButton.Click
+    Private Sub PauseButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PauseButton.Click
 
         Me.Update()
 
-        If _autoStartEnabled = True Then
-            _autoStartEnabled = False
-            _isBusy = False
+        If _isPaused = True Then
+            _isPaused = False
+            _stopRequested = False
             PauseButton.Text = "Start"
             Me.RunVerification()
 
@@ -179,7 +179,7 @@ Partial Public Class frmVerify
 
             ' A disposed form cannot be shown again, so a new frmWait is needed next time.
             _waitForm.Dispose()
-            _autoStartEnabled = True
+            _isPaused = True
             PauseButton.Text = "Pause"
 
         End If

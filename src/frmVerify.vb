@@ -77,25 +77,25 @@ Partial Public Class frmVerify
     ''' <summary>
     ''' Any nonzero stored value makes this True; only zero gives False.
     ''' </summary>
-    Private _isBusy As Boolean = Singletons.EmbeddedData.ReadInt32(26684) <> 0
-    Private _autoStartEnabled As Boolean = Singletons.EmbeddedData.ReadInt32(26688) <> 0
-    Private _logEnabled As Boolean = Singletons.EmbeddedData.ReadInt32(26692) <> 0
+    Private _stopRequested As Boolean = Singletons.EmbeddedData.ReadInt32(26684) <> 0
+    Private _isPaused As Boolean = Singletons.EmbeddedData.ReadInt32(26688) <> 0
+    Private _limitReached As Boolean = Singletons.EmbeddedData.ReadInt32(26692) <> 0
     Private _pendingTagText As String = ""
     Private _scanStopwatch As Stopwatch
     Private _pauseStopwatch As Stopwatch
-    Private _currentProfileName As String
-    Private _progressStep As Integer
-    Private _labelSpeedSetting As Integer
-    Private _labelLengthSetting As Integer
-    Private _labelStopSetting As Integer
-    Private _scanTimeoutSetting As Integer
-    Private _retryLimit As Integer
-    Private _totalTagCount As Integer
+    Private _lastTagUid As String
+    Private _failuresInRow As Integer
+    Private _passedLabels As Integer
+    Private _failedLabels As Integer
+    Private _noAnswerCount As Integer
+    Private _notInDatabaseCount As Integer
+    Private _noReadCount As Integer
+    Private _failedVerificationCount As Integer
     Private _passedCount As Integer
     Private _profileName As String
     Private _readPowerValue As Integer = Singletons.EmbeddedData.ReadInt32(26696)
     Private _scanSpeedValue As Integer = Singletons.EmbeddedData.ReadInt32(26700)
-    Private _tagTypeValue As Integer = Singletons.EmbeddedData.ReadInt32(26704)
+    Private _rollQuantity As Integer = Singletons.EmbeddedData.ReadInt32(26704)
     ''' <summary>
     ''' CByte throws OverflowException for a value outside 0 to 255, and since this runs as a
     ''' field initializer the form cannot be constructed.
@@ -105,8 +105,8 @@ Partial Public Class frmVerify
     ''' The failure counters start from stored values, so they are not guaranteed to begin at
     ''' zero.
     ''' </summary>
-    Private _failedCount As Integer = Singletons.EmbeddedData.ReadInt32(26712)
-    Private _partialFailedCount As Integer = Singletons.EmbeddedData.ReadInt32(26716)
+    Private _scanTimeout As Integer = Singletons.EmbeddedData.ReadInt32(26712)
+    Private _delayMs As Integer = Singletons.EmbeddedData.ReadInt32(26716)
     Private _commandBuilder As New SqlCommandBuilder
     Private _avedroDevice As Avedro = Nothing
     Private _currentLabelRecord As Singletons.TagData2 = Nothing
