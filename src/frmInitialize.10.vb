@@ -23,7 +23,7 @@ Partial Public Class frmInitialize
         ' The status loop indexes this array by block number, so its size must cover every block
         ' checked.
         statusData = New Byte(EmbeddedData.ReadInt32(9568) - 1) {}
-        Dim excludedId As String
+        Dim lockBlockId As String
         Dim blockIndex As Integer
         Dim readTag As C1G2.RFIDTag
         Dim extraData As Byte()
@@ -69,12 +69,12 @@ Partial Public Class frmInitialize
                     extraData = Nothing
                     If _cprComm.ReadBlocks(CType(EmbeddedData.ReadInt32(9600), FEIG.ISOMode), _transponders(EmbeddedData.ReadInt32(9604)).ID, CByte(EmbeddedData.ReadInt32(9608)), CByte(_blockCount / EmbeddedData.ReadDouble(9612)), _responseBuffer, extraData) Then
                         If ArrayEx.Compare(_expectedBuffer, _responseBuffer) = EmbeddedData.ReadInt32(9620) Then
-                            If _filterEnabled Then
+                            If _lockBlocksEnabled Then
                                 ''Lock the excluded blocks
-                                For Each excludedId In _excludedIds
+                                For Each lockBlockId In _lockBlockIds
                                     ' The first block that fails to lock ends validation. Blocks
                                     ' locked before it stay locked on the tag.
-                                    If Not _cprComm.LockBlock(CType(EmbeddedData.ReadInt32(9628), FEIG.ISOMode), _transponders(EmbeddedData.ReadInt32(9632)).ID, CByte(excludedId), CByte(EmbeddedData.ReadInt32(9636))) Then
+                                    If Not _cprComm.LockBlock(CType(EmbeddedData.ReadInt32(9628), FEIG.ISOMode), _transponders(EmbeddedData.ReadInt32(9632)).ID, CByte(lockBlockId), CByte(EmbeddedData.ReadInt32(9636))) Then
                                         Return EmbeddedData.ReadInt32(9640) <> 0
                                     End If
                                 Next
@@ -91,12 +91,12 @@ Partial Public Class frmInitialize
                                             ' Matching is done on the decimal text of the index,
                                             ' so excluded IDs must be written the same way, with
                                             ' no padding or spaces.
-                                            If Array.IndexOf(_excludedIds, blockIndex.ToString()) = EmbeddedData.ReadInt32(9692) Then
+                                            If Array.IndexOf(_lockBlockIds, blockIndex.ToString()) = EmbeddedData.ReadInt32(9692) Then
                                                 Continue For
                                             End If
                                             Return EmbeddedData.ReadInt32(9696) <> 0
                                         End If
-                                        If Array.IndexOf(_excludedIds, blockIndex.ToString()) = EmbeddedData.ReadInt32(9700) Then
+                                        If Array.IndexOf(_lockBlockIds, blockIndex.ToString()) = EmbeddedData.ReadInt32(9700) Then
                                             Return EmbeddedData.ReadInt32(9704) <> 0
                                         End If
                                     Next
@@ -152,8 +152,8 @@ Partial Public Class frmInitialize
     Private Sub ToggleScanClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActionButton.Click
         ' Repaints the form before the scan state changes.
         Me.Refresh()
-        If _isConnected Then
-            _isConnected = EmbeddedData.ReadInt32(9856) <> 0
+        If _isPaused Then
+            _isPaused = EmbeddedData.ReadInt32(9856) <> 0
             _errorShown = EmbeddedData.ReadInt32(9860) <> 0
             ActionButton.Text = EmbeddedStrings.ReadString(7460)
             RunReadLoop()
@@ -161,7 +161,7 @@ Partial Public Class frmInitialize
             ' Refresh makes the wait form paint right away, without waiting for the message loop.
             _waitForm.Show()
             _waitForm.Refresh()
-            _isConnected = EmbeddedData.ReadInt32(9864) <> 0
+            _isPaused = EmbeddedData.ReadInt32(9864) <> 0
             ActionButton.Text = EmbeddedStrings.ReadString(10338)
         End If
         ' Focus goes to the cancel button in both branches.

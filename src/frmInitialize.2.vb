@@ -146,16 +146,16 @@ Partial Public Class frmInitialize
         Return buffer
     End Function
 
-    Private Sub IncrementSettingNumber()
-        _settingNumber2 += EmbeddedData.ReadInt32(7548)
-        LabelTextSetter.Invoke(MessageLabel, IntegerToStringConverter.Invoke(_settingNumber2))
-        ' Unlike IncrementLogRecordId, this adds to _retryCount instead of resetting it.
+    Private Sub IncrementFailedCount()
+        _failedCount += EmbeddedData.ReadInt32(7548)
+        LabelTextSetter.Invoke(MessageLabel, IntegerToStringConverter.Invoke(_failedCount))
+        ' Unlike IncrementPassedCount, this adds to _retryCount instead of resetting it.
         _retryCount += EmbeddedData.ReadInt32(7552)
     End Sub
 
-    Private Sub IncrementLogRecordId()
-        _logRecordId += EmbeddedData.ReadInt32(7556)
-        LabelTextSetter.Invoke(ProgressLabel, IntegerToStringConverter.Invoke(_logRecordId))
+    Private Sub IncrementPassedCount()
+        _passedCount += EmbeddedData.ReadInt32(7556)
+        LabelTextSetter.Invoke(ProgressLabel, IntegerToStringConverter.Invoke(_passedCount))
         ' Each new log record resets _retryCount.
         _retryCount = EmbeddedData.ReadInt32(7560)
     End Sub

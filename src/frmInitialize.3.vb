@@ -80,8 +80,8 @@ Partial Public Class frmInitialize
                 If connectResult Then connectResult = _mercuryComm.SetReaderConfigurationByte(ReaderConfigCode.UniqueByAntenna, 0)
                 If connectResult Then connectResult = _mercuryComm.SetReaderConfigurationByte(ReaderConfigCode.UniqueByData, 0)
 
-                _mercuryComm.SetReadPower(_deviceAddress)
-                _mercuryComm.SetWritePower(_deviceAddress)
+                _mercuryComm.SetReadPower(_readPower)
+                _mercuryComm.SetWritePower(_readPower)
                 _mercuryComm.SetAntenna(Antennas.TxRx1, Antennas.TxRx1)
 
                 MercuryComm.ProtocolSet(_mercuryComm, ProtocolValue.Gen2, 0, complated, 1)

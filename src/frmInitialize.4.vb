@@ -113,15 +113,15 @@ Partial Public Class frmInitialize
                     End If
 
                     If _isMercuryMode Then
-                        ' The profile address is clamped into a fixed range before connecting, so
+                        ' The profile's read power is clamped into a fixed range before connecting, so
                         ' out-of-range settings still reach ConnectMercuryReader with a bounded
                         ' value.
-                        _deviceAddress = CUShort(ProfileReadPowerReader.Invoke(profile))
-                        If _deviceAddress < EmbeddedData.ReadInt32(8080) Then
-                            _deviceAddress = CUShort(EmbeddedData.ReadInt32(8084))
+                        _readPower = CUShort(ProfileReadPowerReader.Invoke(profile))
+                        If _readPower < EmbeddedData.ReadInt32(8080) Then
+                            _readPower = CUShort(EmbeddedData.ReadInt32(8084))
                         End If
-                        If _deviceAddress > EmbeddedData.ReadInt32(8088) Then
-                            _deviceAddress = CUShort(EmbeddedData.ReadInt32(8092))
+                        If _readPower > EmbeddedData.ReadInt32(8088) Then
+                            _readPower = CUShort(EmbeddedData.ReadInt32(8092))
                         End If
                         ' The reader is connected before the read limit and filter prompts are
                         ' checked. Exiting at those later steps happens after a connection has
@@ -148,33 +148,33 @@ Partial Public Class frmInitialize
                         Exit Sub
                     End If
 
-                    _errorText = ProfileNameReader.Invoke(profile)
+                    _profileName = ProfileNameReader.Invoke(profile)
                     _database = DbManagerFactory.Invoke(ConnectionStringSettingReader.Invoke(CurrentSettingsReader.Invoke()))
 
                     ' Same condition as the earlier filter prompt, negated flag included. The list
                     ' is split on a single separator character, and one answer here still cancels
                     ' the start.
                     If Not ProfileLockBlocksNullChecker.Invoke(profile) AndAlso VbStringComparer.Invoke(ProfileLockBlocksReader.Invoke(profile), "", EmbeddedData.ReadInt32(8104) <> 0) <> EmbeddedData.ReadInt32(8108) Then
-                        _filterEnabled = EmbeddedData.ReadInt32(8112) <> 0
+                        _lockBlocksEnabled = EmbeddedData.ReadInt32(8112) <> 0
                         Dim separators As Char() = New Char(EmbeddedData.ReadInt32(8116) - 1) {}
                         separators(EmbeddedData.ReadInt32(8120)) = ChrW(EmbeddedData.ReadInt32(8124))
-                        Me._excludedIds = StringSplitter.Invoke(ProfileLockBlocksReader.Invoke(profile), separators)
+                        Me._lockBlockIds = StringSplitter.Invoke(ProfileLockBlocksReader.Invoke(profile), separators)
                         If MessageBoxShower.Invoke(EmbeddedStrings.ReadString(9753), EmbeddedStrings.ReadString(10073), CType(EmbeddedData.ReadInt32(8128), MessageBoxButtons), CType(EmbeddedData.ReadInt32(8132), MessageBoxIcon)) = EmbeddedData.ReadInt32(8136) Then
                             Exit Sub
                         End If
                     Else
-                        _filterEnabled = EmbeddedData.ReadInt32(8140) <> 0
+                        _lockBlocksEnabled = EmbeddedData.ReadInt32(8140) <> 0
                     End If
 
                     _readTimeout = ProfileScanTimeoutReader.Invoke(profile)
-                    _itemCount = ProfileScanRetriesReader.Invoke(profile)
+                    _scanRetries = ProfileScanRetriesReader.Invoke(profile)
                     If UsePlcSettingReader.Invoke(CurrentSettingsReader.Invoke()) Then
                         ' Uses values from the RSI device, so this branch needs the
                         ' ConnectRsiDevice call above to have succeeded. Both places test the same
                         ' setting.
-                        _settingNumber12 = CInt(NumberRounder.Invoke(DeviceLabelLengthReader.Invoke(_rsiDevice) / EmbeddedData.ReadDouble(8144) / (DeviceLabelFeedTimeReader.Invoke(_rsiDevice) / EmbeddedData.ReadDouble(8152)) * EmbeddedData.ReadDouble(8160) + EmbeddedData.ReadDouble(8168)))
+                        _delayMs = CInt(NumberRounder.Invoke(DeviceLabelLengthReader.Invoke(_rsiDevice) / EmbeddedData.ReadDouble(8144) / (DeviceLabelFeedTimeReader.Invoke(_rsiDevice) / EmbeddedData.ReadDouble(8152)) * EmbeddedData.ReadDouble(8160) + EmbeddedData.ReadDouble(8168)))
                     Else
-                        _settingNumber12 = DefaultTagAdvanceTimeSettingReader.Invoke(CurrentSettingsReader.Invoke())
+                        _delayMs = DefaultTagAdvanceTimeSettingReader.Invoke(CurrentSettingsReader.Invoke())
                     End If
                     _blockCount = ProfileDataLengthReader.Invoke(profile)
                     _dataOffset = ProfileConstantBytesReader.Invoke(profile)
@@ -188,7 +188,7 @@ Partial Public Class frmInitialize
                     _expectedBuffer = InputBytes
                     ' The label text shown for the batch is built from the same input bytes kept
                     ' as the expected buffer.
-                    _labelText = NorthernApex.Utility.ArrayEx.AsString(Of Byte)(_expectedBuffer, EmbeddedStrings.ReadString(10124), "")
+                    _serialData = NorthernApex.Utility.ArrayEx.AsString(Of Byte)(_expectedBuffer, EmbeddedStrings.ReadString(10124), "")
 
                     ' Controls, counters and displays are reset only here, after every check has
                     ' passed. A start abandoned by any Exit Sub above leaves the previous batch's
@@ -198,16 +198,16 @@ Partial Public Class frmInitialize
                     ButtonTextSetter.Invoke(CancelButton, EmbeddedStrings.ReadString(10129))
                     _retryCount = EmbeddedData.ReadInt32(8192)
                     _readCount = EmbeddedData.ReadInt32(8196)
-                    _settingNumber2 = EmbeddedData.ReadInt32(8200)
+                    _failedCount = EmbeddedData.ReadInt32(8200)
                     LabelTextSetter.Invoke(MessageLabel, EmbeddedStrings.ReadString(2510))
-                    _logRecordId = EmbeddedData.ReadInt32(8204)
+                    _passedCount = EmbeddedData.ReadInt32(8204)
                     LabelTextSetter.Invoke(ProgressLabel, EmbeddedStrings.ReadString(2510))
                     LabelTextSetter.Invoke(AverageLabel, EmbeddedStrings.ReadString(10138))
                     LabelTextSetter.Invoke(ElapsedLabel, EmbeddedStrings.ReadString(7836))
                     ListBoxItemsClearer.Invoke(ListBoxItemsReader.Invoke(LabelList))
                     _limitReached = EmbeddedData.ReadInt32(8208) <> 0
                     _errorShown = EmbeddedData.ReadInt32(8212) <> 0
-                    _isConnected = EmbeddedData.ReadInt32(8216) <> 0
+                    _isPaused = EmbeddedData.ReadInt32(8216) <> 0
                     ControlEnabledSetter.Invoke(PreviewPanel, EmbeddedData.ReadInt32(8220) <> 0)
                     ' Cleared so the read loop never compares against an EPC from an earlier
                     ' batch.
@@ -227,7 +227,7 @@ Partial Public Class frmInitialize
             StopwatchStopper.Invoke(_batchStopwatch)
             ControlEnabledSetter.Invoke(PreviewPanel, EmbeddedData.ReadInt32(8224) <> 0)
             ButtonTextSetter.Invoke(ActionButton, EmbeddedStrings.ReadString(7460))
-            _isConnected = EmbeddedData.ReadInt32(8228) <> 0
+            _isPaused = EmbeddedData.ReadInt32(8228) <> 0
             ControlEnabledSetter.Invoke(CategoryBox, EmbeddedData.ReadInt32(8232) <> 0)
             ButtonTextSetter.Invoke(CancelButton, EmbeddedStrings.ReadString(6552))
             ControlEnabledSetter.Invoke(ActionButton, EmbeddedData.ReadInt32(8236) <> 0)

@@ -54,8 +54,8 @@ Partial Public Class frmInitialize
                     ' failed read polls again.
                     If ReadResult AndAlso Tags IsNot Nothing AndAlso Tags.Count > 0 Then
                         _currentTag = Tags(0)
-                        _labelName = _currentTag.epcString
-                        PriceLabel.Text = System.String.Format("{0}", _labelName)
+                        _tagId = _currentTag.epcString
+                        PriceLabel.Text = System.String.Format("{0}", _tagId)
                         Return True
                     End If
                 End If
@@ -68,8 +68,8 @@ Partial Public Class frmInitialize
                 'Get the latest tags
                 If _cprComm.Inventory(_transponders) Then
 
-                    _labelName = CType(_transponders(0), NorthernApex.RFID.FEIG.OBIDComm.ISOTransponderData).UID
-                    PriceLabel.Text = System.String.Format("{0}", _labelName)
+                    _tagId = CType(_transponders(0), NorthernApex.RFID.FEIG.OBIDComm.ISOTransponderData).UID
+                    PriceLabel.Text = System.String.Format("{0}", _tagId)
                     Return True
                 End If
 
@@ -96,13 +96,13 @@ Partial Public Class frmInitialize
                     _loadStopwatch = New Stopwatch()
                     _loadStopwatch.Start()
                     If TryReadTag(_readTimeout) Then
-                        If _isConnected Then
+                        If _isPaused Then
                             _waitForm.Close()
                             Exit Sub
                         End If
                         ' Stays at step 0 when the tag read matches _expectedEpc, so only a tag
                         ' with a different code moves on to be written.
-                        If _expectedEpc <> _labelName Then
+                        If _expectedEpc <> _tagId Then
                             loopStep += 1
                         End If
                     Else
@@ -117,7 +117,7 @@ Partial Public Class frmInitialize
                     End If
 
                 Case 2
-                    IncrementLogRecordId()
+                    IncrementPassedCount()
                     If My.Settings.UsePLC Then
                         Try
                             _rsiDevice.Connect()
@@ -132,9 +132,9 @@ Partial Public Class frmInitialize
                                     _rsiDevice.Reconnect()
                                 Catch ex3 As Exception
                                     ' After a third failure the device is treated as lost; setting
-                                    ' _isConnected makes the loop close the wait form and exit at
+                                    ' _isPaused makes the loop close the wait form and exit at
                                     ' its next check in step 0 or step 4.
-                                    _isConnected = True
+                                    _isPaused = True
                                     ActionButton.Text = EmbeddedStrings.ReadString(10338)
                                 End Try
                             End Try
@@ -148,10 +148,10 @@ Partial Public Class frmInitialize
                     loopStep += 1
 
                 Case 3
-                    IncrementSettingNumber()
-                    ' _labelText still holds the value just written here, because it is only
+                    IncrementFailedCount()
+                    ' _serialData still holds the value just written here, because it is only
                     ' advanced below.
-                    LabelList.Items.Insert(0, EmbeddedStrings.ReadString(10355) & _labelText)
+                    LabelList.Items.Insert(0, EmbeddedStrings.ReadString(10355) & _serialData)
                     If _isDataRequired Then
                         ' The data advances only after a successful write and save, so a failed
                         ' write retries the same value.
@@ -163,11 +163,11 @@ Partial Public Class frmInitialize
                             _errorShown = True
                             MessageBox.Show(EmbeddedStrings.ReadString(10436), EmbeddedStrings.ReadString(10537), CType(EmbeddedData.ReadInt32(8356), MessageBoxButtons), CType(EmbeddedData.ReadInt32(8360), MessageBoxIcon))
                         End If
-                        _labelText = NorthernApex.Utility.ArrayEx.AsString(Of Byte)(_expectedBuffer, EmbeddedStrings.ReadString(10124), "")
+                        _serialData = NorthernApex.Utility.ArrayEx.AsString(Of Byte)(_expectedBuffer, EmbeddedStrings.ReadString(10124), "")
                         If _isMercuryMode Then
                             ' In Mercury mode the next value goes into _tagData.epcString for the
                             ' next write.
-                            _tagData.DataStr = _labelText
+                            _tagData.DataStr = _serialData
                         End If
                     End If
                     If My.Settings.UsePLC Then
@@ -183,7 +183,7 @@ Partial Public Class frmInitialize
                                 Try
                                     _rsiDevice.Reconnect()
                                 Catch ex3 As Exception
-                                    _isConnected = True
+                                    _isPaused = True
                                     ActionButton.Text = EmbeddedStrings.ReadString(10338)
                                 End Try
                             End Try
@@ -196,7 +196,7 @@ Partial Public Class frmInitialize
                     ElapsedLabel.Text = _batchStopwatch.Elapsed.ToString()
                     ' The count is incremented first, so it is at least 1 here on a first pass
                     ' from zero.
-                    AverageLabel.Text = Format(_settingNumber2 / _readCount, EmbeddedStrings.ReadString(10572))
+                    AverageLabel.Text = Format(_failedCount / _readCount, EmbeddedStrings.ReadString(10572))
                     CountLabel.Text = CStr(_readCount)
                     ' Reaching the read limit prints the labels and leaves the loop directly,
                     ' skipping the retry prompt.
@@ -217,13 +217,13 @@ Partial Public Class frmInitialize
                             _errorShown = True
                         End If
                     End If
-                    If _isConnected Then
+                    If _isPaused Then
                         _waitForm.Close()
                         Exit Sub
                     End If
                     ' The pause reuses _lastReadTime as its deadline; DoEvents keeps the form
                     ' responsive while waiting.
-                    _lastReadTime = Now.AddMilliseconds(_settingNumber12)
+                    _lastReadTime = Now.AddMilliseconds(_delayMs)
                     Do
                         Application.DoEvents()
                     Loop Until Now > _lastReadTime

@@ -12,14 +12,14 @@ Partial Public Class frmInitialize
     Private Sub SaveLogEntry()
         ' Skips logging when both the record ID and the second setting equal stored values, so no
         ' row is added for that pair.
-        If _logRecordId = EmbeddedData.ReadInt32(8424) And _settingNumber2 = EmbeddedData.ReadInt32(8428) Then Exit Sub
+        If _passedCount = EmbeddedData.ReadInt32(8424) And _failedCount = EmbeddedData.ReadInt32(8428) Then Exit Sub
 
         Dim Log As LabelsDBDataSet.LogTableRow = LabelsData.LogTable.NewLogTableRow()
-        Log.ProfileName = _errorText
+        Log.ProfileName = _profileName
         Log.RunType = EmbeddedStrings.ReadString(10794)
         Log.RunName = SearchBox.Text & EmbeddedStrings.ReadString(10823) & NameBox.Text
-        Log.Passed = _logRecordId
-        Log.Failed = _settingNumber2
+        Log.Passed = _passedCount
+        Log.Failed = _failedCount
         ' Round-tripping through the current culture's string drops the sub-second part of the
         ' time.
         Log.LogStamp = CDate(Date.Now.ToString())
@@ -35,35 +35,35 @@ Partial Public Class frmInitialize
         Dim iIteration As Integer = EmbeddedData.ReadInt32(8432)
 
         'Check to see if ID already exists in the database
-        If _database.IsTagEncoded(_errorText, _labelName) Then
-            LabelList.Items.Insert(EmbeddedData.ReadInt32(8436), _labelName & EmbeddedStrings.ReadString(10826))
-            _expectedEpc = _labelName
+        If _database.IsTagEncoded(_profileName, _tagId) Then
+            LabelList.Items.Insert(EmbeddedData.ReadInt32(8436), _tagId & EmbeddedStrings.ReadString(10826))
+            _expectedEpc = _tagId
             Return EmbeddedData.ReadInt32(8440) <> 0
         End If
 
         Dim bShowMsgBox As Boolean = (EmbeddedData.ReadInt32(8444) And &HFF) <> 0
 
-        While iIteration < _itemCount
+        While iIteration < _scanRetries
 
             ' The first attached device in this order handles the write, and the others are
             ' ignored.
             If _avedroDevice IsNot Nothing Then
                 bShowMsgBox = WriteTreatmentData()
             ElseIf _aspTag IsNot Nothing Then
-                bShowMsgBox = InitializeLabel(_labelName)
+                bShowMsgBox = InitializeLabel(_tagId)
             ElseIf _fallbackSource IsNot Nothing Then
                 bShowMsgBox = VerifySystemInfo()
             ElseIf Not String.IsNullOrEmpty(_jobName) Then
                 bShowMsgBox = ProcessLabelResult()
                 ' Forces the loop to end, so this path gets exactly one attempt even when it
                 ' fails.
-                iIteration = _itemCount
+                iIteration = _scanRetries
             Else
                 bShowMsgBox = ValidateTag()
             End If
 
             If bShowMsgBox Then
-                _database.InsertTagActivity(_errorText, SearchBox.Text, NameBox.Text, _labelName, CodeBox.Text, _labelText)
+                _database.InsertTagActivity(_profileName, SearchBox.Text, NameBox.Text, _tagId, CodeBox.Text, _serialData)
 
                 StatusLabel.Text = EmbeddedStrings.ReadString(10883) & Date.Now.ToLongTimeString()
 
@@ -72,12 +72,12 @@ Partial Public Class frmInitialize
 
                 Dim args As Object() = New Object(EmbeddedData.ReadInt32(8452) - 1) {}
                 args(EmbeddedData.ReadInt32(8456)) = _readCount
-                args(EmbeddedData.ReadInt32(8460)) = _labelName
-                args(EmbeddedData.ReadInt32(8464)) = _labelText
+                args(EmbeddedData.ReadInt32(8460)) = _tagId
+                args(EmbeddedData.ReadInt32(8464)) = _serialData
                 args(EmbeddedData.ReadInt32(8468)) = _loadStopwatch.ElapsedMilliseconds
                 LabelList.Items.Insert(EmbeddedData.ReadInt32(8448), String.Format(EmbeddedStrings.ReadString(10922), args))
 
-                _expectedEpc = _labelName
+                _expectedEpc = _tagId
 
                 ' Advances to the next data block only after a successful write. A Nothing block
                 ' means no data is left, so labels are printed and the operator is warned.
@@ -89,11 +89,11 @@ Partial Public Class frmInitialize
                         MessageBox.Show(EmbeddedStrings.ReadString(10436), EmbeddedStrings.ReadString(10537), CType(EmbeddedData.ReadInt32(8476), MessageBoxButtons), CType(EmbeddedData.ReadInt32(8480), MessageBoxIcon))
                     End If
 
-                    _labelText = ArrayEx.AsString(Of Byte)(_expectedBuffer, EmbeddedStrings.ReadString(10124), "")
+                    _serialData = ArrayEx.AsString(Of Byte)(_expectedBuffer, EmbeddedStrings.ReadString(10124), "")
                     ' In Mercury mode the new text must also be copied into the tag data used for
                     ' the next write.
                     If _isMercuryMode Then
-                        _tagData.DataStr = _labelText
+                        _tagData.DataStr = _serialData
                     End If
                 End If
 

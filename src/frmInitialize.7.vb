@@ -12,7 +12,7 @@ Partial Public Class frmInitialize
   Inherits System.Windows.Forms.Form
 
 #Region "Private Members"
-  Private _excludedIds() As String
+  Private _lockBlockIds() As String
 #End Region
 
   ''' <summary>
@@ -72,16 +72,16 @@ Partial Public Class frmInitialize
             MessageLogger.Invoke(EmbeddedStrings.ReadString(11150) & encodedText)
             MessageLogger.Invoke(EmbeddedStrings.ReadString(11189) & tagId)
 
-            If _filterEnabled Then
+            If _lockBlocksEnabled Then
               'Lock the listed blocks
-              For Each excludedId As String In _excludedIds
+              For Each lockBlockId As String In _lockBlockIds
                 ' Stops at the first block that fails to lock. Blocks already locked in this loop
                 ' are not unlocked by this method.
-                If Not TagBlockLocker.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(8564), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8568))), StringToByteConverter.Invoke(excludedId), CByte(EmbeddedData.ReadInt32(8572))) Then
-                  LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8576), LogLevel), EmbeddedStrings.ReadString(11228) & StringIdentityConverter.Invoke(excludedId), New Object(EmbeddedData.ReadInt32(8580) - 1) {})
+                If Not TagBlockLocker.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(8564), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8568))), StringToByteConverter.Invoke(lockBlockId), CByte(EmbeddedData.ReadInt32(8572))) Then
+                  LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8576), LogLevel), EmbeddedStrings.ReadString(11228) & StringIdentityConverter.Invoke(lockBlockId), New Object(EmbeddedData.ReadInt32(8580) - 1) {})
                   Return EmbeddedData.ReadInt32(8584) <> 0
                 End If
-                LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8588), LogLevel), EmbeddedStrings.ReadString(11271) & StringIdentityConverter.Invoke(excludedId), New Object(EmbeddedData.ReadInt32(8592) - 1) {})
+                LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8588), LogLevel), EmbeddedStrings.ReadString(11271) & StringIdentityConverter.Invoke(lockBlockId), New Object(EmbeddedData.ReadInt32(8592) - 1) {})
               Next
 
               'Check the lock state of every block
@@ -92,12 +92,12 @@ Partial Public Class frmInitialize
                   If readBlocks(blockIndex) = EmbeddedData.ReadInt32(8624) Then
                     ' Ids are matched with Array.IndexOf, which uses exact string equality. The
                     ' text returned for a block number must therefore match the entries in
-                    ' _excludedIds exactly.
-                    If Array.IndexOf(_excludedIds, IntegerTextFormatter.Invoke(blockIndex)) <> EmbeddedData.ReadInt32(8628) Then
+                    ' _lockBlockIds exactly.
+                    If Array.IndexOf(_lockBlockIds, IntegerTextFormatter.Invoke(blockIndex)) <> EmbeddedData.ReadInt32(8628) Then
                       LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(8632), LogLevel), EmbeddedStrings.ReadString(11298) & IntegerTextFormatter.Invoke(blockIndex) & EmbeddedStrings.ReadString(11311), New Object(EmbeddedData.ReadInt32(8636) - 1) {})
                       Return EmbeddedData.ReadInt32(8640) <> 0
                     End If
-                  ElseIf Array.IndexOf(_excludedIds, IntegerTextFormatter.Invoke(blockIndex)) = EmbeddedData.ReadInt32(8644) Then
+                  ElseIf Array.IndexOf(_lockBlockIds, IntegerTextFormatter.Invoke(blockIndex)) = EmbeddedData.ReadInt32(8644) Then
                     Return EmbeddedData.ReadInt32(8648) <> 0
                   End If
                 Next
@@ -138,8 +138,8 @@ Partial Public Class frmInitialize
     Dim treatmentWords() As UInteger = AvedroDisposableWordsBuilder.Invoke(TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8704))), _avedroDevice.CountryCode, _avedroDevice.DisposableType, _avedroDevice.TreatmentType)
     Dim readWords() As UInteger = Nothing
 
-    ' _labelText is set before any tag access, so it holds the words even when the write fails.
-    _labelText = ArrayEx.AsString(treatmentWords, EmbeddedStrings.ReadString(182), "")
+    ' _serialData is set before any tag access, so it holds the words even when the write fails.
+    _serialData = ArrayEx.AsString(treatmentWords, EmbeddedStrings.ReadString(182), "")
 
     ' There is no exception handling in this method, so a failure that throws reaches the caller
     ' instead of returning False.
@@ -167,8 +167,8 @@ Partial Public Class frmInitialize
     Dim readWords() As UInteger = Nothing
     systemInfo = Nothing
 
-    ' _labelText is set before any tag access, so it holds the words even when a later step fails.
-    _labelText = ArrayEx.AsString(words, EmbeddedStrings.ReadString(182), "")
+    ' _serialData is set before any tag access, so it holds the words even when a later step fails.
+    _serialData = ArrayEx.AsString(words, EmbeddedStrings.ReadString(182), "")
 
     If TagAfiWriter.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(8736), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8740))), typeCode) Then
       If TagWordsWriter.Invoke(_cprComm, TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(8744))), CByte(EmbeddedData.ReadInt32(8748)), words.Length, words, MaxBlocksPerWriteSettingReader.Invoke(CurrentSettingsReader.Invoke())) Then

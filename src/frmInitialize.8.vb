@@ -10,7 +10,7 @@ Partial Public Class frmInitialize
     ''' <summary>
     ''' Returns False when the camera gives nothing, a step fails or its tries run out, and True for
     ''' a written and saved label or one already valid or set; details are in the log and LabelList.
-    ''' If _itemCount is zero or less, the loop never runs and nothing is read or written.
+    ''' If _scanRetries is zero or less, the loop never runs and nothing is read or written.
     ''' </summary>
     Private Function ProcessLabelResult() As Boolean
         ' Returns at once when there is no camera or it is already online, before any read or
@@ -27,8 +27,8 @@ Partial Public Class frmInitialize
 
         ' cnt is the current step, from 0 to 4. startCount counts retries of that step and goes
         ' back to 0 each time a step after the match succeeds, so the picture and match share up to
-        ' _itemCount tries and each later step gets its own. When they run out, False is returned.
-        While startCount < _itemCount
+        ' _scanRetries tries and each later step gets its own. When they run out, False is returned.
+        While startCount < _scanRetries
             Dim result4Label As Cognex.InSight.CvsResultSet
             Dim cellToFind As Cognex.InSight.CvsCellLocation
             Dim tag As Cognex.InSight.CvsSymbolicTag
@@ -70,10 +70,10 @@ Partial Public Class frmInitialize
                     End If
 
                 Case 1
-                    Dim tmpValid As Boolean = Not _database.RetrieveiProofData(_errorText, labelToCheck, _proofData)
+                    Dim tmpValid As Boolean = Not _database.RetrieveiProofData(_profileName, labelToCheck, _proofData)
 
                     If tmpValid Then
-                        _labelText = _proofData.ToString
+                        _serialData = _proofData.ToString
 
                         ' A found record with an empty TagId is the only case that goes on to
                         ' writing. A record that already has a TagId stops here.
@@ -142,7 +142,7 @@ Partial Public Class frmInitialize
 
                                 'check if it is a good tag and if not already set it to good and save it to the database
                                 If _responseBuffer(8) = 0 AndAlso _responseBuffer(9) = 0 Then
-                                    Dim saved As Boolean = _database.UpdateiProofTable(_errorText, _proofData, GetLogString(_transponders(0)))
+                                    Dim saved As Boolean = _database.UpdateiProofTable(_profileName, _proofData, GetLogString(_transponders(0)))
                                     Return saved
                                 End If
                                 L.W(LogLevel.Warning, "Tag Already Set: {0}", GetLogString(_transponders(0)))

@@ -37,9 +37,9 @@ Partial Public Class frmInitialize
         Dim stage As Integer = EmbeddedData.ReadInt32(9268)
         cellText = Nothing
 
-        ' Each failed camera, select, write or read step uses one attempt. If _itemCount is zero
+        ' Each failed camera, select, write or read step uses one attempt. If _scanRetries is zero
         ' or less, the loop never runs and the method goes straight to the final return.
-        While attempts < _itemCount
+        While attempts < _scanRetries
             Dim resultSet As CvsResultSet
             Dim location As CvsCellLocation
             Dim tag As CvsSymbolicTag
@@ -71,7 +71,7 @@ Partial Public Class frmInitialize
                         If CInt(resultSet.Status) = EmbeddedData.ReadInt32(9284) Then
                             cellText = resultSet.Cells(location).Value
                             ' Moving to another stage resets the attempt count, so each stage gets
-                            ' its own retry budget bounded by _itemCount.
+                            ' its own retry budget bounded by _scanRetries.
                             stage = stage + EmbeddedData.ReadInt32(9288)
                             attempts = EmbeddedData.ReadInt32(9292)
                         Else
@@ -145,7 +145,7 @@ Partial Public Class frmInitialize
                                    _responseBuffer(EmbeddedData.ReadInt32(9452)) = EmbeddedData.ReadInt32(9456) Then
                                     ' The database record is written only after the data match and
                                     ' the two byte checks.
-                                    If Not _database.UpdateiProofTable(_errorText, _proofData,
+                                    If Not _database.UpdateiProofTable(_profileName, _proofData,
                                                         _transponders(EmbeddedData.ReadInt32(9460)).ToString()) Then Return False
                                     Return EmbeddedData.ReadInt32(9464) <> 0
                                 End If

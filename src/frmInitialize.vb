@@ -68,7 +68,7 @@ Partial Public Class frmInitialize
     ''' </summary>
     Private _mercuryComm As New MercuryComm()
 
-    Dim _deviceAddress As UShort = &H2204 'settings ptr
+    Dim _readPower As UShort = &H2204
 
     ''' <summary>
     ''' This expression always evaluates to True, so the form starts in Mercury mode.
@@ -76,7 +76,7 @@ Partial Public Class frmInitialize
     Dim _isMercuryMode As Boolean = (&H1 = 1)
     Dim _currentTag As C1G2.RFIDTag
     Dim _tagData As TagData = Nothing
-    Dim _labelName As String = Nothing
+    Dim _tagId As String = Nothing
     ''' <summary>
     ''' Sized by upper bound, not length: indices 0 through 14, so the buffer holds 15 bytes.
     ''' </summary>
@@ -101,7 +101,7 @@ Partial Public Class frmInitialize
     Private _lastReadTime As Date = Nothing
 
     Private _errorShown As Boolean = False
-    Private _isConnected As Boolean = False
+    Private _isPaused As Boolean = False
     ''' <summary>
     ''' The integer zero converts back to Boolean, so this starts False.
     ''' </summary>
@@ -113,14 +113,14 @@ Partial Public Class frmInitialize
     Private _waitForm As New frmWait("Init", 1.0)
 
     '-------------------------------------------------------------
-    Private _labelText As String = ""
-    Private _logRecordId As Integer
-    Private _settingNumber2 As Integer
+    Private _serialData As String = ""
+    Private _passedCount As Integer
+    Private _failedCount As Integer
     Private _settingNumber3 As Integer
     Private _readCount As Integer = &H0
     Private _retryCount As Integer = &H5
-    Private _errorText As String
-    Private _itemCount As Integer = &H0
+    Private _profileName As String
+    Private _scanRetries As Integer = &H0
     Private _readTimeout As Integer = &H1F4         'default is 500
     ''' <summary>
     ''' &amp;H1770 is 6000.
@@ -129,9 +129,9 @@ Partial Public Class frmInitialize
     Private _dataOffset As Integer = &H0
     Private _blockCount As Integer = &H0
     Private _isDataRequired As Boolean = False
-    Private _filterEnabled As Boolean = False
+    Private _lockBlocksEnabled As Boolean = False
     Private _settingNumber11 As Integer = &H1B
-    Private _settingNumber12 As Integer = &H1D
+    Private _delayMs As Integer = &H1D
 
 #End Region
 #Region "Database"
