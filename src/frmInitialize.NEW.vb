@@ -47,14 +47,14 @@ Partial Public Class frmInitializeNEW
 					Dim resultSet As CvsResultSet = _camera.Results
 					If (resultSet IsNot Nothing) Then
 						' if we have a symbolic, use the symbolic.
-						Dim symbol As CvsSymbolicTag = _camera.SymbolicTags(_profileName & "VS_RF_Data")
+						Dim symbol As CvsSymbolicTag = _camera.SymbolicTags(_jobName & "VS_RF_Data")
 						Dim loc As CvsCellLocation = Nothing
 						If (symbol IsNot Nothing) Then
 							loc = symbol.CellLocation
 						Else
 							' A missing symbolic tag ends the run at once without using a
 							' retry.
-							ResultList.Items.Insert(0, "Error. symbolic not found: " & _profileName)
+							ResultList.Items.Insert(0, "Error. symbolic not found: " & _jobName)
 							Return False
 						End If
 						If (resultSet.MostSevereStatus = CvsStatusLevel.Ok) Then
@@ -78,7 +78,7 @@ Partial Public Class frmInitializeNEW
 				Case 1
 					' Store the text and match it with the label data.
 					If (Not _dbManager.RetrieveiProofData(_settings.Profile.ProfileName, error_message, _proofData)) Then
-						_constantText = _proofData.ID
+						_serialData = _proofData.ID
 						' A stored TagId ends the run with success before any RFID write or
 						' verification.
 						If (Not String.IsNullOrEmpty(_proofData.TagId)) Then

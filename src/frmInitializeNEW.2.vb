@@ -63,13 +63,13 @@ Partial Public Class frmInitializeNEW
         Try
             Dim tmpBaud As Integer
             Dim isInitialized As Boolean
-            Dim tmpPort As String = Nothing
+            Dim errMessage As String = Nothing
             tmpBaud = EmbeddedData.ReadInt32(11460)
-            tmpPort = TryConnectBaudRates(RfidReaderPortSettingReader.Invoke(CurrentSettingsReader.Invoke()), tmpBaud)
+            errMessage = TryConnectBaudRates(RfidReaderPortSettingReader.Invoke(CurrentSettingsReader.Invoke()), tmpBaud)
 
-            ' tmpPort holds the text returned above. When EmptyStringChecker rejects it, a failure was
+            ' errMessage holds the text returned above. When EmptyStringChecker rejects it, a failure was
             ' reported, so the entry is logged and setup stops here.
-            If Not EmptyStringChecker.Invoke(tmpPort) Then
+            If Not EmptyStringChecker.Invoke(errMessage) Then
                 ListBoxItemAdder.Invoke(ListBoxItemsReader.Invoke(ResultList), EmbeddedStrings.ReadString(8012))
                 Return EmbeddedData.ReadInt32(11464) <> 0
             End If
@@ -89,8 +89,8 @@ Partial Public Class frmInitializeNEW
                 isInitialized = isInitialized AndAlso ReaderConfigByteSetter.Invoke(_mercuryComm, CType(EmbeddedData.ReadInt32(11488), ReaderConfigCode), CByte(EmbeddedData.ReadInt32(11492)))
                 ' The steps from here to the protocol calls run whatever isInitialized is, and
                 ' their results are not part of it.
-                ReadPowerSetter.Invoke(_mercuryComm, _baudRate)
-                WritePowerSetter.Invoke(_mercuryComm, _baudRate)
+                ReadPowerSetter.Invoke(_mercuryComm, _readPower)
+                WritePowerSetter.Invoke(_mercuryComm, _readPower)
                 AntennaSetter.Invoke(_mercuryComm, CType(EmbeddedData.ReadInt32(11496), Antennas), CType(EmbeddedData.ReadInt32(11500), Antennas))
                 ProtocolConfigSetter.Invoke(_mercuryComm, CType(EmbeddedData.ReadInt32(11504), ProtocolValue), CByte(EmbeddedData.ReadInt32(11508)), Nothing, NullableByteWrapper.Invoke(CByte(EmbeddedData.ReadInt32(11512))))
                 ProtocolConfigSetter.Invoke(_mercuryComm, CType(EmbeddedData.ReadInt32(11516), ProtocolValue), CByte(EmbeddedData.ReadInt32(11520)), NullableByteWrapper.Invoke(CByte(EmbeddedData.ReadInt32(11524))), Nothing)
@@ -145,30 +145,30 @@ Partial Public Class frmInitializeNEW
             If FeigConnectionChecker.Invoke(_cprComm) Then
                 ListBoxItemAdder.Invoke(ListBoxItemsReader.Invoke(ResultList), EmbeddedStrings.ReadString(8312))
 
-                ' Each table is read into the shared _readBuffer2, so every compare sees only the
+                ' Each table is read into the shared _configBuffer, so every compare sees only the
                 ' most recent read.
-                FeigConfigReader.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11580)), CType(EmbeddedData.ReadInt32(11584), CfgLocation), _readBuffer2)
+                FeigConfigReader.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11580)), CType(EmbeddedData.ReadInt32(11584), CfgLocation), _configBuffer)
                 ' A table is written only when the compare result differs from the embedded value.
                 ' Each write goes to two byte and location pairs.
-                If Compare(Of Byte)(_readBuffer2, ProtocolTables.CommandTableOne) <> EmbeddedData.ReadInt32(11588) Then
+                If Compare(Of Byte)(_configBuffer, ProtocolTables.CommandTableOne) <> EmbeddedData.ReadInt32(11588) Then
                     FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11592)), CType(EmbeddedData.ReadInt32(11596), CfgLocation), ProtocolTables.CommandTableOne)
                     FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11600)), CType(EmbeddedData.ReadInt32(11604), CfgLocation), ProtocolTables.CommandTableOne)
                 End If
 
-                FeigConfigReader.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11608)), CType(EmbeddedData.ReadInt32(11612), CfgLocation), _readBuffer2)
-                If Compare(Of Byte)(_readBuffer2, ProtocolTables.CommandTableTwo) <> EmbeddedData.ReadInt32(11616) Then
+                FeigConfigReader.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11608)), CType(EmbeddedData.ReadInt32(11612), CfgLocation), _configBuffer)
+                If Compare(Of Byte)(_configBuffer, ProtocolTables.CommandTableTwo) <> EmbeddedData.ReadInt32(11616) Then
                     FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11620)), CType(EmbeddedData.ReadInt32(11624), CfgLocation), ProtocolTables.CommandTableTwo)
                     FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11628)), CType(EmbeddedData.ReadInt32(11632), CfgLocation), ProtocolTables.CommandTableTwo)
                 End If
 
-                FeigConfigReader.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11636)), CType(EmbeddedData.ReadInt32(11640), CfgLocation), _readBuffer2)
-                If Compare(Of Byte)(_readBuffer2, ProtocolTables.CommandTableThree) <> EmbeddedData.ReadInt32(11644) Then
+                FeigConfigReader.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11636)), CType(EmbeddedData.ReadInt32(11640), CfgLocation), _configBuffer)
+                If Compare(Of Byte)(_configBuffer, ProtocolTables.CommandTableThree) <> EmbeddedData.ReadInt32(11644) Then
                     FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11648)), CType(EmbeddedData.ReadInt32(11652), CfgLocation), ProtocolTables.CommandTableThree)
                     FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11656)), CType(EmbeddedData.ReadInt32(11660), CfgLocation), ProtocolTables.CommandTableThree)
                 End If
 
-                FeigConfigReader.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11664)), CType(EmbeddedData.ReadInt32(11668), CfgLocation), _readBuffer2)
-                If Compare(Of Byte)(_readBuffer2, ProtocolTables.CommandTableFour) <> EmbeddedData.ReadInt32(11672) Then
+                FeigConfigReader.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11664)), CType(EmbeddedData.ReadInt32(11668), CfgLocation), _configBuffer)
+                If Compare(Of Byte)(_configBuffer, ProtocolTables.CommandTableFour) <> EmbeddedData.ReadInt32(11672) Then
                     FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11676)), CType(EmbeddedData.ReadInt32(11680), CfgLocation), ProtocolTables.CommandTableFour)
                     FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11684)), CType(EmbeddedData.ReadInt32(11688), CfgLocation), ProtocolTables.CommandTableFour)
                 End If

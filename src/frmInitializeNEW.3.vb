@@ -17,7 +17,7 @@ Partial Public Class frmInitializeNEW
             ' the caption equals this string, and the stop branch puts the same string back.
             ' Any other code that sets a different caption turns the next press into a stop.
             If VbStringComparer.Invoke(ButtonTextReader.Invoke(ConfirmButton), EmbeddedStrings.ReadString(6552), EmbeddedData.ReadInt32(11736) <> 0) = EmbeddedData.ReadInt32(11740) Then
-                _autoAdvanceEnabled = EmbeddedData.ReadInt32(11744) <> 0
+                _isMercuryMode = EmbeddedData.ReadInt32(11744) <> 0
                 ' The wait form opened here is closed in the Finally. Every early Return below
                 ' therefore still closes it, but skips RunInitStateMachine.
                 waitForm = WaitFormFactory.Invoke(EmbeddedStrings.ReadString(8554), EmbeddedData.ReadDouble(11748))
@@ -36,7 +36,7 @@ Partial Public Class frmInitializeNEW
                     _settings.OrderNum = TextBoxTextReader.Invoke(SearchTextBox)
                     _settings.RollNum = TextBoxTextReader.Invoke(NameTextBox)
                     ' The key text must pass this check before Limit is set. Otherwise the
-                    ' start is abandoned, with _autoAdvanceEnabled and the image box already
+                    ' start is abandoned, with _isMercuryMode and the image box already
                     ' changed above.
                     If NumericValueChecker.Invoke(TextBoxTextReader.Invoke(KeyTextBox)) Then
                         _settings.Limit = StringToIntegerConverter.Invoke(TextBoxTextReader.Invoke(KeyTextBox))
@@ -59,13 +59,13 @@ Partial Public Class frmInitializeNEW
                             Return
                         End If
                         If VbStringComparer.Invoke(tagType, EmbeddedStrings.ReadString(8756), EmbeddedData.ReadInt32(11804) <> 0) = EmbeddedData.ReadInt32(11808) Then
-                            ' When the check on the profile field is true, _aspTagReader stays
+                            ' When the check on the profile field is true, _aspTag stays
                             ' Nothing, and the status below follows that.
-                            _aspTagReader = Nothing
+                            _aspTag = Nothing
                             If Not EmptyStringChecker.Invoke(ProfileOptionsReader.Invoke(profileRow)) Then
-                                _aspTagReader = LorratorOptionsParser.Invoke(ProfileOptionsReader.Invoke(profileRow))
+                                _aspTag = LorratorOptionsParser.Invoke(ProfileOptionsReader.Invoke(profileRow))
                             End If
-                            If _aspTagReader IsNot Nothing Then
+                            If _aspTag IsNot Nothing Then
                                 _settings.Status = CType(EmbeddedData.ReadInt32(11812), ProtocolTables.ProtocolCode)
                             Else
                                 _settings.Status = CType(EmbeddedData.ReadInt32(11816), ProtocolTables.ProtocolCode)
@@ -74,8 +74,8 @@ Partial Public Class frmInitializeNEW
                             _settings.Status = CType(EmbeddedData.ReadInt32(11828), ProtocolTables.ProtocolCode)
                             ' A reader is mandatory for this type. Nothing returned means a
                             ' message and no start.
-                            _avedroReader = AvedroOptionsParser.Invoke(ProfileOptionsReader.Invoke(profileRow))
-                            If _avedroReader Is Nothing Then
+                            _avedroDevice = AvedroOptionsParser.Invoke(ProfileOptionsReader.Invoke(profileRow))
+                            If _avedroDevice Is Nothing Then
                                 Dim result As DialogResult = MessageBoxShower.Invoke(EmbeddedStrings.ReadString(8800), EmbeddedStrings.ReadString(8927), CType(EmbeddedData.ReadInt32(11832), MessageBoxButtons), CType(EmbeddedData.ReadInt32(11836), MessageBoxIcon))
                                 Return
                             End If
@@ -97,9 +97,9 @@ Partial Public Class frmInitializeNEW
                                 Dim result As DialogResult = MessageBoxShower.Invoke(EmbeddedStrings.ReadString(9117), EmbeddedStrings.ReadString(8927), CType(EmbeddedData.ReadInt32(11880), MessageBoxButtons), CType(EmbeddedData.ReadInt32(11884), MessageBoxIcon))
                                 Return
                             End If
-                            _profileName = ProfileOptionsReader.Invoke(profileRow)
+                            _jobName = ProfileOptionsReader.Invoke(profileRow)
                             ' A camera that fails to connect aborts the start. Status and
-                            ' _profileName stay as already set.
+                            ' _jobName stay as already set.
                             If Not ConnectCamera() Then
                                 Dim result As DialogResult = MessageBoxShower.Invoke(EmbeddedStrings.ReadString(9244), EmbeddedStrings.ReadString(9317), CType(EmbeddedData.ReadInt32(11888), MessageBoxButtons), CType(EmbeddedData.ReadInt32(11892), MessageBoxIcon))
                                 Return
@@ -108,20 +108,20 @@ Partial Public Class frmInitializeNEW
                             ControlVisibilitySetter.Invoke(ImageBox, EmbeddedData.ReadInt32(11904) <> 0)
                             _settings.Status = CType(EmbeddedData.ReadInt32(11908), ProtocolTables.ProtocolCode)
                             dataFlag = EmbeddedData.ReadInt32(11912) <> 0
-                            Dim portText As String = ProfileOptionsReader.Invoke(profileRow)
+                            Dim optionsText As String = ProfileOptionsReader.Invoke(profileRow)
                             ' A separator array of the configured length is built with one
                             ' slot filled, then the port text is split on it.
                             separators = New Char(EmbeddedData.ReadInt32(11916) - 1) {}
                             separators(EmbeddedData.ReadInt32(11920)) = ChrW(EmbeddedData.ReadInt32(11924))
-                            parts = StringSplitter.Invoke(portText, separators)
+                            parts = StringSplitter.Invoke(optionsText, separators)
                             ' Only a split with exactly the expected number of parts sets the
                             ' flag and port. Otherwise dataFlag keeps its default from above
-                            ' and _selectedPort keeps its previous value.
+                            ' and _labelCodeToolName keeps its previous value.
                             If parts.Length = EmbeddedData.ReadInt32(11928) Then
                                 If NumericValueChecker.Invoke(parts(EmbeddedData.ReadInt32(11932))) Then
                                     dataFlag = If(CLng(StringToUIntegerConverter.Invoke(parts(EmbeddedData.ReadInt32(11936)))) = EmbeddedData.ReadInt32(11940), 1, 0) = EmbeddedData.ReadInt32(11944)
                                 End If
-                                _selectedPort = parts(EmbeddedData.ReadInt32(11948))
+                                _labelCodeToolName = parts(EmbeddedData.ReadInt32(11948))
                             End If
                             _currentTagDataHf = HfTagDataFactory.Invoke(Nothing, dataFlag)
                             If Not ConnectCamera() Then
@@ -129,7 +129,7 @@ Partial Public Class frmInitializeNEW
                                 Return
                             End If
                         ElseIf VbStringComparer.Invoke(tagType, EmbeddedStrings.ReadString(9358), EmbeddedData.ReadInt32(11960) <> 0) = EmbeddedData.ReadInt32(11964) Then
-                            _autoAdvanceEnabled = EmbeddedData.ReadInt32(11968) <> 0
+                            _isMercuryMode = EmbeddedData.ReadInt32(11968) <> 0
                             _settings.Status = CType(EmbeddedData.ReadInt32(11972), ProtocolTables.ProtocolCode)
                             startBlock = CUShort(EmbeddedData.ReadInt32(11976))
                             fujitsuOptions = Gen2OptionsParser.Invoke(ProfileOptionsReader.Invoke(profileRow))
@@ -142,7 +142,7 @@ Partial Public Class frmInitializeNEW
                             _tagData = TagDataFactory.Invoke(ProfileBlockDataReader.Invoke(profileRow), startBlock)
                         ElseIf VbStringComparer.Invoke(tagType, EmbeddedStrings.ReadString(13354), EmbeddedData.ReadInt32(11992) <> 0) = EmbeddedData.ReadInt32(11996) Then
                             ControlVisibilitySetter.Invoke(ImageBox, EmbeddedData.ReadInt32(12000) <> 0)
-                            _autoAdvanceEnabled = EmbeddedData.ReadInt32(12004) <> 0
+                            _isMercuryMode = EmbeddedData.ReadInt32(12004) <> 0
                             _settings.Status = CType(EmbeddedData.ReadInt32(12008), ProtocolTables.ProtocolCode)
                             isoStartBlock = CUShort(EmbeddedData.ReadInt32(12012))
                             isoOptions = Gen2OptionsParser.Invoke(ProfileOptionsReader.Invoke(profileRow))
@@ -180,13 +180,13 @@ Partial Public Class frmInitializeNEW
                     ' The profile's ReadPower is bounded before ConfigureReader. A value below
                     ' the lower limit and one above the upper limit are each replaced by a
                     ' fixed value.
-                    If _autoAdvanceEnabled Then
-                        _baudRate = CUShort(_settings.Profile.ReadPower)
-                        If _baudRate < EmbeddedData.ReadInt32(12064) Then
-                            _baudRate = CUShort(EmbeddedData.ReadInt32(12068))
+                    If _isMercuryMode Then
+                        _readPower = CUShort(_settings.Profile.ReadPower)
+                        If _readPower < EmbeddedData.ReadInt32(12064) Then
+                            _readPower = CUShort(EmbeddedData.ReadInt32(12068))
                         End If
-                        If _baudRate > EmbeddedData.ReadInt32(12072) Then
-                            _baudRate = CUShort(EmbeddedData.ReadInt32(12076))
+                        If _readPower > EmbeddedData.ReadInt32(12072) Then
+                            _readPower = CUShort(EmbeddedData.ReadInt32(12076))
                         End If
                         ' Auto-advance chooses ConfigureReader, otherwise ConfigureFeigReader.
                         ' A false result stops the start. This method does not undo anything
@@ -211,18 +211,18 @@ Partial Public Class frmInitializeNEW
                     ' Filtering turns on only when the profile lacks the flag and its id field
                     ' is non-empty. The ids are split on a single separator character.
                     If Not ProfileLockBlocksNullChecker.Invoke(profileRow) AndAlso VbStringComparer.Invoke(ProfileLockBlocksReader.Invoke(profileRow), "", EmbeddedData.ReadInt32(12080) <> 0) <> EmbeddedData.ReadInt32(12084) Then
-                        _filterEnabled = EmbeddedData.ReadInt32(12088) <> 0
+                        _lockBlocksEnabled = EmbeddedData.ReadInt32(12088) <> 0
                         Dim idText As String = ProfileLockBlocksReader.Invoke(profileRow)
                         separators = New Char(EmbeddedData.ReadInt32(12092) - 1) {}
                         separators(EmbeddedData.ReadInt32(12096)) = ChrW(EmbeddedData.ReadInt32(12100))
-                        _allowedIds = StringSplitter.Invoke(idText, separators)
+                        _lockBlockIds = StringSplitter.Invoke(idText, separators)
                         ' Declining here returns with filtering already on and the reader
                         ' already configured.
                         If CInt(MessageBoxShower.Invoke(EmbeddedStrings.ReadString(9753), EmbeddedStrings.ReadString(10073), CType(EmbeddedData.ReadInt32(12104), MessageBoxButtons), CType(EmbeddedData.ReadInt32(12108), MessageBoxIcon))) = EmbeddedData.ReadInt32(12112) Then
                             Return
                         End If
                     Else
-                        _filterEnabled = EmbeddedData.ReadInt32(12116) <> 0
+                        _lockBlocksEnabled = EmbeddedData.ReadInt32(12116) <> 0
                     End If
 
                     If UsePlcSettingReader.Invoke(CurrentSettingsReader.Invoke()) Then
@@ -239,15 +239,15 @@ Partial Public Class frmInitializeNEW
                     ' The flag is set one way when the constant bytes cover the whole data
                     ' length, and the other way when some bytes vary.
                     If _settings.Profile.ConstantBytes = _settings.Profile.DataLength Then
-                        _isScanning = EmbeddedData.ReadInt32(12152) <> 0
+                        _isDataRequired = EmbeddedData.ReadInt32(12152) <> 0
                     Else
-                        _isScanning = EmbeddedData.ReadInt32(12156) <> 0
+                        _isDataRequired = EmbeddedData.ReadInt32(12156) <> 0
                     End If
 
                     ' The payload's text form is built once here, with the given separator,
                     ' for the rest of the run.
                     _blockBuffer = ConfigPayload
-                    _constantText = NorthernApex.Utility.ArrayEx.AsString(Of Byte)(_blockBuffer, EmbeddedStrings.ReadString(10124), "")
+                    _serialData = NorthernApex.Utility.ArrayEx.AsString(Of Byte)(_blockBuffer, EmbeddedStrings.ReadString(10124), "")
                     ControlEnabledSetter.Invoke(LanguageComboBox, EmbeddedData.ReadInt32(12160) <> 0)
                     ControlEnabledSetter.Invoke(ActionButton, EmbeddedData.ReadInt32(12164) <> 0)
                     ' The new caption is what makes the next press take the stop branch.
@@ -257,11 +257,11 @@ Partial Public Class frmInitializeNEW
                     LabelTextSetter.Invoke(CountLabel, EmbeddedStrings.ReadString(10138))
                     LabelTextSetter.Invoke(CaptionLabel, EmbeddedStrings.ReadString(7836))
                     ListBoxItemsClearer.Invoke(ListBoxItemsReader.Invoke(ResultList))
-                    ' Reset on every start. The stop branch reports only while _configApplied
+                    ' Reset on every start. The stop branch reports only while _limitReached
                     ' is true, and then clears it.
-                    _configApplied = EmbeddedData.ReadInt32(12168) <> 0
+                    _limitReached = EmbeddedData.ReadInt32(12168) <> 0
                     _initDone = EmbeddedData.ReadInt32(12172) <> 0
-                    _isBusy = EmbeddedData.ReadInt32(12176) <> 0
+                    _isPaused = EmbeddedData.ReadInt32(12176) <> 0
                     ControlEnabledSetter.Invoke(SidePanel, EmbeddedData.ReadInt32(12180) <> 0)
                     _pendingLabel = Nothing
                     _batchStopwatch = StopwatchFactory.Invoke()
@@ -284,15 +284,15 @@ Partial Public Class frmInitializeNEW
                 RefreshTimer.Stop()
                 ControlEnabledSetter.Invoke(SidePanel, EmbeddedData.ReadInt32(12184) <> 0)
                 ButtonTextSetter.Invoke(ActionButton, EmbeddedStrings.ReadString(7460))
-                _isBusy = EmbeddedData.ReadInt32(12188) <> 0
+                _isPaused = EmbeddedData.ReadInt32(12188) <> 0
                 ControlEnabledSetter.Invoke(LanguageComboBox, EmbeddedData.ReadInt32(12192) <> 0)
                 ButtonTextSetter.Invoke(ConfirmButton, EmbeddedStrings.ReadString(6552))
                 ControlEnabledSetter.Invoke(ActionButton, EmbeddedData.ReadInt32(12196) <> 0)
                 ' The log is saved before the message, so a message left open does not delay
                 ' it.
                 SaveLogEntry()
-                If _configApplied Then
-                    _configApplied = EmbeddedData.ReadInt32(12200) <> 0
+                If _limitReached Then
+                    _limitReached = EmbeddedData.ReadInt32(12200) <> 0
                     MessageBoxShower.Invoke(EmbeddedStrings.ReadString(10143), EmbeddedStrings.ReadString(10204), CType(EmbeddedData.ReadInt32(12204), MessageBoxButtons), CType(EmbeddedData.ReadInt32(12208), MessageBoxIcon))
                 End If
             End If

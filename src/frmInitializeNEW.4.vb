@@ -33,10 +33,10 @@ Partial Public Class frmInitializeNEW
         Dim status As Boolean
         Dim tags As List(Of RFIDTag)
 
-        ' The Mercury reader is used when auto advance is on; otherwise the CPR reader is polled.
+        ' The Mercury reader is used in Mercury mode; otherwise the CPR reader is polled.
         ' The deadline is set once and the body runs at least once, so a timeout of zero or less
         ' still polls one time.
-        If _autoAdvanceEnabled Then
+        If _isMercuryMode Then
             status = False
             tags = Nothing
             _lastUpdateTime = Date.Now.AddMilliseconds(timeoutMs)
@@ -52,8 +52,8 @@ Partial Public Class frmInitializeNEW
                     ' Only the first tag is used when several are read; a failed read polls again.
                     If status AndAlso tags IsNot Nothing AndAlso tags.Count > 0 Then
                         _currentTag = tags(0)
-                        _initialLabel = _currentTag.epcString
-                        NoteLabel.Text = "Tag: " & _initialLabel
+                        _tagId = _currentTag.epcString
+                        NoteLabel.Text = "Tag: " & _tagId
                         Return True
                     End If
                 End If
@@ -64,8 +64,8 @@ Partial Public Class frmInitializeNEW
                 'look for a tag
                 If _cprComm.Inventory(_transponders) Then
                     'got a tag
-                    _initialLabel = _transponders(0).UID
-                    NoteLabel.Text = "Tag: " & _initialLabel
+                    _tagId = _transponders(0).UID
+                    NoteLabel.Text = "Tag: " & _tagId
                     Return True
                 End If
             Loop While Date.Now.CompareTo(_lastUpdateTime) <= 0
@@ -99,9 +99,9 @@ Partial Public Class frmInitializeNEW
 
                     If ScanForTag(_settings.Profile.ScanTimeOut) Then
 
-                        ' _isBusy is set after three failed imager attempts. Here it is checked
+                        ' _isPaused is set after three failed imager attempts. Here it is checked
                         ' only after a tag has been seen.
-                        If _isBusy Then
+                        If _isPaused Then
                             _waitForm.Close()
                             Exit Sub
                         End If
@@ -109,7 +109,7 @@ Partial Public Class frmInitializeNEW
                         ' Option Compare Text makes this comparison case-insensitive. A tag equal
                         ' to _pendingLabel keeps the machine in state 0, so it scans again instead
                         ' of going on to state 1.
-                        If _pendingLabel <> _initialLabel Then
+                        If _pendingLabel <> _tagId Then
                             state += 1
                         End If
 
@@ -129,13 +129,13 @@ Partial Public Class frmInitializeNEW
 
                 Case Is = 2
 
-                    LoadSummaryLabel()
+                    IncrementPassedCount()
 
                     If My.Settings.UsePLC Then
 
                         ' Connect is tried once, then Reconnect up to twice. After the third
-                        ' failure _isBusy is set, and the machine still runs states 3 and 4 and
-                        ' leaves at the _isBusy check in state 4.
+                        ' failure _isPaused is set, and the machine still runs states 3 and 4 and
+                        ' leaves at the _isPaused check in state 4.
                         Try
 
                             _rsiDevice.Connect()
@@ -159,7 +159,7 @@ Partial Public Class frmInitializeNEW
                                     _rsiDevice.Reconnect()
 
                                 Catch ex3 As Exception
-                                    _isBusy = True
+                                    _isPaused = True
                                     ActionButton.Text = "Failed to initialize the imager."
 
                                 End Try
@@ -181,11 +181,11 @@ Partial Public Class frmInitializeNEW
 
                 Case Is = 3
 
-                    LoadRowsLabel()
+                    IncrementFailedCount()
 
-                    ' TryScanLabel has already moved the block buffer and _constantText on to the
+                    ' TryScanLabel has already moved the block buffer and _serialData on to the
                     ' next serial number for the label that passed.
-                    ResultList.Items.Insert(0, "Starting Serial Number " & _constantText)
+                    ResultList.Items.Insert(0, "Starting Serial Number " & _serialData)
 
                     If My.Settings.UsePLC Then
 
@@ -212,7 +212,7 @@ Partial Public Class frmInitializeNEW
                                     _rsiDevice.Reconnect()
 
                                 Catch ex3 As Exception
-                                    _isBusy = True
+                                    _isPaused = True
                                     ActionButton.Text = "Failed to initialize the imager."
 
                                 End Try
@@ -236,7 +236,7 @@ Partial Public Class frmInitializeNEW
 
                     ' When this is true the sub returns here, before the skip check and the delay.
                     If Not _settings.HasRemaining Then
-                        _configApplied = True
+                        _limitReached = True
                         WriteLabelFromProfile(New Object(), EventArgs.Empty)
                         Exit Sub
                     End If
@@ -262,7 +262,7 @@ Partial Public Class frmInitializeNEW
 
                     End If
 
-                    If _isBusy Then
+                    If _isPaused Then
                         _waitForm.Close()
                         Exit Sub
                     End If
@@ -276,7 +276,7 @@ Partial Public Class frmInitializeNEW
 
             End Select
 
-            ' Pumping messages between states lets other handlers change flags such as _isBusy and
+            ' Pumping messages between states lets other handlers change flags such as _isPaused and
             ' _initDone.
             Application.DoEvents()
         Loop While Not _initDone

@@ -34,11 +34,11 @@ Partial Class frmInitializeNEW
         Dim attempt As Integer = Singletons.EmbeddedData.ReadInt32(12400)
         ' In auto-advance mode the pending label is a fixed value, and a successful scan does not
         ' replace it.
-        If _autoAdvanceEnabled Then
+        If _isMercuryMode Then
             _pendingLabel = Singletons.EmbeddedStrings.ReadString(13515)
-        ElseIf Singletons.EncodedTagChecker.Invoke(_dbManager, _settings.Profile.ProfileName, _initialLabel) Then
-            Singletons.ListBoxItemInserter.Invoke(Singletons.ListBoxItemsReader.Invoke(ResultList), Singletons.EmbeddedData.ReadInt32(12404), Singletons.TwoStringConcatenator.Invoke(_initialLabel, Singletons.EmbeddedStrings.ReadString(10826)))
-            _pendingLabel = _initialLabel
+        ElseIf Singletons.EncodedTagChecker.Invoke(_dbManager, _settings.Profile.ProfileName, _tagId) Then
+            Singletons.ListBoxItemInserter.Invoke(Singletons.ListBoxItemsReader.Invoke(ResultList), Singletons.EmbeddedData.ReadInt32(12404), Singletons.TwoStringConcatenator.Invoke(_tagId, Singletons.EmbeddedStrings.ReadString(10826)))
+            _pendingLabel = _tagId
             Return Singletons.EmbeddedData.ReadInt32(12408) <> 0
         End If
         Dim result As Boolean = (Singletons.EmbeddedData.ReadInt32(12412) And &HFF) <> 0
@@ -47,13 +47,13 @@ Partial Class frmInitializeNEW
         While attempt < _settings.Profile.ScanRetries
             ' Reader choice follows this order. The first reader that is set wins, so a form with
             ' several readers set only ever uses the first.
-            If _avedroReader IsNot Nothing Then
+            If _avedroDevice IsNot Nothing Then
                 result = WriteTagIdentity()
-            ElseIf _aspTagReader IsNot Nothing Then
-                result = ProgramLabel(_initialLabel)
+            ElseIf _aspTag IsNot Nothing Then
+                result = ProgramLabel(_tagId)
             ElseIf _profileRecord IsNot Nothing Then
                 result = VerifyTagAfi()
-            ElseIf Not Singletons.EmptyStringChecker.Invoke(_profileName) Then
+            ElseIf Not Singletons.EmptyStringChecker.Invoke(_jobName) Then
                 result = ReadTagWithRetries()
                 ' Setting attempt to ScanRetries makes this branch a single try; it handles its
                 ' own retries.
@@ -63,16 +63,16 @@ Partial Class frmInitializeNEW
                 attempt = _settings.Profile.ScanRetries
                 ' The text shown and logged comes from the tag data filled in by the call above,
                 ' so it must be read after that call.
-                _constantText = Singletons.HfTagDataTextReader.Invoke(_currentTagDataHf)
+                _serialData = Singletons.HfTagDataTextReader.Invoke(_currentTagDataHf)
             ElseIf Singletons.VbStringComparer.Invoke(_settings.Profile.TagType, Singletons.EmbeddedStrings.ReadString(13354), Singletons.EmbeddedData.ReadInt32(12424) <> 0) = Singletons.EmbeddedData.ReadInt32(12428) Then
                 result = ScanTags()
                 attempt = _settings.Profile.ScanRetries
-                _constantText = Singletons.TagDataTextReader.Invoke(_tagData)
+                _serialData = Singletons.TagDataTextReader.Invoke(_tagData)
             Else
                 result = VerifyTag()
             End If
             If result Then
-                Dim logged As Boolean = _dbManager.InsertTagActivityEntry(_settings, _initialLabel, _constantText)
+                Dim logged As Boolean = _dbManager.InsertTagActivityEntry(_settings, _tagId, _serialData)
                 Dim statusTarget As System.Windows.Forms.ToolStripStatusLabel = StatusLabel
                 Dim statusText As String = Singletons.EmbeddedStrings.ReadString(10883)
                 Dim stamp As DateTime = Singletons.CurrentTimeReader.Invoke()
@@ -83,14 +83,14 @@ Partial Class frmInitializeNEW
                 Dim lineFormat As String = Singletons.EmbeddedStrings.ReadString(10922)
                 Dim values As Object() = New Object(Singletons.EmbeddedData.ReadInt32(12436) - 1) {}
                 values(Singletons.EmbeddedData.ReadInt32(12440)) = _settings.Processed
-                values(Singletons.EmbeddedData.ReadInt32(12444)) = _initialLabel
-                values(Singletons.EmbeddedData.ReadInt32(12448)) = _constantText
+                values(Singletons.EmbeddedData.ReadInt32(12444)) = _tagId
+                values(Singletons.EmbeddedData.ReadInt32(12448)) = _serialData
                 values(Singletons.EmbeddedData.ReadInt32(12452)) = Singletons.StopwatchMillisecondsReader.Invoke(_scanStopwatch)
                 Singletons.ListBoxItemInserter.Invoke(items, position, Singletons.MessageFormatter.Invoke(lineFormat, values))
-                If Not _autoAdvanceEnabled Then
-                    _pendingLabel = _initialLabel
+                If Not _isMercuryMode Then
+                    _pendingLabel = _tagId
                 End If
-                If _isScanning Then
+                If _isDataRequired Then
                     ' The block buffer is carried from one successful label to the next and
                     ' transformed with the profile's constant bytes each time.
                     _blockBuffer = TransformBytes(_blockBuffer, _settings.Profile.ConstantBytes)
@@ -99,9 +99,9 @@ Partial Class frmInitializeNEW
                         _initDone = Singletons.EmbeddedData.ReadInt32(12456) <> 0
                         Dim answer As System.Windows.Forms.DialogResult = Singletons.MessageBoxShower.Invoke(Singletons.EmbeddedStrings.ReadString(10436), Singletons.EmbeddedStrings.ReadString(10537), CType(Singletons.EmbeddedData.ReadInt32(12460), System.Windows.Forms.MessageBoxButtons), CType(Singletons.EmbeddedData.ReadInt32(12464), System.Windows.Forms.MessageBoxIcon))
                     End If
-                    _constantText = NorthernApex.Utility.ArrayEx.AsString(Of Byte)(_blockBuffer, Singletons.EmbeddedStrings.ReadString(10124), "")
-                    If _autoAdvanceEnabled Then
-                        Singletons.TagDataTextSetter.Invoke(_tagData, _constantText)
+                    _serialData = NorthernApex.Utility.ArrayEx.AsString(Of Byte)(_blockBuffer, Singletons.EmbeddedStrings.ReadString(10124), "")
+                    If _isMercuryMode Then
+                        Singletons.TagDataTextSetter.Invoke(_tagData, _serialData)
                     End If
                 End If
                 Return Singletons.EmbeddedData.ReadInt32(12468) <> 0

@@ -18,7 +18,7 @@ Partial Public Class frmInitializeNEW
         payloadText = ""
         identityBytes = HexBytesParser.Invoke(identityText)
         blockSize = CByte(EmbeddedData.ReadInt32(12484))
-        Dim allowedId As String
+        Dim lockBlockId As String
         Dim blockIndex As Integer
         ' Every exception in the write, read-back and lock checks lands in the empty Catch below,
         ' so a failure from any step becomes a False result with no log entry.
@@ -28,17 +28,17 @@ Partial Public Class frmInitializeNEW
             ' The tag-data call is tried once more after any exception. A second failure is not
             ' caught here and goes to the outer Catch.
             Try
-                writeData = LorratorDataEncryptor.Invoke(_aspTagReader, identityBytes)
+                writeData = LorratorDataEncryptor.Invoke(_aspTag, identityBytes)
             Catch ex As Exception
-                writeData = LorratorDataEncryptor.Invoke(_aspTagReader, identityBytes)
+                writeData = LorratorDataEncryptor.Invoke(_aspTag, identityBytes)
             End Try
             dataText = ArrayEx.AsString(Of Byte)(writeData, EmbeddedStrings.ReadString(10124), "")
             ' The converted form is what gets written to the label and compared on read-back.
-            ' _constantText also keeps the converted text.
+            ' _serialData also keeps the converted text.
             writeData = ConvertBlock(writeData)
             dataText = ArrayEx.AsString(Of Byte)(writeData, EmbeddedStrings.ReadString(10124), "")
             LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(12488), LogLevel), TwoStringConcatenator.Invoke(EmbeddedStrings.ReadString(10985), dataText), New Object(EmbeddedData.ReadInt32(12492) - 1) {})
-            _constantText = dataText
+            _serialData = dataText
             ' The block count is the profile data length divided by the block size. The same
             ' expression is repeated in the read-back and security-status calls, so they must stay
             ' in step with this write.
@@ -57,15 +57,15 @@ Partial Public Class frmInitializeNEW
                         dataText = ArrayEx.AsString(Of Byte)(ConvertBlock(_readBuffer), EmbeddedStrings.ReadString(10124), "")
                         MessageLogger.Invoke(ArrayEx.AsString(Of Byte)(identityBytes, EmbeddedStrings.ReadString(10124), ""))
                         MessageLogger.Invoke(TwoStringConcatenator.Invoke(EmbeddedStrings.ReadString(11150), dataText))
-                        If _filterEnabled Then
+                        If _lockBlocksEnabled Then
                             ' Each allowed id is checked in turn. The first one that fails is
                             ' logged and ends the method, so later ids are never checked.
-                            For Each allowedId In _allowedIds
-                                If Not TagBlockLocker.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(12548), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(12552))), StringToByteConverter.Invoke(allowedId), CByte(EmbeddedData.ReadInt32(12556))) Then
-                                    LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(12560), LogLevel), TwoStringConcatenator.Invoke(EmbeddedStrings.ReadString(11228), StringIdentityConverter.Invoke(allowedId)), New Object(EmbeddedData.ReadInt32(12564) - 1) {})
+                            For Each lockBlockId In _lockBlockIds
+                                If Not TagBlockLocker.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(12548), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(12552))), StringToByteConverter.Invoke(lockBlockId), CByte(EmbeddedData.ReadInt32(12556))) Then
+                                    LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(12560), LogLevel), TwoStringConcatenator.Invoke(EmbeddedStrings.ReadString(11228), StringIdentityConverter.Invoke(lockBlockId)), New Object(EmbeddedData.ReadInt32(12564) - 1) {})
                                     Return EmbeddedData.ReadInt32(12568) <> 0
                                 End If
-                                LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(12572), LogLevel), TwoStringConcatenator.Invoke(EmbeddedStrings.ReadString(11271), StringIdentityConverter.Invoke(allowedId)), New Object(EmbeddedData.ReadInt32(12576) - 1) {})
+                                LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(12572), LogLevel), TwoStringConcatenator.Invoke(EmbeddedStrings.ReadString(11271), StringIdentityConverter.Invoke(lockBlockId)), New Object(EmbeddedData.ReadInt32(12576) - 1) {})
                             Next
                             If SecurityStatusReader.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(12584), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(12588))), CByte(EmbeddedData.ReadInt32(12592)), CByte(Fix(NumberRounder.Invoke(_settings.Profile.DataLength / blockSize))), securityStatus) Then
                                 ' The loop indexes securityStatus by block number. If the upper
@@ -73,16 +73,16 @@ Partial Public Class frmInitializeNEW
                                 ' IndexOutOfRangeException is swallowed by the outer Catch.
                                 For blockIndex = EmbeddedData.ReadInt32(12596) To CInt(Fix(NumberRounder.Invoke(_settings.Profile.DataLength / blockSize - EmbeddedData.ReadDouble(12600)))) Step EmbeddedData.ReadInt32(12636)
                                     ' What happens to each block depends on its status byte and on
-                                    ' whether its formatted index is in _allowedIds. Any early
+                                    ' whether its formatted index is in _lockBlockIds. Any early
                                     ' Return here skips the success log.
                                     If securityStatus(blockIndex) = EmbeddedData.ReadInt32(12608) Then
-                                        If Array.IndexOf(Of String)(_allowedIds, IntegerTextFormatter.Invoke(blockIndex)) = EmbeddedData.ReadInt32(12612) Then
+                                        If Array.IndexOf(Of String)(_lockBlockIds, IntegerTextFormatter.Invoke(blockIndex)) = EmbeddedData.ReadInt32(12612) Then
                                             Continue For
                                         End If
                                         LeveledMessageLogger.Invoke(CType(EmbeddedData.ReadInt32(12616), LogLevel), ThreeStringConcatenator.Invoke(EmbeddedStrings.ReadString(11298), IntegerTextFormatter.Invoke(blockIndex), EmbeddedStrings.ReadString(11311)), New Object(EmbeddedData.ReadInt32(12620) - 1) {})
                                         Return EmbeddedData.ReadInt32(12624) <> 0
                                     End If
-                                    If Array.IndexOf(Of String)(_allowedIds, IntegerTextFormatter.Invoke(blockIndex)) = EmbeddedData.ReadInt32(12628) Then
+                                    If Array.IndexOf(Of String)(_lockBlockIds, IntegerTextFormatter.Invoke(blockIndex)) = EmbeddedData.ReadInt32(12628) Then
                                         Return EmbeddedData.ReadInt32(12632) <> 0
                                     End If
                                 Next
@@ -119,10 +119,10 @@ Partial Public Class frmInitializeNEW
     ''' Catch, so exceptions from the reader reach the caller.
     ''' </summary>
     Private Function WriteTagIdentity() As Boolean
-        Dim identityWords As UInteger() = AvedroDisposableWordsBuilder.Invoke(TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(12688))), _avedroReader.CountryCode, _avedroReader.DisposableType, _avedroReader.TreatmentType)
+        Dim identityWords As UInteger() = AvedroDisposableWordsBuilder.Invoke(TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(12688))), _avedroDevice.CountryCode, _avedroDevice.DisposableType, _avedroDevice.TreatmentType)
         Dim readBack As UInteger() = Nothing
-        ' _constantText is set before the write, so it holds the words even when the write fails.
-        _constantText = ArrayEx.AsString(Of UInteger)(identityWords, EmbeddedStrings.ReadString(182), "")
+        ' _serialData is set before the write, so it holds the words even when the write fails.
+        _serialData = ArrayEx.AsString(Of UInteger)(identityWords, EmbeddedStrings.ReadString(182), "")
         If TagWordsWriter.Invoke(_cprComm, TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(12692))), CByte(EmbeddedData.ReadInt32(12696)), identityWords.Length, identityWords, MaxBlocksPerWriteSettingReader.Invoke(CurrentSettingsReader.Invoke())) Then
             If TagWordsReader.Invoke(_cprComm, TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(12700))), CByte(EmbeddedData.ReadInt32(12704)), CByte(EmbeddedData.ReadInt32(12708)), readBack, MaxBlocksPerWriteSettingReader.Invoke(CurrentSettingsReader.Invoke())) Then
                 If ArrayEx.Compare(Of UInteger)(identityWords, readBack) = EmbeddedData.ReadInt32(12712) Then
@@ -144,7 +144,7 @@ Partial Public Class frmInitializeNEW
         Dim systemInfo As ISOSystemInfo
         Dim readBack As UInteger() = Nothing
         systemInfo = Nothing
-        _constantText = ArrayEx.AsString(Of UInteger)(words, EmbeddedStrings.ReadString(182), "")
+        _serialData = ArrayEx.AsString(Of UInteger)(words, EmbeddedStrings.ReadString(182), "")
         If TagAfiWriter.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(12720), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(12724))), afi) Then
             If TagWordsWriter.Invoke(_cprComm, TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(12728))), CByte(EmbeddedData.ReadInt32(12732)), words.Length, words, MaxBlocksPerWriteSettingReader.Invoke(CurrentSettingsReader.Invoke())) Then
                 If TagSystemInfoReader.Invoke(_cprComm, CType(EmbeddedData.ReadInt32(12736), ISOMode), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(12740))), systemInfo) Then

@@ -33,7 +33,7 @@ Partial Public Class frmInitializeNEW
                     Dim results As CvsResultSet = _camera.Results
 
                     If results IsNot Nothing Then
-                        Dim newTag As CvsSymbolicTag = _camera.SymbolicTags(_selectedPort & ".LabelCode")
+                        Dim newTag As CvsSymbolicTag = _camera.SymbolicTags(_labelCodeToolName & ".LabelCode")
 
                         Dim location As New CvsCellLocation
                         ' The image is shown before the tag check, so the operator sees the
@@ -45,7 +45,7 @@ Partial Public Class frmInitializeNEW
                         Else
                             ' A missing symbolic tag ends the run at once without using the
                             ' retries.
-                            ResultList.Items.Insert(0, "The Symbolic Tag Does not Exist: " & _selectedPort)
+                            ResultList.Items.Insert(0, "The Symbolic Tag Does not Exist: " & _labelCodeToolName)
                             Return False
                         End If
 
@@ -79,11 +79,11 @@ Partial Public Class frmInitializeNEW
                             attempt = 0
                         Else
                             attempt += 1
-                            Logger.Log(Logger.LogLevel.Warning, "Label {0}: writing the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
+                            Logger.Log(Logger.LogLevel.Warning, "Label {0}: writing the transponder failed ({1}): {2}", _tagId, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
                         End If
                     Else
                         attempt += 1
-                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: selecting the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
+                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: selecting the transponder failed ({1}): {2}", _tagId, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
                         ResultList.Items.Insert(0, "Transponder not found.")
                     End If
 
@@ -99,14 +99,14 @@ Partial Public Class frmInitializeNEW
                             End If
                             ' A mismatch fails straight away. Only select and read failures are
                             ' retried.
-                            Logger.Log(Logger.LogLevel.Error, "Label {0}: verification failed, the data read back does not match.", _initialLabel)
+                            Logger.Log(Logger.LogLevel.Error, "Label {0}: verification failed, the data read back does not match.", _tagId)
                             Return False
                         End If
                         attempt += 1
-                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: reading the transponder failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
+                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: reading the transponder failed ({1}): {2}", _tagId, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
                     Else
                         attempt += 1
-                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: selecting the transponder for verification failed ({1}): {2}", _initialLabel, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
+                        Logger.Log(Logger.LogLevel.Warning, "Label {0}: selecting the transponder for verification failed ({1}): {2}", _tagId, GetStatusText(CByte(_cprComm.Status)), _cprComm.ErrorMessage)
                     End If
             End Select
         End While

@@ -54,10 +54,10 @@ Partial Class frmInitializeNEW
                     f = Nothing
                     If TagBlocksReader.Invoke(_cprComm, EmbeddedData.ReadInt32(13672), TransponderIdReader.Invoke(TransponderListItemReader.Invoke(_transponders, EmbeddedData.ReadInt32(13676))), EmbeddedData.ReadInt32(13680), CByte(NumberRounder.Invoke(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13684))), _readBuffer, f) AndAlso NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_blockBuffer, _readBuffer) = EmbeddedData.ReadInt32(13692) Then
                         ' The filter checks run only after the block round trip has matched.
-                        If _filterEnabled Then
-                            Dim h As String() = _allowedIds
+                        If _lockBlocksEnabled Then
+                            Dim h As String() = _lockBlockIds
                             Dim g As Integer = EmbeddedData.ReadInt32(13696)
-                            ' An empty _allowedIds skips this loop. If _allowedIds is Nothing,
+                            ' An empty _lockBlockIds skips this loop. If _lockBlockIds is Nothing,
                             ' h.Length throws NullReferenceException.
                             Do While g < h.Length
                                 c = h(g)
@@ -76,15 +76,15 @@ Partial Class frmInitializeNEW
                                 Dim i As Integer = CInt(NumberRounder.Invoke(_settings.Profile.DataLength / EmbeddedData.ReadDouble(13744) - EmbeddedData.ReadDouble(13752)))
                                 d = start
                                 ' Each position d is judged by its byte in a and by whether the
-                                ' identifier built from d is in _allowedIds. Either branch can end
+                                ' identifier built from d is in _lockBlockIds. Either branch can end
                                 ' the loop early.
                                 Do While d <= i
                                     If a(d) = EmbeddedData.ReadInt32(13760) Then
-                                        If Array.IndexOf(_allowedIds, IntegerTextFormatter.Invoke(d)) <> EmbeddedData.ReadInt32(13764) Then
+                                        If Array.IndexOf(_lockBlockIds, IntegerTextFormatter.Invoke(d)) <> EmbeddedData.ReadInt32(13764) Then
                                             Return EmbeddedData.ReadInt32(13768) <> 0
                                         End If
                                     Else
-                                        If Array.IndexOf(_allowedIds, IntegerTextFormatter.Invoke(d)) = EmbeddedData.ReadInt32(13772) Then
+                                        If Array.IndexOf(_lockBlockIds, IntegerTextFormatter.Invoke(d)) = EmbeddedData.ReadInt32(13772) Then
                                             Return EmbeddedData.ReadInt32(13776) <> 0
                                         End If
                                     End If
@@ -115,15 +115,15 @@ Partial Class frmInitializeNEW
     Private Sub ActionButton_Click(sender As Object, e As EventArgs) Handles ActionButton.Click
         ControlRefresher.Invoke(Me)
         ' Both flags are assigned before RunInitStateMachine is called, so it sees the new values.
-        If _isBusy Then
-            _isBusy = EmbeddedData.ReadInt32(13928) <> 0
+        If _isPaused Then
+            _isPaused = EmbeddedData.ReadInt32(13928) <> 0
             _initDone = EmbeddedData.ReadInt32(13932) <> 0
             ButtonTextSetter.Invoke(ActionButton, EmbeddedStrings.ReadString(7460))
             RunInitStateMachine()
         Else
             ControlShower.Invoke(_waitForm)
             ControlRefresher.Invoke(_waitForm)
-            _isBusy = EmbeddedData.ReadInt32(13936) <> 0
+            _isPaused = EmbeddedData.ReadInt32(13936) <> 0
             ButtonTextSetter.Invoke(ActionButton, EmbeddedStrings.ReadString(10338))
         End If
         ' ConfirmButton is updated after either branch.

@@ -50,14 +50,14 @@ Partial Class frmInitializeNEW
     Friend WithEvents _insightPictureBox As PictureBox
 
     Private _mercuryComm As New NorthernApex.RFID.ThingMagic.MercuryComm()
-    Private _baudRate As UShort = CUShort(Singletons.EmbeddedData.ReadInt32(13948))
+    Private _readPower As UShort = CUShort(Singletons.EmbeddedData.ReadInt32(13948))
     Private _currentTag As NorthernApex.RFID.ThingMagic.C1G2.RFIDTag
-    Private _autoAdvanceEnabled As Boolean = Singletons.EmbeddedData.ReadInt32(13952) <> 0
+    Private _isMercuryMode As Boolean = Singletons.EmbeddedData.ReadInt32(13952) <> 0
     Private _tagData As TagData = Nothing
     Private _currentTagDataHf As TagDataHF = Nothing
-    Private _initialLabel As String = Nothing
+    Private _tagId As String = Nothing
     Private _settings As Singletons.LabelCounter
-    Private _readBuffer2 As Byte() = New Byte(Singletons.EmbeddedData.ReadInt32(13956) - 1) {}
+    Private _configBuffer As Byte() = New Byte(Singletons.EmbeddedData.ReadInt32(13956) - 1) {}
     Private _readBuffer As Byte()
     Private _blockBuffer As Byte() = New Byte(Singletons.EmbeddedData.ReadInt32(13960) - 1) {}
     Private _pendingLabel As String
@@ -65,26 +65,26 @@ Partial Class frmInitializeNEW
     Private _batchStopwatch As System.Diagnostics.Stopwatch
     Private _lastUpdateTime As DateTime = Nothing
     Private _initDone As Boolean = Singletons.EmbeddedData.ReadInt32(13964) <> 0
-    Private _isBusy As Boolean = Singletons.EmbeddedData.ReadInt32(13968) <> 0
-    Private _configApplied As Boolean = Singletons.EmbeddedData.ReadInt32(13972) <> 0
+    Private _isPaused As Boolean = Singletons.EmbeddedData.ReadInt32(13968) <> 0
+    Private _limitReached As Boolean = Singletons.EmbeddedData.ReadInt32(13972) <> 0
     Private _rsiDevice As RSIDevice
     Private _cprComm As New NorthernApex.RFID.FEIG.CPRComm()
     Private _transponders As New List(Of NorthernApex.RFID.FEIG.OBIDComm.ISOTransponderData)()
     Private _waitForm As New frmWait(Singletons.EmbeddedStrings.ReadString(8554), Singletons.EmbeddedData.ReadDouble(13976))
-    Private _constantText As String = ""
-    Private _isScanning As Boolean = Singletons.EmbeddedData.ReadInt32(13984) <> 0
-    Private _filterEnabled As Boolean = Singletons.EmbeddedData.ReadInt32(13988) <> 0
-    Private _allowedIds As String()
+    Private _serialData As String = ""
+    Private _isDataRequired As Boolean = Singletons.EmbeddedData.ReadInt32(13984) <> 0
+    Private _lockBlocksEnabled As Boolean = Singletons.EmbeddedData.ReadInt32(13988) <> 0
+    Private _lockBlockIds As String()
     Private _delayMs As Integer = Singletons.EmbeddedData.ReadInt32(13992)
     Private _dbManager As DBManager
-    Private _avedroReader As Avedro = Nothing
-    Private _aspTagReader As LORRATORTag = Nothing
+    Private _avedroDevice As Avedro = Nothing
+    Private _aspTag As LORRATORTag = Nothing
     Private _profileRecord As Singletons.TagData2 = Nothing
-    Private _profileName As String = Nothing
+    Private _jobName As String = Nothing
     Private _proofData As iProofData = Nothing
     Private _initCommandBytes As Byte()
     Private _camera As Cognex.InSight.CvsInSight
-    Private _selectedPort As String = Nothing
+    Private _labelCodeToolName As String = Nothing
     Private _sessionToken As String = Nothing
     Protected BaudRateList As List(Of Integer)
 

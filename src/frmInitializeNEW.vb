@@ -153,13 +153,13 @@ Partial Class frmInitializeNEW
         Return result
     End Function
 
-    Private Sub LoadRowsLabel()
+    Private Sub IncrementFailedCount()
         ' Load first so the label shows the fresh count, not the previous one.
         _settings.RecordFailure()
         Me.RowsLabel.Text = CStr(_settings.Failures)
     End Sub
 
-    Private Sub LoadSummaryLabel()
+    Private Sub IncrementPassedCount()
         _settings.RecordSuccess()
         Me.SummaryLabel.Text = CStr(_settings.Successes)
     End Sub
