@@ -55,7 +55,7 @@ Partial Class frmProfiles
 
     Private Sub SaveProfile(sender As Object, e As System.EventArgs) Handles SaveItemButton.Click
         Me.Validate()
-        LoadProfile()
+        StoreProfileOptions()
         ProfilesBindingSource.EndEdit()
         ProfilesAdapter.Update(LabelsData.Profiles)
 
@@ -84,11 +84,11 @@ Partial Class frmProfiles
         ActiveCheckBox.Enabled = CBool(EmbeddedData.ReadInt32(19640))
     End Sub
 
-    Private Sub ApplyFilter(sender As Object, e As System.EventArgs) Handles CancelButton.Click
+    Private Sub SortByName(sender As Object, e As System.EventArgs) Handles CancelButton.Click
         ProfilesBindingSource.Sort = EmbeddedStrings.ReadString(6731)
     End Sub
 
-    Private Sub ApplyDefaultFilter(sender As Object, e As System.EventArgs) Handles SaveButton.Click
+    Private Sub SortById(sender As Object, e As System.EventArgs) Handles SaveButton.Click
         ProfilesBindingSource.Sort = EmbeddedStrings.ReadString(19466)
     End Sub
 
@@ -100,14 +100,14 @@ Partial Class frmProfiles
         End If
     End Sub
 
-    Private Sub WriteLog(ByVal message As String)
+    Private Sub WriteLog(ByVal profileName As String)
         Try
             Using sqlDBConnection1 As SqlConnection = New SqlConnection(My.Settings.LabelsDBConnectionString)
                 sqlDBConnection1.Open()
                 Dim cmd As SqlCommand = sqlDBConnection1.CreateCommand
                 With cmd
                     .CommandText = EmbeddedStrings.ReadString(24328) & "@ProfileName" & EmbeddedStrings.ReadString(24369) & "@ProfileName" & EmbeddedStrings.ReadString(25345)
-                    .Parameters.AddWithValue("@ProfileName", message)
+                    .Parameters.AddWithValue("@ProfileName", profileName)
                 End With
                 cmd.ExecuteNonQuery()
             End Using

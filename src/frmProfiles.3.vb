@@ -3,7 +3,7 @@ Imports Singletons
 Partial Class frmProfiles
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnSaveClick(sender As Object, e As EventArgs) Handles ResetButton.Click
+    Private Sub OnChangeDataClick(sender As Object, e As EventArgs) Handles ResetButton.Click
         ' Val reads an empty or non-numeric code or line box as 0, so the dialog opens for such input.
         Using frm As New frmDataDefinition(ProfileNameTextBox.Text, CInt(Val(ProfileCodeTextBox.Text)), CInt(Val(LineTextBox.Text)), HeightTextBox.Text)
             With frm
@@ -57,7 +57,7 @@ Partial Class frmProfiles
         ApplyGroupLayout(ClearGroup, EmbeddedData.ReadInt32(19876) <> 0, CType(EmbeddedData.ReadInt32(19880), DockStyle))
         ApplyGroupLayout(FormatGroup, EmbeddedData.ReadInt32(19884) <> 0, CType(EmbeddedData.ReadInt32(19888), DockStyle))
         ' A caption that matches no case leaves all groups in the reset layout. This caption list
-        ' is separate from the one in OnSaveClick, so a caption added to one list is not handled
+        ' is separate from the one in OnChangeDataClick, so a caption added to one list is not handled
         ' by the other.
         Select Case CategoryComboBox2.Text
             Case EmbeddedStrings.ReadString(8583), EmbeddedStrings.ReadString(8605), EmbeddedStrings.ReadString(19383), EmbeddedStrings.ReadString(19410)

@@ -25,34 +25,34 @@ Partial Public Class frmProfiles
             ' profile. If it returns True, those fields keep whatever an earlier profile put
             ' there.
             If Not Singletons.ProfileOptionsNullChecker.Invoke(_currentProfile) Then
-                LoadCountry(Singletons.ProfileOptionsReader.Invoke(_currentProfile))
+                LoadAvedroOptions(Singletons.ProfileOptionsReader.Invoke(_currentProfile))
             End If
         ElseIf Singletons.VbStringComparer.Invoke(tagKind, Singletons.EmbeddedStrings.ReadString(8756), Singletons.EmbeddedData.ReadInt32(20056) <> 0) = Singletons.EmbeddedData.ReadInt32(20060) Then
             If Not Singletons.ProfileOptionsNullChecker.Invoke(_currentProfile) Then
-                LoadLevel(Singletons.ProfileOptionsReader.Invoke(_currentProfile))
+                LoadLorratorOptions(Singletons.ProfileOptionsReader.Invoke(_currentProfile))
             End If
         ElseIf Singletons.VbStringComparer.Invoke(tagKind, Singletons.EmbeddedStrings.ReadString(8964), Singletons.EmbeddedData.ReadInt32(20064) <> 0) = Singletons.EmbeddedData.ReadInt32(20068) Then
             If Not Singletons.ProfileOptionsNullChecker.Invoke(_currentProfile) Then
-                LoadTreatmentDetails(_currentProfile)
+                LoadZalbeNexOptions(_currentProfile)
             End If
         ElseIf Singletons.VbStringComparer.Invoke(tagKind, Singletons.EmbeddedStrings.ReadString(9104), Singletons.EmbeddedData.ReadInt32(20072) <> 0) = Singletons.EmbeddedData.ReadInt32(20076) Then
             Singletons.TextBoxTextSetter.Invoke(CodeTextBox, Singletons.ProfileOptionsReader.Invoke(_currentProfile))
         ElseIf Singletons.VbStringComparer.Invoke(tagKind, Singletons.EmbeddedStrings.ReadString(13321), Singletons.EmbeddedData.ReadInt32(20080) <> 0) = Singletons.EmbeddedData.ReadInt32(20084) Then
-            LoadStatusFlags(Singletons.ProfileOptionsReader.Invoke(_currentProfile))
+            LoadIso15693InSightOptions(Singletons.ProfileOptionsReader.Invoke(_currentProfile))
         ElseIf Singletons.VbStringComparer.Invoke(tagKind, Singletons.EmbeddedStrings.ReadString(9358), Singletons.EmbeddedData.ReadInt32(20088) <> 0) = Singletons.EmbeddedData.ReadInt32(20092) Then
-            ' LoadOptions runs before the ID box and description are set here, so these two calls
+            ' LoadUhfGen2Options runs before the ID box and description are set here, so these two calls
             ' decide their final state.
-            LoadOptions(_currentProfile)
+            LoadUhfGen2Options(_currentProfile)
             Singletons.ControlEnabledSetter.Invoke(IdTextBox, Singletons.EmbeddedData.ReadInt32(20096) <> 0)
             Singletons.LabelTextSetter.Invoke(DescriptionLabel, Singletons.EmbeddedStrings.ReadString(19674))
         ElseIf Singletons.VbStringComparer.Invoke(tagKind, Singletons.EmbeddedStrings.ReadString(13354), Singletons.EmbeddedData.ReadInt32(20100) <> 0) = Singletons.EmbeddedData.ReadInt32(20104) Then
-            LoadShape(Singletons.ProfileOptionsReader.Invoke(_currentProfile))
+            LoadUhfGen2InSightOptions(Singletons.ProfileOptionsReader.Invoke(_currentProfile))
             Singletons.ControlEnabledSetter.Invoke(IdTextBox, Singletons.EmbeddedData.ReadInt32(20108) <> 0)
             Singletons.LabelTextSetter.Invoke(DescriptionLabel, Singletons.EmbeddedStrings.ReadString(19674))
         End If
     End Sub
 
-    Private Sub LoadTreatmentDetails(ByVal profile As LabelsDBDataSet.ProfilesRow)
+    Private Sub LoadZalbeNexOptions(ByVal profile As LabelsDBDataSet.ProfilesRow)
         ' The profile text is parsed once, and category, filter, AFI and block data all come from
         ' the same parsed tagData.
         Dim tagData As Singletons.TagData2 = Singletons.TagData2.Parse(Singletons.ProfileOptionsReader.Invoke(profile))
@@ -71,15 +71,15 @@ Partial Public Class frmProfiles
         End If
     End Sub
 
-    Private Sub LoadLevel(ByVal levelText As String)
-        Dim tag As LORRATORTag = Singletons.LorratorOptionsParser.Invoke(levelText)
+    Private Sub LoadLorratorOptions(ByVal optionsText As String)
+        Dim tag As LORRATORTag = Singletons.LorratorOptionsParser.Invoke(optionsText)
         ' CByte raises OverflowException for numeric values outside 0 to 255, so the level value
         ' must fit in a byte to pick a combo item.
         Singletons.ComboIndexSetter.Invoke(AspJjrTypeCombo, CByte(Singletons.LorratorTypeReader.Invoke(tag)))
     End Sub
 
-    Private Sub LoadCountry(ByVal countryText As String)
-        Dim parsedTag As Avedro = Singletons.AvedroOptionsParser.Invoke(countryText)
+    Private Sub LoadAvedroOptions(ByVal optionsText As String)
+        Dim parsedTag As Avedro = Singletons.AvedroOptionsParser.Invoke(optionsText)
         Dim tag As Avedro = parsedTag
         ' If the country text does not parse, the method returns without touching any control, and
         ' the previous profile's values stay visible.
@@ -132,8 +132,8 @@ Partial Public Class frmProfiles
         End If
     End Sub
 
-    Private Sub LoadStatusFlags(ByVal flagsText As String)
-        Dim sourceText As String = flagsText
+    Private Sub LoadIso15693InSightOptions(ByVal optionsText As String)
+        Dim sourceText As String = optionsText
         Dim parts As String()
         ' Builds a separator array of the stored length and fills one slot. Any slot left unset
         ' holds Chr(0).
@@ -156,7 +156,7 @@ Partial Public Class frmProfiles
         End If
     End Sub
 
-    Private Sub LoadOptions(ByVal profile As LabelsDBDataSet.ProfilesRow)
+    Private Sub LoadUhfGen2Options(ByVal profile As LabelsDBDataSet.ProfilesRow)
         Dim optionsText As String = Singletons.ProfileOptionsReader.Invoke(profile)
         Dim isAscii As Boolean
         Dim lengthIndex As Integer
@@ -202,14 +202,14 @@ Partial Public Class frmProfiles
         End If
     End Sub
 
-    Private Sub LoadShape(ByVal shapeText As String)
-        Dim sourceText As String = shapeText
+    Private Sub LoadUhfGen2InSightOptions(ByVal optionsText As String)
+        Dim sourceText As String = optionsText
         Dim parts As String()
         Dim separators(Singletons.EmbeddedData.ReadInt32(20268) - 1) As Char
         separators(Singletons.EmbeddedData.ReadInt32(20272)) = ChrW(Singletons.EmbeddedData.ReadInt32(20276))
         parts = Singletons.StringSplitter.Invoke(sourceText, separators)
-        ' Uses the same parse-then-guard pattern as LoadOptions, but sets no defaults first. A
-        ' part count or check that fails leaves the previous profile's shape values on screen.
+        ' Uses the same parse-then-guard pattern as LoadUhfGen2Options, but sets no defaults first. A
+        ' part count or check that fails leaves the previous profile's values on screen.
         If parts.Length = Singletons.EmbeddedData.ReadInt32(20280) Then
             If Singletons.NumericValueChecker.Invoke(parts(Singletons.EmbeddedData.ReadInt32(20284))) Then
                 If Singletons.NumericValueChecker.Invoke(parts(Singletons.EmbeddedData.ReadInt32(20288))) Then

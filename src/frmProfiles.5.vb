@@ -9,7 +9,7 @@ Partial Public Class frmProfiles
     ''' This stores the settings of the selected category in the current profile
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub LoadProfile()
+    Private Sub StoreProfileOptions()
         ' The text of CategoryComboBox2 picks the branch below. Only the first matching branch
         ' runs, and when none matches the profile row is left unchanged.
         Dim UpdateString As String = ComboTextReader.Invoke(CategoryComboBox2)
@@ -146,52 +146,52 @@ Partial Public Class frmProfiles
     End Sub
 
     ''' <summary>
-    ''' Apply and Reset run the same steps. The text box settings are applied first, then the
+    ''' The length and ASCII choices run the same steps. The text box settings are applied first, then the
     ''' validator runs on DetailsTextBox.
     ''' </summary>
-    Private Sub OnApplyClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Gen2LengthCombo.SelectedIndexChanged
+    Private Sub Gen2LengthCombo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Gen2LengthCombo.SelectedIndexChanged
         ApplyCasingSelection()
         ControlInputValidator.Invoke(_epcValidator, DetailsTextBox)
     End Sub
 
-    Private Sub OnResetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Gen2AsciiRadio.CheckedChanged
+    Private Sub Gen2AsciiRadio_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Gen2AsciiRadio.CheckedChanged
         ApplyCasingSelection()
         ControlInputValidator.Invoke(_epcValidator, DetailsTextBox)
     End Sub
 
     Private Sub ApplyCasingSelection()
-        ' After the offset, only results 0 to 2 match a case. Any other result leaves _cachedText
+        ' After the offset, only results 0 to 2 match a case. Any other result leaves _epcPattern
         ' and the text box settings unchanged.
         Select Case ComboIndexReader.Invoke(Gen2LengthCombo) - EmbeddedData.ReadInt32(20544)
             Case 0
                 If RadioCheckedReader.Invoke(Gen2AsciiRadio) Then
-                    _cachedText = EmbeddedStrings.ReadString(25860)
+                    _epcPattern = EmbeddedStrings.ReadString(25860)
                     TextBoxMaxLengthSetter.Invoke(DetailsTextBox, EmbeddedData.ReadInt32(20548))
                     ' CType to CharacterCasing does not check the value. Only 0 to 2 name members:
                     ' Normal, Upper and Lower.
                     TextBoxCasingSetter.Invoke(DetailsTextBox, CType(EmbeddedData.ReadInt32(20552), CharacterCasing))
                 Else
-                    _cachedText = EmbeddedStrings.ReadString(25899)
+                    _epcPattern = EmbeddedStrings.ReadString(25899)
                     TextBoxMaxLengthSetter.Invoke(DetailsTextBox, EmbeddedData.ReadInt32(20556))
                     TextBoxCasingSetter.Invoke(DetailsTextBox, CType(EmbeddedData.ReadInt32(20560), CharacterCasing))
                 End If
             Case 1
                 If RadioCheckedReader.Invoke(Gen2AsciiRadio) Then
-                    _cachedText = EmbeddedStrings.ReadString(25860)
+                    _epcPattern = EmbeddedStrings.ReadString(25860)
                     TextBoxMaxLengthSetter.Invoke(DetailsTextBox, EmbeddedData.ReadInt32(20564))
                     TextBoxCasingSetter.Invoke(DetailsTextBox, CType(EmbeddedData.ReadInt32(20568), CharacterCasing))
                 Else
-                    _cachedText = EmbeddedStrings.ReadString(25899)
+                    _epcPattern = EmbeddedStrings.ReadString(25899)
                     TextBoxMaxLengthSetter.Invoke(DetailsTextBox, EmbeddedData.ReadInt32(20572))
                     TextBoxCasingSetter.Invoke(DetailsTextBox, CType(EmbeddedData.ReadInt32(20576), CharacterCasing))
                 End If
             Case 2
                 If RadioCheckedReader.Invoke(Gen2AsciiRadio) Then
-                    _cachedText = EmbeddedStrings.ReadString(25932)
+                    _epcPattern = EmbeddedStrings.ReadString(25932)
                     TextBoxMaxLengthSetter.Invoke(DetailsTextBox, EmbeddedData.ReadInt32(20580))
                     TextBoxCasingSetter.Invoke(DetailsTextBox, CType(EmbeddedData.ReadInt32(20584), CharacterCasing))
                 Else
-                    _cachedText = EmbeddedStrings.ReadString(25971)
+                    _epcPattern = EmbeddedStrings.ReadString(25971)
                     TextBoxMaxLengthSetter.Invoke(DetailsTextBox, EmbeddedData.ReadInt32(20588))
                     TextBoxCasingSetter.Invoke(DetailsTextBox, CType(EmbeddedData.ReadInt32(20592), CharacterCasing))
                 End If

@@ -11,7 +11,7 @@ Partial Public Class frmProfiles
             Return EmbeddedData.ReadInt32(20596) <> 0
         Else
             Dim vt As String = Ctrl.Text.Trim()
-            Return System.Text.RegularExpressions.Regex.IsMatch(vt, Me._cachedText)
+            Return System.Text.RegularExpressions.Regex.IsMatch(vt, Me._epcPattern)
         End If
     End Function
 
@@ -26,11 +26,11 @@ Partial Public Class frmProfiles
     Private Sub OnPlaceholderShown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LockGroup.VisibleChanged
 
     End Sub
-    Private Sub SyncHexEnabled(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultCountryRadioButton.CheckedChanged
+    Private Sub SyncCountryCodeEnabled(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultCountryRadioButton.CheckedChanged
         CodeTextBox2.Enabled = DefaultCountryRadioButton.Checked
     End Sub
 
-    Private Sub OnProofTypeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoryComboBox.SelectedIndexChanged
+    Private Sub OnZalbeNexTagTypeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoryComboBox.SelectedIndexChanged
         If CategoryComboBox.SelectedIndex > EmbeddedData.ReadInt32(20600) Then
             If CategoryComboBox.SelectedIndex = EmbeddedData.ReadInt32(20604) Then
                 _profileValidator.RemoveControl(ZalbeNexBlockDataText)
@@ -63,7 +63,7 @@ Partial Public Class frmProfiles
             Return EmbeddedData.ReadInt32(20664) <> 0
         Else
             Dim vt As String = Ctrl.Text.Trim()
-            Return System.Text.RegularExpressions.Regex.IsMatch(vt, Me._cachedText)
+            Return System.Text.RegularExpressions.Regex.IsMatch(vt, Me._epcPattern)
         End If
     End Function
 

@@ -5,7 +5,7 @@ Imports NorthernApex.Windows.Forms
 
 Partial Public Class frmProfiles
     Private _isFeatureEnabled As Boolean = Singletons.EmbeddedData.ReadInt32(20804) <> 0
-    Private _cachedText As String = Singletons.EmbeddedStrings.ReadString(25899)
+    Private _epcPattern As String = Singletons.EmbeddedStrings.ReadString(25899)
     Private _proofDataList As List(Of iProofData)
     Private _epcValidator As FormValidator
     ''' <summary>
