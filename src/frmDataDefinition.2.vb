@@ -12,10 +12,10 @@ Partial Public Class frmDataDefinition
     ''' an error and returns without setting a result, so the dialog stays open and Data holds only
     ''' the blocks before it.
     ''' </summary>
-    Private Sub ReadTagBlocks(ByVal sender As Object, ByVal e As EventArgs) Handles SaveButton.Click
+    Private Sub SaveClicked(ByVal sender As Object, ByVal e As EventArgs) Handles SaveButton.Click
         ' Cleared on each attempt so a retry does not append to the previous attempt's text.
         _data = ""
-        SourceText = ""
+        _lockBlocks = ""
         Dim testString As String = ""
         For i As Integer = EmbeddedData.ReadInt32(5900) To CInt(_dataLength / EmbeddedData.ReadDouble(5904) - EmbeddedData.ReadDouble(5912)) Step EmbeddedData.ReadInt32(5936)
             ' A group box and its text box must exist under these names for every index in the
@@ -23,11 +23,11 @@ Partial Public Class frmDataDefinition
             testString = LabelPanel.Controls(EmbeddedStrings.ReadString(5893) & CStr(i + StartIndex)).Controls(EmbeddedStrings.ReadString(5910) & CStr(i + StartIndex)).Text.Replace(EmbeddedStrings.ReadString(5927), "")
             ' A red group box marks the block for locking.
             If LabelPanel.Controls(EmbeddedStrings.ReadString(5893) & CStr(i + StartIndex)).BackColor = Color.Red Then
-                If SourceText <> "" Then
+                If _lockBlocks <> "" Then
                     ' Records i + StartIndex, the number in the block's control names that the restore uses.
-                    SourceText = SourceText & EmbeddedStrings.ReadString(5930) & CStr(i + StartIndex)
+                    _lockBlocks = _lockBlocks & EmbeddedStrings.ReadString(5930) & CStr(i + StartIndex)
                 Else
-                    SourceText = CStr(i + StartIndex)
+                    _lockBlocks = CStr(i + StartIndex)
                 End If
             End If
             ' The pattern is tested on the text after the removal above.
@@ -50,10 +50,10 @@ Partial Public Class frmDataDefinition
 
     Public Property TagType() As RFIDTagType
         Get
-            Return TagType2
+            Return _tagType
         End Get
         Set(ByVal value As RFIDTagType)
-            TagType2 = value
+            _tagType = value
         End Set
     End Property
 
@@ -80,7 +80,7 @@ Partial Public Class frmDataDefinition
     ''' </summary>
     Public ReadOnly Property LockBlocks() As String
         Get
-            Return SourceText
+            Return _lockBlocks
         End Get
     End Property
 End Class

@@ -6,14 +6,14 @@ Partial Public Class frmDataDefinition
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Rebuilds the category list, the quantity limit and the label panel for the current TagType2,
+    ''' Rebuilds the category list, the quantity limit and the label panel for the current _tagType,
     ''' then restores the saved quantity and data length.
     ''' </summary>
     Private Sub UpdateTagRange(sender As System.Object, e As System.EventArgs) Handles Me.Load
         ComboItemsClearer.Invoke(ComboItemsReader.Invoke(CategoryComboBox))
         ' There is no Case Else, so a tag type not listed here leaves StartIndex and EndIndex at
         ' their previous values.
-        Select Case TagType2
+        Select Case _tagType
             Case RFIDTagType.TI_ISO
                 StartIndex = EmbeddedData.ReadInt32(5948)
                 EndIndex = EmbeddedData.ReadInt32(5952)
@@ -39,12 +39,12 @@ Partial Public Class frmDataDefinition
         For index = EmbeddedData.ReadInt32(5988) To EndIndex - StartIndex Step EmbeddedData.ReadInt32(6000)
             ComboItemAdder.Invoke(ComboItemsReader.Invoke(CategoryComboBox), (index + EmbeddedData.ReadInt32(5992)) * EmbeddedData.ReadInt32(5996))
         Next
-        If VbStringComparer.Invoke(SourceText, "", EmbeddedData.ReadInt32(6004) <> 0) <> EmbeddedData.ReadInt32(6008) Then
+        If VbStringComparer.Invoke(_lockBlocks, "", EmbeddedData.ReadInt32(6004) <> 0) <> EmbeddedData.ReadInt32(6008) Then
             ' VB declares an array by its upper bound, so the "- 1" gives an array of exactly the
             ' read length.
             Dim separators(EmbeddedData.ReadInt32(6012) - 1) As Char
             separators(EmbeddedData.ReadInt32(6016)) = ChrW(EmbeddedData.ReadInt32(6020))
-            parts = StringSplitter.Invoke(SourceText, separators)
+            parts = StringSplitter.Invoke(_lockBlocks, separators)
             For Each part In parts
                 ControlBackColorSetter.Invoke(ChildControlByKeyReader.Invoke(ChildControlsReader.Invoke(ChildControlByKeyReader.Invoke(ChildControlsReader.Invoke(ChildControlByKeyReader.Invoke(ChildControlsReader.Invoke(Me), EmbeddedStrings.ReadString(5448))), EmbeddedStrings.ReadString(5668))), TwoStringConcatenator.Invoke(EmbeddedStrings.ReadString(5893), part)), RedColor.Invoke())
                 ToolTipCaptionSetter.Invoke(HelpTips, ChildControlByKeyReader.Invoke(ChildControlsReader.Invoke(ChildControlByKeyReader.Invoke(ChildControlsReader.Invoke(ChildControlByKeyReader.Invoke(ChildControlsReader.Invoke(Me), EmbeddedStrings.ReadString(5448))), EmbeddedStrings.ReadString(5668))), TwoStringConcatenator.Invoke(EmbeddedStrings.ReadString(5893), part)), EmbeddedStrings.ReadString(2513))
@@ -122,7 +122,7 @@ Partial Public Class frmDataDefinition
     ''' Both branches update the box and one child found by index. Keep them symmetric so the colour
     ''' and the tooltip always match the enabled state.
     ''' </summary>
-    Private Sub OnGroupBoxEnabledChanged(sender As Object, e As System.EventArgs)
+    Private Sub OnBlockGroupClick(sender As Object, e As System.EventArgs)
         Dim box As GroupBox = DirectCast(sender, GroupBox)
         If ColorEqualityChecker.Invoke(ControlBackColorReader.Invoke(box), RedColor.Invoke()) Then
             ControlBackColorSetter.Invoke(DirectCast(sender, GroupBox), ControlSystemColor.Invoke())

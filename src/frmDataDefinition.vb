@@ -33,7 +33,7 @@ Partial Public Class frmDataDefinition
             Dim field As New System.Windows.Forms.MaskedTextBox() With {.Name = "txtBlock" & n, .Bounds = New System.Drawing.Rectangle(6, 16, 84, 21)}
             AddHandler field.Enter, AddressOf OnMaskedTextEnter
             AddHandler field.MouseDown, AddressOf OnMaskedTextMouseDown
-            AddHandler box.Click, AddressOf OnGroupBoxEnabledChanged
+            AddHandler box.Click, AddressOf OnBlockGroupClick
             box.Controls.Add(field)
             Me.LabelPanel.Controls.Add(box)
         Next
@@ -210,7 +210,7 @@ Partial Public Class frmDataDefinition
     Private _dataLength As Integer
     Private _constantData As Integer
 
-    Private SourceText As String
+    Private _lockBlocks As String
     Private LabelRows As Integer
 
     ''' <summary>
@@ -224,9 +224,9 @@ Partial Public Class frmDataDefinition
     ''' CType turns the stored Int32 into RFIDTagType without checking it, so an integer that
     ''' matches no defined member is kept as is rather than raising an error.
     ''' </summary>
-    Private TagType2 As RFIDTagType = CType(Singletons.EmbeddedData.ReadInt32(6160), RFIDTagType)
+    Private _tagType As RFIDTagType = CType(Singletons.EmbeddedData.ReadInt32(6160), RFIDTagType)
     ''' <summary>
-    ''' StartIndex and EndIndex are read with TagType2 once per instance, so each new dialog picks
+    ''' StartIndex and EndIndex are read with _tagType once per instance, so each new dialog picks
     ''' up whatever the embedded data holds at that moment.
     ''' </summary>
     Private StartIndex As Integer = Singletons.EmbeddedData.ReadInt32(6164)
@@ -247,10 +247,10 @@ Partial Public Class frmDataDefinition
         ' combo box items or the NumericUpDown limits here.
         _dataLength = DataLength
         _constantData = ConstantData
-        ' The Locks argument is kept in SourceText exactly as passed, and this dialog does not
+        ' The Locks argument is kept in _lockBlocks exactly as passed, and this dialog does not
         ' edit it. Any caller relying on the lock settings surviving the dialog depends on
-        ' SourceText staying untouched here.
-        SourceText = Locks
+        ' _lockBlocks staying untouched here.
+        _lockBlocks = Locks
     End Sub
 
 End Class
