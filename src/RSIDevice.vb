@@ -79,7 +79,7 @@ Public Class RSIDevice
     Public Sub RunCommand(ByVal Command As String, ByVal Params As String)
         '# This Sub is used to handle all other RSI commands
 
-        Dim ParamsInt As Double = 0
+        Dim paramValue As Double = 0
 
         Select Case Command
             Case CYCLE_STARTUP
@@ -88,9 +88,9 @@ Public Class RSIDevice
             Case CMND_LENGTH
 
                 ' An unparseable Params is logged and nothing is sent to the device.
-                If Double.TryParse(Params, ParamsInt) = True Then
+                If Double.TryParse(Params, paramValue) = True Then
                     '# Set the Label Length
-                    Me.SendTerminalCommand(String.Concat(CMND_LENGTH, Me.ConvertToTerminalParam(ParamsInt)))
+                    Me.SendTerminalCommand(String.Concat(CMND_LENGTH, Me.ConvertToTerminalParam(paramValue)))
                 Else
                     Logger.Log(Logger.LogLevel.Error, "Provided Parameters of {1} are not valid", Params)
                 End If
@@ -98,9 +98,9 @@ Public Class RSIDevice
 
             Case CMND_STOP_DISTANCE
 
-                If Double.TryParse(Params, ParamsInt) = True Then
+                If Double.TryParse(Params, paramValue) = True Then
                     '# Set the Label Stop Distance
-                    Me.SendTerminalCommand(String.Concat(CMND_STOP_DISTANCE, Me.ConvertToTerminalParam(ParamsInt)))
+                    Me.SendTerminalCommand(String.Concat(CMND_STOP_DISTANCE, Me.ConvertToTerminalParam(paramValue)))
                 Else
                     Logger.Log(Logger.LogLevel.Error, "Provided Parameters of {1} are not valid", Params)
                 End If
@@ -108,9 +108,9 @@ Public Class RSIDevice
 
             Case CMND_FEED_DISTANCE
 
-                If Double.TryParse(Params, ParamsInt) = True Then
+                If Double.TryParse(Params, paramValue) = True Then
                     '# Set the Label Feed Distance
-                    Me.SendTerminalCommand(String.Concat(CMND_FEED_DISTANCE, Me.ConvertToTerminalParam(ParamsInt)))
+                    Me.SendTerminalCommand(String.Concat(CMND_FEED_DISTANCE, Me.ConvertToTerminalParam(paramValue)))
                 Else
                     Logger.Log(Logger.LogLevel.Error, "Provided Parameters of {1} are not valid", Params)
                 End If
@@ -217,7 +217,7 @@ Public Class RSIDevice
         End If
 
 
-        Dim WriteContent As String = String.Empty
+        Dim reply As String = String.Empty
 
         Try
             ' The handler is detached so the reply is read here by ReadTo and not consumed by
@@ -226,9 +226,9 @@ Public Class RSIDevice
             ' Every command is framed as STX + text + ETX.
             Me.mSerialPort.Write(String.Concat(STX, Content, ETX))
             ' ReadTo blocks until ETX or the 1000 ms timeout; the returned text excludes the ETX.
-            WriteContent = Me.mSerialPort.ReadTo(ETX)
+            reply = Me.mSerialPort.ReadTo(ETX)
 
-            WriteContent = WriteContent.Trim()
+            reply = reply.Trim()
 
             AddHandler Me.mSerialPort.DataReceived, AddressOf mSerialPort_DataReceived
         Catch ex As Exception
@@ -242,7 +242,7 @@ Public Class RSIDevice
 
         Me.mSerialPort.Close()
 
-        Return WriteContent
+        Return reply
     End Function
 
     Private Sub CheckResponse(ByVal Response As String)

@@ -92,9 +92,9 @@ Public Class frmMain
         Me.InitializationMenuItem.Enabled = False
         Me.ReadOnlyVerificationMenuItem.Enabled = False
         Me.TagReadMenuItem.Enabled = False
-        Dim profiles As frmVerify = frmVerify.Instance
-        profiles.MdiParent = Me
-        profiles.Show()
+        Dim verify As frmVerify = frmVerify.Instance
+        verify.MdiParent = Me
+        verify.Show()
     End Sub
 
     ''' <summary>
@@ -134,7 +134,7 @@ Public Class frmMain
         tagread.Show()
     End Sub
 
-    Private Sub LoggingToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ReportsMenuItem.Click, ReportsToolButton.Click
+    Private Sub ReportsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ReportsMenuItem.Click, ReportsToolButton.Click
         Me.ReportsMenuItem.Enabled = False
         Me.ReportsToolButton.Enabled = False
         Dim reportViewer As frmRptViewer = frmRptViewer.Instance

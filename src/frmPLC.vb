@@ -4,7 +4,7 @@ Public Class frmPLC
         InitializeComponent()
     End Sub
 
-    Private rsiMsg As RSIDevice
+    Private _rsiDevice As RSIDevice
     Private Shared _instance As frmPLC
 
     Public Shared ReadOnly Property Instance As frmPLC
@@ -34,12 +34,12 @@ Public Class frmPLC
     End Sub
 
     Private Sub RefreshPortDropDown()
-        Dim theseDays As String() = IO.Ports.SerialPort.GetPortNames
+        Dim ports As String() = IO.Ports.SerialPort.GetPortNames
         ' Sorted so the list has a stable order; string order puts COM10 before COM2.
-        Array.Sort(theseDays)
+        Array.Sort(ports)
         PortComboBox.Items.Clear()
-        For Each dayOfWeek As String In theseDays
-            Dim success As Integer = PortComboBox.Items.Add(dayOfWeek)
+        For Each port As String In ports
+            Dim success As Integer = PortComboBox.Items.Add(port)
         Next
     End Sub
 
@@ -57,7 +57,7 @@ Public Class frmPLC
             Try
                 ' Any exception counts as no PLC on that port; the scan stops at the first port
                 ' that connects.
-                rsiMsg = RSIDevice.Create(port)
+                _rsiDevice = RSIDevice.Create(port)
                 My.Settings.PLCPort = port
                 PortComboBox.SelectedIndex = PortComboBox.FindString(port)
                 Dim success As Integer = StatusListBox.Items.Add("Connection successful on port " & port)
@@ -73,7 +73,7 @@ Public Class frmPLC
         Dim newPort As String = ""
         newPort = PortComboBox.Text
         Try
-            rsiMsg = RSIDevice.Create(newPort)
+            _rsiDevice = RSIDevice.Create(newPort)
             My.Settings.PLCPort = newPort
         Catch ex As Exception
             If MessageBox.Show("Could not connect to the PLC on port " & newPort & ". Click Retry to keep this port anyway, or Cancel to choose another.", "PLC Connection Error", MessageBoxButtons.RetryCancel, MessageBoxIcon.Error) = DialogResult.Retry Then
@@ -98,7 +98,7 @@ Public Class frmPLC
         ' The port is saved before the test, so a failed port stays in the settings.
         My.Settings.PLCPort = newPort
         Try
-            rsiMsg = RSIDevice.Create(newPort)
+            _rsiDevice = RSIDevice.Create(newPort)
             Dim success As Integer = StatusListBox.Items.Add("Connection successful on port " & newPort)
         Catch ex As Exception
             Dim failed As Integer = StatusListBox.Items.Add("Connection failed on port " & newPort)
