@@ -52,8 +52,8 @@ Partial Public Class frmInitialize
                         End If
                     ElseIf VbStringComparer.Invoke(category, EmbeddedStrings.ReadString(8964), EmbeddedData.ReadInt32(7932) <> 0) = EmbeddedData.ReadInt32(7936) Then
                         _currentState = CType(EmbeddedData.ReadInt32(7940), ProtocolTables.ProtocolCode)
-                        _fallbackSource = TagData2.Parse(ProfileOptionsReader.Invoke(profile))
-                        If _fallbackSource Is Nothing Then
+                        _zalbeNexTag = ZalbeNexTag.Parse(ProfileOptionsReader.Invoke(profile))
+                        If _zalbeNexTag Is Nothing Then
                             Dim objResult As DialogResult = MessageBoxShower.Invoke(EmbeddedStrings.ReadString(8977), EmbeddedStrings.ReadString(8927), CType(EmbeddedData.ReadInt32(7944), MessageBoxButtons), CType(EmbeddedData.ReadInt32(7948), MessageBoxIcon))
                             Exit Sub
                         End If

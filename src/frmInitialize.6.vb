@@ -51,7 +51,7 @@ Partial Public Class frmInitialize
                 bShowMsgBox = WriteTreatmentData()
             ElseIf _aspTag IsNot Nothing Then
                 bShowMsgBox = InitializeLabel(_tagId)
-            ElseIf _fallbackSource IsNot Nothing Then
+            ElseIf _zalbeNexTag IsNot Nothing Then
                 bShowMsgBox = VerifySystemInfo()
             ElseIf Not String.IsNullOrEmpty(_jobName) Then
                 bShowMsgBox = ProcessLabelResult()

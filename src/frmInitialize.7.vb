@@ -161,8 +161,8 @@ Partial Public Class frmInitialize
   ''' <remarks></remarks>
   Private Function VerifySystemInfo() As Boolean
     Dim typeCode As Byte
-    Dim words() As UInteger = _fallbackSource.Words
-    typeCode = _fallbackSource.TypeCode
+    Dim words() As UInteger = _zalbeNexTag.Words
+    typeCode = _zalbeNexTag.TypeCode
     Dim systemInfo As ISOSystemInfo
     Dim readWords() As UInteger = Nothing
     systemInfo = Nothing

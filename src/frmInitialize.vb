@@ -140,7 +140,7 @@ Partial Public Class frmInitialize
 
     Dim _avedroDevice As Avedro = Nothing
     Dim _aspTag As LORRATORTag = Nothing
-    Dim _fallbackSource As Singletons.TagData2 = Nothing
+    Dim _zalbeNexTag As Singletons.ZalbeNexTag = Nothing
     Dim _jobName As String = Nothing
     Dim _proofData As iProofData = Nothing
 

@@ -81,14 +81,14 @@ Partial Public Class frmInitializeNEW
                             End If
                         ElseIf VbStringComparer.Invoke(tagType, EmbeddedStrings.ReadString(8964), EmbeddedData.ReadInt32(11840) <> 0) = EmbeddedData.ReadInt32(11844) Then
                             _settings.Status = CType(EmbeddedData.ReadInt32(11848), ProtocolTables.ProtocolCode)
-                            _profileRecord = TagData2.Parse(ProfileOptionsReader.Invoke(profileRow))
-                            If _profileRecord Is Nothing Then
+                            _zalbeNexTag = ZalbeNexTag.Parse(ProfileOptionsReader.Invoke(profileRow))
+                            If _zalbeNexTag Is Nothing Then
                                 Dim result As DialogResult = MessageBoxShower.Invoke(EmbeddedStrings.ReadString(8977), EmbeddedStrings.ReadString(8927), CType(EmbeddedData.ReadInt32(11852), MessageBoxButtons), CType(EmbeddedData.ReadInt32(11856), MessageBoxIcon))
                                 Return
                             End If
                             ' The note is attached only for this one kind code.
-                            If _profileRecord.KindCode = EmbeddedData.ReadInt32(11860) Then
-                                _profileRecord.SetNote(ProfileBlockDataReader.Invoke(profileRow))
+                            If _zalbeNexTag.KindCode = EmbeddedData.ReadInt32(11860) Then
+                                _zalbeNexTag.SetNote(ProfileBlockDataReader.Invoke(profileRow))
                             End If
                         ElseIf VbStringComparer.Invoke(tagType, EmbeddedStrings.ReadString(9104), EmbeddedData.ReadInt32(11864) <> 0) = EmbeddedData.ReadInt32(11868) Then
                             ControlVisibilitySetter.Invoke(ImageBox, EmbeddedData.ReadInt32(11872) <> 0)

@@ -51,7 +51,7 @@ Partial Class frmInitializeNEW
                 result = WriteTagIdentity()
             ElseIf _aspTag IsNot Nothing Then
                 result = ProgramLabel(_tagId)
-            ElseIf _profileRecord IsNot Nothing Then
+            ElseIf _zalbeNexTag IsNot Nothing Then
                 result = VerifyTagAfi()
             ElseIf Not Singletons.EmptyStringChecker.Invoke(_jobName) Then
                 result = ReadTagWithRetries()

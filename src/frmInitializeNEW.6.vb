@@ -135,12 +135,12 @@ Partial Public Class frmInitializeNEW
 
     ''' <summary>
     ''' Passes only if the written words read back unchanged and the AFI reported by the system-info
-    ''' read equals _profileRecord.TypeCode. Any failed call returns the stored value at the end.
+    ''' read equals _zalbeNexTag.TypeCode. Any failed call returns the stored value at the end.
     ''' </summary>
     Private Function VerifyTagAfi() As Boolean
         Dim afi As Byte
-        Dim words As UInteger() = _profileRecord.Words
-        afi = _profileRecord.TypeCode
+        Dim words As UInteger() = _zalbeNexTag.Words
+        afi = _zalbeNexTag.TypeCode
         Dim systemInfo As ISOSystemInfo
         Dim readBack As UInteger() = Nothing
         systemInfo = Nothing

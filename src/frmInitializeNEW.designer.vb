@@ -79,7 +79,7 @@ Partial Class frmInitializeNEW
     Private _dbManager As DBManager
     Private _avedroDevice As Avedro = Nothing
     Private _aspTag As LORRATORTag = Nothing
-    Private _profileRecord As Singletons.TagData2 = Nothing
+    Private _zalbeNexTag As Singletons.ZalbeNexTag = Nothing
     Private _jobName As String = Nothing
     Private _proofData As iProofData = Nothing
     Private _initCommandBytes As Byte()

@@ -55,7 +55,7 @@ Partial Public Class frmProfiles
     Private Sub LoadZalbeNexOptions(ByVal profile As LabelsDBDataSet.ProfilesRow)
         ' The profile text is parsed once, and category, filter, AFI and block data all come from
         ' the same parsed tagData.
-        Dim tagData As Singletons.TagData2 = Singletons.TagData2.Parse(Singletons.ProfileOptionsReader.Invoke(profile))
+        Dim tagData As Singletons.ZalbeNexTag = Singletons.ZalbeNexTag.Parse(Singletons.ProfileOptionsReader.Invoke(profile))
         Singletons.ComboIndexSetter.Invoke(CategoryComboBox, tagData.KindCode)
         Singletons.TextBoxTextSetter.Invoke(FilterTextBox, Singletons.UIntegerToStringConverter.Invoke(tagData.SerialNumber))
         ' AFI and block data are filled only for this one kind code. Any other kind leaves both

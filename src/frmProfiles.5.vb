@@ -49,7 +49,7 @@ Partial Public Class frmProfiles
         ElseIf VbStringComparer.Invoke(UpdateString, EmbeddedStrings.ReadString(8964), EmbeddedData.ReadInt32(20352) <> 0) = EmbeddedData.ReadInt32(20356) Then
             Dim P As LabelsDBDataSet.ProfilesRow = DirectCast(RowViewRowReader.Invoke(DirectCast(BindingCurrentReader.Invoke(ProfilesBindingSource), DataRowView)), LabelsDBDataSet.ProfilesRow)
             Dim Mask As String = TwoArgFormatter.Invoke(EmbeddedStrings.ReadString(25845), ComboIndexReader.Invoke(CategoryComboBox), TextBoxTextReader.Invoke(FilterTextBox))
-            Dim TagInfo As TagData2 = TagData2.Parse(Mask)
+            Dim TagInfo As ZalbeNexTag = ZalbeNexTag.Parse(Mask)
             ' When the mask cannot be parsed, nothing is written and the row keeps its earlier
             ' settings.
             If TagInfo IsNot Nothing Then

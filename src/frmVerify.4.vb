@@ -34,7 +34,7 @@ Partial Public Class frmVerify
                 Dim code As String = row.TagType
                 ' Cleared so that a device or label record of an earlier run's profile is not reused.
                 _avedroDevice = Nothing
-                _currentLabelRecord = Nothing
+                _zalbeNexTag = Nothing
                 ' The profile code picks the protocol, and any unrecognised code falls through
                 ' to the default in the Else branch.
                 If code = EmbeddedStrings.ReadString(8583) OrElse code = EmbeddedStrings.ReadString(8592) Then
@@ -48,14 +48,14 @@ Partial Public Class frmVerify
                     End If
                 ElseIf code = EmbeddedStrings.ReadString(8964) Then
                     _activeSession = CType(CByte(EmbeddedData.ReadInt32(26096)), ProtocolTables.ProtocolCode)
-                    _currentLabelRecord = TagData2.Parse(row.ProfileOptions)
-                    If _currentLabelRecord Is Nothing Then
+                    _zalbeNexTag = ZalbeNexTag.Parse(row.ProfileOptions)
+                    If _zalbeNexTag Is Nothing Then
                         MessageBox.Show(EmbeddedStrings.ReadString(8977), EmbeddedStrings.ReadString(8927), CType(EmbeddedData.ReadInt32(26100), MessageBoxButtons), CType(EmbeddedData.ReadInt32(26104), MessageBoxIcon))
                         Return
                     End If
                     ' The note is copied only for records of this kind.
-                    If _currentLabelRecord.KindCode = EmbeddedData.ReadInt32(26108) Then
-                        _currentLabelRecord.SetNote(row.BlockData)
+                    If _zalbeNexTag.KindCode = EmbeddedData.ReadInt32(26108) Then
+                        _zalbeNexTag.SetNote(row.BlockData)
                     End If
                 ElseIf code = EmbeddedStrings.ReadString(8605) Then
                     _activeSession = CType(CByte(EmbeddedData.ReadInt32(26120)), ProtocolTables.ProtocolCode)

@@ -74,9 +74,9 @@ Partial Public Class frmVerify
     End Function
     ' Returns true if the tag is found and UID matches what is stored
     Private Function MatchesStoredTag() As Boolean
-        If Not _currentLabelRecord Is Nothing Then
+        If Not _zalbeNexTag Is Nothing Then
             ' With a label record selected, the AFI must equal its TypeCode before comparing.
-            If _systemInfo.AFI = _currentLabelRecord.TypeCode Then
+            If _systemInfo.AFI = _zalbeNexTag.TypeCode Then
                 ' Compare the response to the stored UID. If matching then returns true to advance system
                 If ArrayEx.Compare(_responseBuffer, _storedId) = 0 Then
 

@@ -109,7 +109,7 @@ Partial Public Class frmVerify
     Private _delayMs As Integer = Singletons.EmbeddedData.ReadInt32(26716)
     Private _commandBuilder As New SqlCommandBuilder
     Private _avedroDevice As Avedro = Nothing
-    Private _currentLabelRecord As Singletons.TagData2 = Nothing
+    Private _zalbeNexTag As Singletons.ZalbeNexTag = Nothing
     ''' <summary>
     ''' Stays Nothing until a result is stored, so readers must check for Nothing first.
     ''' </summary>

@@ -2,7 +2,7 @@ Imports LabelInitializer
 Imports NorthernApex
 
 Namespace Global.Singletons
-    Friend Class TagData2
+    Friend Class ZalbeNexTag
 
         Public Enum TagKind
             AAC
@@ -29,8 +29,8 @@ Namespace Global.Singletons
             _suffix = suffix
         End Sub
 
-        Public Shared Function Parse(ByVal value As String) As TagData2
-            Dim AM As TagData2 = Nothing
+        Public Shared Function Parse(ByVal value As String) As ZalbeNexTag
+            Dim AM As ZalbeNexTag = Nothing
 
             Dim tokens As String()
             ' Fields are split on the control character Chr(6), not on commas.
@@ -42,14 +42,14 @@ Namespace Global.Singletons
                 If IsNumeric(tokens(0)) AndAlso IsNumeric(tokens(1)) Then
                     ' Kind is not range-checked; an undefined number later yields type code 0 and
                     ' the all-ones word.
-                    AM = New TagData2(CType(CInt(tokens(0)), TagKind), CUInt(tokens(1)))
+                    AM = New ZalbeNexTag(CType(CInt(tokens(0)), TagKind), CUInt(tokens(1)))
                 End If
             ElseIf tokens.Length() = 4 Then
                 If IsNumeric(tokens(0)) Then
                     If IsNumeric(tokens(1)) Then
                         ' The suffix field is not checked first, so non-hex text or values above
                         ' FF throw.
-                        AM = New TagData2(CType(CInt(tokens(0)), TagKind), CUInt(tokens(1)), Convert.ToByte(tokens(2), 16))
+                        AM = New ZalbeNexTag(CType(CInt(tokens(0)), TagKind), CUInt(tokens(1)), Convert.ToByte(tokens(2), 16))
                     End If
                 End If
             End If
