@@ -7,7 +7,7 @@ Imports AVEDRO_DLL
 Public Class DBManager
     Inherits SqlConnectionManager
     Protected mConnectionString As String
-    Protected mDBMgrWasOpen As Boolean = CBool(True)
+    Protected mDBMgrWasOpen As Boolean = True
 
     Public Sub New(ByVal ConnectionString As String)
         mConnectionString = ConnectionString
@@ -23,10 +23,10 @@ Public Class DBManager
     End Property
 
     Public Function IsTagEncoded(ByVal ProfileName As String, ByVal TagId As String) As Boolean
-        If (False = IsOpen()) Then
+        If Not IsOpen() Then
             mDBMgrWasOpen = False
             Open(mConnectionString)
-            If (False = IsOpen()) Then Return True
+            If Not IsOpen() Then Return True
         End If
         Dim bRet As Boolean = False
         Try
@@ -44,10 +44,10 @@ Public Class DBManager
     End Function
 
     Public Function InsertTagActivity(ByVal ProfileName As String, ByVal OrderNumber As String, ByVal RollNumber As String, ByVal TagId As String, ByVal SourceRollNumber As String, ByVal SerialData As String) As Boolean
-        If (False = IsOpen()) Then
+        If Not IsOpen() Then
             mDBMgrWasOpen = False
             Open(mConnectionString)
-            If (False = IsOpen()) Then Return False
+            If Not IsOpen() Then Return False
         End If
         Dim bRet As Boolean
         Try
@@ -64,18 +64,16 @@ Public Class DBManager
             bRet = (NonQuery(strSql) = 1)
         Catch ex As Exception
             MyLogger.WriteException(LogLevel.Error, "Unable to insert TagActivity", ex)
-            GoTo fi
+            Return False
         End Try
         Return bRet
-fi:
-        Return False
     End Function
 
     Friend Function InsertTagActivityEntry(ByVal Counter As Singletons.LabelCounter, ByVal TagId As String, ByVal SerialData As String) As Boolean
-        If (False = IsOpen()) Then
+        If Not IsOpen() Then
             mDBMgrWasOpen = False
             Open(mConnectionString)
-            If (False = IsOpen()) Then Return False
+            If Not IsOpen() Then Return False
         End If
         Dim bRet As Boolean
         Try
@@ -92,19 +90,17 @@ fi:
             bRet = (NonQuery(strSql) = 1)
         Catch ex As Exception
             MyLogger.WriteException(LogLevel.Error, "Unable to insert TagActivity", ex)
-            GoTo fi
+            Return False
         End Try
         Return bRet
-fi:
-        Return False
     End Function
 
     Public Function RetrieveiProofData(ByVal ProfileName As String, ByVal QRCode As String, ByRef iProofValue As iProofData) As Boolean
         iProofValue = Nothing
-        If (False = IsOpen()) Then
+        If Not IsOpen() Then
             mDBMgrWasOpen = False
             Open(mConnectionString)
-            If (False = IsOpen()) Then Return True
+            If Not IsOpen() Then Return True
         End If
 
         Try
@@ -126,17 +122,15 @@ fi:
             End Using
         Catch ex As Exception
             MyLogger.WriteException(LogLevel.Error, "RetrieveiProofData", ex)
-            GoTo fi
         End Try
-fi:
-        Return (iProofValue Is Nothing) = True
+        Return iProofValue Is Nothing
     End Function
 
     Public Function UpdateiProofTable(ByVal ProfileName As String, ByVal iProofValue As iProofData, ByVal TagId As String) As Boolean
-        If (False = IsOpen()) Then
+        If Not IsOpen() Then
             mDBMgrWasOpen = False
             Open(mConnectionString)
-            If (False = IsOpen()) Then Return False
+            If Not IsOpen() Then Return False
         End If
         Dim bRet As Boolean
         Try
@@ -150,11 +144,9 @@ fi:
             bRet = (NonQuery(strSql) = 1)
         Catch ex As Exception
             MyLogger.WriteException(LogLevel.Error, "UpdateiProofTable", ex)
-            GoTo fi
+            Return False
         End Try
         Return bRet
-fi:
-        Return False
     End Function
 
 End Class
