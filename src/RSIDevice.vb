@@ -88,7 +88,7 @@ Public Class RSIDevice
             Case CMND_LENGTH
 
                 ' An unparseable Params is logged and nothing is sent to the device.
-                If Double.TryParse(Params, paramValue) = True Then
+                If Double.TryParse(Params, paramValue) Then
                     '# Set the Label Length
                     Me.SendTerminalCommand(String.Concat(CMND_LENGTH, Me.ConvertToTerminalParam(paramValue)))
                 Else
@@ -98,7 +98,7 @@ Public Class RSIDevice
 
             Case CMND_STOP_DISTANCE
 
-                If Double.TryParse(Params, paramValue) = True Then
+                If Double.TryParse(Params, paramValue) Then
                     '# Set the Label Stop Distance
                     Me.SendTerminalCommand(String.Concat(CMND_STOP_DISTANCE, Me.ConvertToTerminalParam(paramValue)))
                 Else
@@ -108,7 +108,7 @@ Public Class RSIDevice
 
             Case CMND_FEED_DISTANCE
 
-                If Double.TryParse(Params, paramValue) = True Then
+                If Double.TryParse(Params, paramValue) Then
                     '# Set the Label Feed Distance
                     Me.SendTerminalCommand(String.Concat(CMND_FEED_DISTANCE, Me.ConvertToTerminalParam(paramValue)))
                 Else

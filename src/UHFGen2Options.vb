@@ -20,14 +20,14 @@ Public Class UHFGen2Options
             If (Integer.TryParse(Split(0), LengthValue)) Then
                 If (Byte.TryParse(Split(1), ASCIIValue)) Then
                     Output.Length = LengthValue
-                    Output.IsASCII = If(ASCIIValue = 1, True, False)
+                    Output.IsASCII = ASCIIValue = 1
                 End If
             End If
         ElseIf Split.Length = 3 Then
             If (Integer.TryParse(Split(0), LengthValue)) Then
                 If (Byte.TryParse(Split(1), ASCIIValue)) Then
                     Output.Length = LengthValue
-                    Output.IsASCII = If(ASCIIValue = 1, True, False)
+                    Output.IsASCII = ASCIIValue = 1
                 End If
             End If
             ' Data is kept even when length or flag fails to parse.

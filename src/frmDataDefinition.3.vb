@@ -125,12 +125,12 @@ Partial Public Class frmDataDefinition
     Private Sub OnBlockGroupClick(sender As Object, e As System.EventArgs)
         Dim box As GroupBox = DirectCast(sender, GroupBox)
         If ColorEqualityChecker.Invoke(ControlBackColorReader.Invoke(box), RedColor.Invoke()) Then
-            ControlBackColorSetter.Invoke(DirectCast(sender, GroupBox), ControlSystemColor.Invoke())
-            ToolTipCaptionSetter.Invoke(HelpTips, DirectCast(sender, GroupBox), EmbeddedStrings.ReadString(5638))
+            ControlBackColorSetter.Invoke(box, ControlSystemColor.Invoke())
+            ToolTipCaptionSetter.Invoke(HelpTips, box, EmbeddedStrings.ReadString(5638))
             ToolTipCaptionSetter.Invoke(HelpTips, ChildControlByIndexReader.Invoke(ChildControlsReader.Invoke(box), EmbeddedData.ReadInt32(6152)), EmbeddedStrings.ReadString(5638))
         Else
-            ControlBackColorSetter.Invoke(DirectCast(sender, GroupBox), RedColor.Invoke())
-            ToolTipCaptionSetter.Invoke(HelpTips, DirectCast(sender, GroupBox), EmbeddedStrings.ReadString(2513))
+            ControlBackColorSetter.Invoke(box, RedColor.Invoke())
+            ToolTipCaptionSetter.Invoke(HelpTips, box, EmbeddedStrings.ReadString(2513))
             ToolTipCaptionSetter.Invoke(HelpTips, ChildControlByIndexReader.Invoke(ChildControlsReader.Invoke(box), EmbeddedData.ReadInt32(6156)), EmbeddedStrings.ReadString(2513))
         End If
     End Sub

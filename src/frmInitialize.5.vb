@@ -55,7 +55,7 @@ Partial Public Class frmInitialize
                     If ReadResult AndAlso Tags IsNot Nothing AndAlso Tags.Count > 0 Then
                         _currentTag = Tags(0)
                         _tagId = _currentTag.epcString
-                        PriceLabel.Text = System.String.Format("{0}", _tagId)
+                        PriceLabel.Text = _tagId
                         Return True
                     End If
                 End If
@@ -68,8 +68,8 @@ Partial Public Class frmInitialize
                 'Get the latest tags
                 If _cprComm.Inventory(_transponders) Then
 
-                    _tagId = CType(_transponders(0), NorthernApex.RFID.FEIG.OBIDComm.ISOTransponderData).UID
-                    PriceLabel.Text = System.String.Format("{0}", _tagId)
+                    _tagId = _transponders(0).UID
+                    PriceLabel.Text = _tagId
                     Return True
                 End If
 

@@ -73,7 +73,7 @@ Partial Public Class frmInitialize
     ''' <summary>
     ''' This expression always evaluates to True, so the form starts in Mercury mode.
     ''' </summary>
-    Dim _isMercuryMode As Boolean = (&H1 = 1)
+    Dim _isMercuryMode As Boolean = True
     Dim _currentTag As C1G2.RFIDTag
     Dim _tagData As TagData = Nothing
     Dim _tagId As String = Nothing
@@ -105,7 +105,7 @@ Partial Public Class frmInitialize
     ''' <summary>
     ''' The integer zero converts back to Boolean, so this starts False.
     ''' </summary>
-    Private _limitReached As Boolean = CInt(&H0)
+    Private _limitReached As Boolean = False
     Private _rsiDevice As RSIDevice
     '--------------------------readers used with Mercury module------------------------------------------------
     Private _cprComm As New CPRComm            'RFID tag initiation reader

@@ -88,7 +88,7 @@ Partial Public Class frmInitializeNEW
         Do
             Select Case state
 
-                Case Is = 0
+                Case 0
 
                     NoteLabel.Text = "Scanning for tag..."
 
@@ -119,7 +119,7 @@ Partial Public Class frmInitializeNEW
 
                     End If
 
-                Case Is = 1
+                Case 1
 
                     If TryScanLabel() Then
                         state += 1
@@ -127,7 +127,7 @@ Partial Public Class frmInitializeNEW
                         state = 0
                     End If
 
-                Case Is = 2
+                Case 2
 
                     IncrementPassedCount()
 
@@ -179,7 +179,7 @@ Partial Public Class frmInitializeNEW
 
                     state += 1
 
-                Case Is = 3
+                Case 3
 
                     IncrementFailedCount()
 
@@ -224,7 +224,7 @@ Partial Public Class frmInitializeNEW
 
                     state += 1
 
-                Case Is = 4
+                Case 4
 
                     ' Elapsed is a TimeSpan, shown as hh:mm:ss with fractional seconds, e.g.
                     ' 00:01:05.1234567.

@@ -10,7 +10,7 @@ Partial Public Class frmProfiles
     ''' kind that matches none leaves those fields as they were.
     ''' </summary>
     Private Sub OnPositionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProfilesBindingSource.PositionChanged
-        If _isFeatureEnabled = True Then Return
+        If _isFeatureEnabled Then Return
         ' Mono raises PositionChanged at -1 while the list refills; there is no current row then.
         If ProfilesBindingSource.Position < 0 Then Return
         Dim _currentProfile As LabelsDBDataSet.ProfilesRow = CType(Singletons.RowViewRowReader.Invoke(CType(Singletons.BindingCurrentReader.Invoke(ProfilesBindingSource), System.Data.DataRowView)), LabelsDBDataSet.ProfilesRow)

@@ -168,7 +168,7 @@ Partial Public Class frmVerify
 
         Me.Update()
 
-        If _isPaused = True Then
+        If _isPaused Then
             _isPaused = False
             _stopRequested = False
             PauseButton.Text = "Start"
