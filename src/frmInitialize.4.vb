@@ -114,7 +114,7 @@ Partial Public Class frmInitialize
 
                     If _isMercuryMode Then
                         ' The profile's read power is clamped into a fixed range before connecting, so
-                        ' out-of-range settings still reach ConnectMercuryReader with a bounded
+                        ' out-of-range settings still reach ConnectTM with a bounded
                         ' value.
                         _readPower = CUShort(ProfileReadPowerReader.Invoke(profile))
                         If _readPower < EmbeddedData.ReadInt32(8080) Then
@@ -170,7 +170,7 @@ Partial Public Class frmInitialize
                     _scanRetries = ProfileScanRetriesReader.Invoke(profile)
                     If UsePlcSettingReader.Invoke(CurrentSettingsReader.Invoke()) Then
                         ' Uses values from the RSI device, so this branch needs the
-                        ' ConnectRsiDevice call above to have succeeded. Both places test the same
+                        ' ConnectRSID call above to have succeeded. Both places test the same
                         ' setting.
                         _delayMs = CInt(NumberRounder.Invoke(DeviceLabelLengthReader.Invoke(_rsiDevice) / EmbeddedData.ReadDouble(8144) / (DeviceLabelFeedTimeReader.Invoke(_rsiDevice) / EmbeddedData.ReadDouble(8152)) * EmbeddedData.ReadDouble(8160) + EmbeddedData.ReadDouble(8168)))
                     Else

@@ -165,7 +165,7 @@ Partial Public Class frmInitialize
                         End If
                         _serialData = NorthernApex.Utility.ArrayEx.AsString(Of Byte)(_expectedBuffer, EmbeddedStrings.ReadString(10124), "")
                         If _isMercuryMode Then
-                            ' In Mercury mode the next value goes into _tagData.epcString for the
+                            ' In Mercury mode the next value goes into _tagData.DataStr for the
                             ' next write.
                             _tagData.DataStr = _serialData
                         End If

@@ -20,7 +20,7 @@ Partial Public Class frmReadVerify
                 _isMercuryMode = EmbeddedData.ReadInt32(22208) <> 0
                 Dim labelName As String = profile.TagType
                 If String.Compare(labelName, EmbeddedStrings.ReadString(9358), EmbeddedData.ReadInt32(22212) <> 0) = EmbeddedData.ReadInt32(22216) OrElse String.Compare(labelName, EmbeddedStrings.ReadString(9375), EmbeddedData.ReadInt32(22220) <> 0) = EmbeddedData.ReadInt32(22224) Then
-                    ' CUShort throws OverflowException if RFID_Power is negative or above 65535,
+                    ' CUShort throws OverflowException if ReadPower is negative or above 65535,
                     ' so out-of-range values fail before the clamps below are reached.
                     _readPower = CUShort(profile.ReadPower)
                     If _readPower < EmbeddedData.ReadInt32(22228) Then
@@ -68,7 +68,7 @@ Partial Public Class frmReadVerify
                 End If
                 If My.Settings.UsePLC Then
                     ' The delay grows with line speed and shrinks with label pitch, and CInt
-                    ' rounds the result. A LabelPitch of zero makes the quotient infinite, and
+                    ' rounds the result. A LabelLength of zero makes the quotient infinite, and
                     ' CInt then throws.
                     _delayMs = CInt(_rsiDevice.LabelFeedTime / EmbeddedData.ReadDouble(22292) / (_rsiDevice.LabelLength / EmbeddedData.ReadDouble(22300)) * EmbeddedData.ReadDouble(22308) + EmbeddedData.ReadDouble(22316))
                 Else

@@ -96,7 +96,7 @@ Partial Public Class frmVerify
                 If _avedroDevice IsNot Nothing Then
                     _scanTimeout = EmbeddedData.ReadInt32(26168)
                 Else
-                    ' This is the profile's FailTime scaled down. CInt rounds halves to the
+                    ' This is the profile's ScanTimeOut scaled down. CInt rounds halves to the
                     ' nearest even number.
                     _scanTimeout = CInt(row.ScanTimeOut / EmbeddedData.ReadDouble(26172))
                 End If
