@@ -117,27 +117,27 @@ Partial Public Class frmInitialize
                 CPRComm.ReadConfig(_cprComm, 1, CfgLocation.EEPROM, _configBuffer)
                 ' Only the EEPROM copy is compared, and both RAM and EEPROM are written only when
                 ' it differs; a matching block causes no writes.
-                If ArrayEx.Compare(_configBuffer, ProtocolTables.CommandTableOne) <> 0 Then
-                    CPRComm.WriteConfig(_cprComm, 1, CfgLocation.RAM, ProtocolTables.CommandTableOne)
-                    CPRComm.WriteConfig(_cprComm, 1, CfgLocation.EEPROM, ProtocolTables.CommandTableOne)
+                If ArrayEx.Compare(_configBuffer, ProtocolTables.ReaderConfigBlock1) <> 0 Then
+                    CPRComm.WriteConfig(_cprComm, 1, CfgLocation.RAM, ProtocolTables.ReaderConfigBlock1)
+                    CPRComm.WriteConfig(_cprComm, 1, CfgLocation.EEPROM, ProtocolTables.ReaderConfigBlock1)
                 End If
 
                 CPRComm.ReadConfig(_cprComm, 2, CfgLocation.EEPROM, _configBuffer)
-                If ArrayEx.Compare(_configBuffer, ProtocolTables.CommandTableTwo) <> 0 Then
-                    CPRComm.WriteConfig(_cprComm, 2, CfgLocation.RAM, ProtocolTables.CommandTableTwo)
-                    CPRComm.WriteConfig(_cprComm, 2, CfgLocation.EEPROM, ProtocolTables.CommandTableTwo)
+                If ArrayEx.Compare(_configBuffer, ProtocolTables.ReaderConfigBlock2) <> 0 Then
+                    CPRComm.WriteConfig(_cprComm, 2, CfgLocation.RAM, ProtocolTables.ReaderConfigBlock2)
+                    CPRComm.WriteConfig(_cprComm, 2, CfgLocation.EEPROM, ProtocolTables.ReaderConfigBlock2)
                 End If
 
                 CPRComm.ReadConfig(_cprComm, 3, CfgLocation.EEPROM, _configBuffer)
-                If ArrayEx.Compare(_configBuffer, ProtocolTables.CommandTableThree) <> 0 Then
-                    CPRComm.WriteConfig(_cprComm, 3, CfgLocation.RAM, ProtocolTables.CommandTableThree)
-                    CPRComm.WriteConfig(_cprComm, 3, CfgLocation.EEPROM, ProtocolTables.CommandTableThree)
+                If ArrayEx.Compare(_configBuffer, ProtocolTables.ReaderConfigBlock3) <> 0 Then
+                    CPRComm.WriteConfig(_cprComm, 3, CfgLocation.RAM, ProtocolTables.ReaderConfigBlock3)
+                    CPRComm.WriteConfig(_cprComm, 3, CfgLocation.EEPROM, ProtocolTables.ReaderConfigBlock3)
                 End If
 
                 CPRComm.ReadConfig(_cprComm, 4, CfgLocation.EEPROM, _configBuffer)
-                If ArrayEx.Compare(_configBuffer, ProtocolTables.CommandTableFour) <> 0 Then
-                    CPRComm.WriteConfig(_cprComm, 4, CfgLocation.RAM, ProtocolTables.CommandTableFour)
-                    CPRComm.WriteConfig(_cprComm, 4, CfgLocation.EEPROM, ProtocolTables.CommandTableFour)
+                If ArrayEx.Compare(_configBuffer, ProtocolTables.ReaderConfigBlock4) <> 0 Then
+                    CPRComm.WriteConfig(_cprComm, 4, CfgLocation.RAM, ProtocolTables.ReaderConfigBlock4)
+                    CPRComm.WriteConfig(_cprComm, 4, CfgLocation.EEPROM, ProtocolTables.ReaderConfigBlock4)
                 End If
             Else
                 LabelList.Items.Add("")

@@ -150,27 +150,27 @@ Partial Public Class frmInitializeNEW
                 FeigConfigReader.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11580)), CType(EmbeddedData.ReadInt32(11584), CfgLocation), _configBuffer)
                 ' A table is written only when the compare result differs from the embedded value.
                 ' Each write goes to two byte and location pairs.
-                If Compare(Of Byte)(_configBuffer, ProtocolTables.CommandTableOne) <> EmbeddedData.ReadInt32(11588) Then
-                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11592)), CType(EmbeddedData.ReadInt32(11596), CfgLocation), ProtocolTables.CommandTableOne)
-                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11600)), CType(EmbeddedData.ReadInt32(11604), CfgLocation), ProtocolTables.CommandTableOne)
+                If Compare(Of Byte)(_configBuffer, ProtocolTables.ReaderConfigBlock1) <> EmbeddedData.ReadInt32(11588) Then
+                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11592)), CType(EmbeddedData.ReadInt32(11596), CfgLocation), ProtocolTables.ReaderConfigBlock1)
+                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11600)), CType(EmbeddedData.ReadInt32(11604), CfgLocation), ProtocolTables.ReaderConfigBlock1)
                 End If
 
                 FeigConfigReader.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11608)), CType(EmbeddedData.ReadInt32(11612), CfgLocation), _configBuffer)
-                If Compare(Of Byte)(_configBuffer, ProtocolTables.CommandTableTwo) <> EmbeddedData.ReadInt32(11616) Then
-                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11620)), CType(EmbeddedData.ReadInt32(11624), CfgLocation), ProtocolTables.CommandTableTwo)
-                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11628)), CType(EmbeddedData.ReadInt32(11632), CfgLocation), ProtocolTables.CommandTableTwo)
+                If Compare(Of Byte)(_configBuffer, ProtocolTables.ReaderConfigBlock2) <> EmbeddedData.ReadInt32(11616) Then
+                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11620)), CType(EmbeddedData.ReadInt32(11624), CfgLocation), ProtocolTables.ReaderConfigBlock2)
+                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11628)), CType(EmbeddedData.ReadInt32(11632), CfgLocation), ProtocolTables.ReaderConfigBlock2)
                 End If
 
                 FeigConfigReader.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11636)), CType(EmbeddedData.ReadInt32(11640), CfgLocation), _configBuffer)
-                If Compare(Of Byte)(_configBuffer, ProtocolTables.CommandTableThree) <> EmbeddedData.ReadInt32(11644) Then
-                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11648)), CType(EmbeddedData.ReadInt32(11652), CfgLocation), ProtocolTables.CommandTableThree)
-                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11656)), CType(EmbeddedData.ReadInt32(11660), CfgLocation), ProtocolTables.CommandTableThree)
+                If Compare(Of Byte)(_configBuffer, ProtocolTables.ReaderConfigBlock3) <> EmbeddedData.ReadInt32(11644) Then
+                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11648)), CType(EmbeddedData.ReadInt32(11652), CfgLocation), ProtocolTables.ReaderConfigBlock3)
+                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11656)), CType(EmbeddedData.ReadInt32(11660), CfgLocation), ProtocolTables.ReaderConfigBlock3)
                 End If
 
                 FeigConfigReader.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11664)), CType(EmbeddedData.ReadInt32(11668), CfgLocation), _configBuffer)
-                If Compare(Of Byte)(_configBuffer, ProtocolTables.CommandTableFour) <> EmbeddedData.ReadInt32(11672) Then
-                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11676)), CType(EmbeddedData.ReadInt32(11680), CfgLocation), ProtocolTables.CommandTableFour)
-                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11684)), CType(EmbeddedData.ReadInt32(11688), CfgLocation), ProtocolTables.CommandTableFour)
+                If Compare(Of Byte)(_configBuffer, ProtocolTables.ReaderConfigBlock4) <> EmbeddedData.ReadInt32(11672) Then
+                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11676)), CType(EmbeddedData.ReadInt32(11680), CfgLocation), ProtocolTables.ReaderConfigBlock4)
+                    FeigConfigWriter.Invoke(_cprComm, CByte(EmbeddedData.ReadInt32(11684)), CType(EmbeddedData.ReadInt32(11688), CfgLocation), ProtocolTables.ReaderConfigBlock4)
                 End If
             Else
                 ' The same log text is used here and in the exception path, so the list does not

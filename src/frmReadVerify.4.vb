@@ -117,33 +117,33 @@ Partial Public Class frmReadVerify
                 _feigReader.hHost_ReadCfgBytes(CByte(1), CfgLocation.Void, _feigConfigBuffer)
                 ' Only blocks that differ from their table are written back; a matching block
                 ' causes no write.
-                If ArrayEx.Compare(_feigConfigBuffer, ProtocolTables.CommandTableOne) = False Then
+                If ArrayEx.Compare(_feigConfigBuffer, ProtocolTables.ReaderConfigBlock1) = False Then
                     ' The table goes to both locations, but later checks read only the Void copy.
-                    _feigReader.hHost_WriteCfgBytes(CByte(1), CfgLocation.Void, ProtocolTables.CommandTableOne)
-                    _feigReader.hHost_WriteCfgBytes(CByte(1), CfgLocation.Standard, ProtocolTables.CommandTableOne)
+                    _feigReader.hHost_WriteCfgBytes(CByte(1), CfgLocation.Void, ProtocolTables.ReaderConfigBlock1)
+                    _feigReader.hHost_WriteCfgBytes(CByte(1), CfgLocation.Standard, ProtocolTables.ReaderConfigBlock1)
                 End If
 
                 'Check and store the second configuration block
                 _feigReader.hHost_ReadCfgBytes(CByte(2), CfgLocation.Void, _feigConfigBuffer)
                 ' Each read overwrites the shared buffer, so every comparison uses only the block
                 ' just read.
-                If ArrayEx.Compare(_feigConfigBuffer, ProtocolTables.CommandTableTwo) = False Then
-                    _feigReader.hHost_WriteCfgBytes(CByte(2), CfgLocation.Void, ProtocolTables.CommandTableTwo)
-                    _feigReader.hHost_WriteCfgBytes(CByte(2), CfgLocation.Standard, ProtocolTables.CommandTableTwo)
+                If ArrayEx.Compare(_feigConfigBuffer, ProtocolTables.ReaderConfigBlock2) = False Then
+                    _feigReader.hHost_WriteCfgBytes(CByte(2), CfgLocation.Void, ProtocolTables.ReaderConfigBlock2)
+                    _feigReader.hHost_WriteCfgBytes(CByte(2), CfgLocation.Standard, ProtocolTables.ReaderConfigBlock2)
                 End If
 
                 'Check and store the third configuration block
                 _feigReader.hHost_ReadCfgBytes(CByte(3), CfgLocation.Void, _feigConfigBuffer)
-                If ArrayEx.Compare(_feigConfigBuffer, ProtocolTables.CommandTableThree) = False Then
-                    _feigReader.hHost_WriteCfgBytes(CByte(3), CfgLocation.Void, ProtocolTables.CommandTableThree)
-                    _feigReader.hHost_WriteCfgBytes(CByte(3), CfgLocation.Standard, ProtocolTables.CommandTableThree)
+                If ArrayEx.Compare(_feigConfigBuffer, ProtocolTables.ReaderConfigBlock3) = False Then
+                    _feigReader.hHost_WriteCfgBytes(CByte(3), CfgLocation.Void, ProtocolTables.ReaderConfigBlock3)
+                    _feigReader.hHost_WriteCfgBytes(CByte(3), CfgLocation.Standard, ProtocolTables.ReaderConfigBlock3)
                 End If
 
                 'Check and store the fourth configuration block
                 _feigReader.hHost_ReadCfgBytes(CByte(4), CfgLocation.Void, _feigConfigBuffer)
-                If ArrayEx.Compare(_feigConfigBuffer, ProtocolTables.CommandTableFour) = False Then
-                    _feigReader.hHost_WriteCfgBytes(CByte(4), CfgLocation.Void, ProtocolTables.CommandTableFour)
-                    _feigReader.hHost_WriteCfgBytes(CByte(4), CfgLocation.Standard, ProtocolTables.CommandTableFour)
+                If ArrayEx.Compare(_feigConfigBuffer, ProtocolTables.ReaderConfigBlock4) = False Then
+                    _feigReader.hHost_WriteCfgBytes(CByte(4), CfgLocation.Void, ProtocolTables.ReaderConfigBlock4)
+                    _feigReader.hHost_WriteCfgBytes(CByte(4), CfgLocation.Standard, ProtocolTables.ReaderConfigBlock4)
                 End If
 
             Else

@@ -9,7 +9,7 @@ Public Class frmTagRead
     ''' <summary>
     ''' 14 bytes, reused for every config block read.
     ''' </summary>
-    Private mCommandBuffer(13) As Byte
+    Private mConfigBuffer(13) As Byte
     Private mCurrentTagType As ProtocolTables.ProtocolCode
     Private mStopScanning As Boolean = False
 
@@ -55,30 +55,30 @@ Public Class frmTagRead
             If mPRComm.IsOpen Then
                 ' Reset the registers to our defaults
                 Me.StatusMessageLabel.Text = "Setting up CPR-M for scanning"
-                mPRComm.ReadConfigBlock(1, NorthernApex.RFID.FEIG.CfgLocation.Ram, mCommandBuffer)
+                mPRComm.ReadConfigBlock(1, NorthernApex.RFID.FEIG.CfgLocation.Ram, mConfigBuffer)
                 ' Each block is written only when the RAM copy differs from the table. EEPROM
                 ' keeps the values over a restart and RAM makes them take effect now.
-                If ArrayEx.Compare(Of Byte)(mCommandBuffer, ProtocolTables.CommandTableOne) <> 0 Then
-                    mPRComm.WriteConfigBlock(1, NorthernApex.RFID.FEIG.CfgLocation.Eeprom, ProtocolTables.CommandTableOne)
-                    mPRComm.WriteConfigBlock(1, NorthernApex.RFID.FEIG.CfgLocation.Ram, ProtocolTables.CommandTableOne)
+                If ArrayEx.Compare(Of Byte)(mConfigBuffer, ProtocolTables.ReaderConfigBlock1) <> 0 Then
+                    mPRComm.WriteConfigBlock(1, NorthernApex.RFID.FEIG.CfgLocation.Eeprom, ProtocolTables.ReaderConfigBlock1)
+                    mPRComm.WriteConfigBlock(1, NorthernApex.RFID.FEIG.CfgLocation.Ram, ProtocolTables.ReaderConfigBlock1)
                 End If
 
-                mPRComm.ReadConfigBlock(2, NorthernApex.RFID.FEIG.CfgLocation.Ram, mCommandBuffer)
-                If ArrayEx.Compare(Of Byte)(mCommandBuffer, ProtocolTables.CommandTableTwo) <> 0 Then
-                    mPRComm.WriteConfigBlock(2, NorthernApex.RFID.FEIG.CfgLocation.Eeprom, ProtocolTables.CommandTableTwo)
-                    mPRComm.WriteConfigBlock(2, NorthernApex.RFID.FEIG.CfgLocation.Ram, ProtocolTables.CommandTableTwo)
+                mPRComm.ReadConfigBlock(2, NorthernApex.RFID.FEIG.CfgLocation.Ram, mConfigBuffer)
+                If ArrayEx.Compare(Of Byte)(mConfigBuffer, ProtocolTables.ReaderConfigBlock2) <> 0 Then
+                    mPRComm.WriteConfigBlock(2, NorthernApex.RFID.FEIG.CfgLocation.Eeprom, ProtocolTables.ReaderConfigBlock2)
+                    mPRComm.WriteConfigBlock(2, NorthernApex.RFID.FEIG.CfgLocation.Ram, ProtocolTables.ReaderConfigBlock2)
                 End If
 
-                mPRComm.ReadConfigBlock(3, NorthernApex.RFID.FEIG.CfgLocation.Ram, mCommandBuffer)
-                If ArrayEx.Compare(Of Byte)(mCommandBuffer, ProtocolTables.CommandTableThree) <> 0 Then
-                    mPRComm.WriteConfigBlock(3, NorthernApex.RFID.FEIG.CfgLocation.Eeprom, ProtocolTables.CommandTableThree)
-                    mPRComm.WriteConfigBlock(3, NorthernApex.RFID.FEIG.CfgLocation.Ram, ProtocolTables.CommandTableThree)
+                mPRComm.ReadConfigBlock(3, NorthernApex.RFID.FEIG.CfgLocation.Ram, mConfigBuffer)
+                If ArrayEx.Compare(Of Byte)(mConfigBuffer, ProtocolTables.ReaderConfigBlock3) <> 0 Then
+                    mPRComm.WriteConfigBlock(3, NorthernApex.RFID.FEIG.CfgLocation.Eeprom, ProtocolTables.ReaderConfigBlock3)
+                    mPRComm.WriteConfigBlock(3, NorthernApex.RFID.FEIG.CfgLocation.Ram, ProtocolTables.ReaderConfigBlock3)
                 End If
 
-                mPRComm.ReadConfigBlock(4, NorthernApex.RFID.FEIG.CfgLocation.Ram, mCommandBuffer)
-                If ArrayEx.Compare(Of Byte)(mCommandBuffer, ProtocolTables.CommandTableFour) <> 0 Then
-                    mPRComm.WriteConfigBlock(4, NorthernApex.RFID.FEIG.CfgLocation.Eeprom, ProtocolTables.CommandTableFour)
-                    mPRComm.WriteConfigBlock(4, NorthernApex.RFID.FEIG.CfgLocation.Ram, ProtocolTables.CommandTableFour)
+                mPRComm.ReadConfigBlock(4, NorthernApex.RFID.FEIG.CfgLocation.Ram, mConfigBuffer)
+                If ArrayEx.Compare(Of Byte)(mConfigBuffer, ProtocolTables.ReaderConfigBlock4) <> 0 Then
+                    mPRComm.WriteConfigBlock(4, NorthernApex.RFID.FEIG.CfgLocation.Eeprom, ProtocolTables.ReaderConfigBlock4)
+                    mPRComm.WriteConfigBlock(4, NorthernApex.RFID.FEIG.CfgLocation.Ram, ProtocolTables.ReaderConfigBlock4)
                 End If
             Else
                 Me.StatusMessageLabel.Text = "Setting up CPR-M for scanning failed"

@@ -36,27 +36,27 @@ Partial Public Class frmVerify
                 ' Only the EEPROM copy is compared. On a mismatch the table goes to RAM as well as
                 ' EEPROM, so the running copy matches the stored one. A matching EEPROM block
                 ' leaves RAM untouched.
-                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableOne) Then
-                    _cprComm.WriteConfig(1, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableOne)
-                    _cprComm.WriteConfig(1, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableOne)
+                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.ReaderConfigBlock1) Then
+                    _cprComm.WriteConfig(1, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.ReaderConfigBlock1)
+                    _cprComm.WriteConfig(1, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.ReaderConfigBlock1)
                 End If
 
                 _cprComm.ReadConfig(2, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
-                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableTwo) Then
-                    _cprComm.WriteConfig(2, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableTwo)
-                    _cprComm.WriteConfig(2, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableTwo)
+                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.ReaderConfigBlock2) Then
+                    _cprComm.WriteConfig(2, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.ReaderConfigBlock2)
+                    _cprComm.WriteConfig(2, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.ReaderConfigBlock2)
                 End If
 
                 _cprComm.ReadConfig(3, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
-                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableThree) Then
-                    _cprComm.WriteConfig(3, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableThree)
-                    _cprComm.WriteConfig(3, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableThree)
+                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.ReaderConfigBlock3) Then
+                    _cprComm.WriteConfig(3, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.ReaderConfigBlock3)
+                    _cprComm.WriteConfig(3, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.ReaderConfigBlock3)
                 End If
 
                 _cprComm.ReadConfig(4, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, _readBuffer)
-                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.CommandTableFour) Then
-                    _cprComm.WriteConfig(4, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.CommandTableFour)
-                    _cprComm.WriteConfig(4, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.CommandTableFour)
+                If Not NorthernApex.Utility.ArrayEx.Compare(Of Byte)(_readBuffer, Singletons.ProtocolTables.ReaderConfigBlock4) Then
+                    _cprComm.WriteConfig(4, NorthernApex.RFID.FEIG.CfgLocation.RAM, Singletons.ProtocolTables.ReaderConfigBlock4)
+                    _cprComm.WriteConfig(4, NorthernApex.RFID.FEIG.CfgLocation.EEPROM, Singletons.ProtocolTables.ReaderConfigBlock4)
                 End If
 
                 Return True

@@ -9,16 +9,16 @@ Friend Module ProtocolTables
     ''' These are mutable arrays visible across the assembly, so an element written at run time
     ''' changes it for every later reader.
     ''' </summary>
-    Friend CommandTableOne As Byte() = {
+    Friend ReaderConfigBlock1 As Byte() = {
         &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0
     }
-    Friend CommandTableTwo As Byte() = {
+    Friend ReaderConfigBlock2 As Byte() = {
         &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0
     }
-    Friend CommandTableThree As Byte() = {
+    Friend ReaderConfigBlock3 As Byte() = {
         &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0
     }
-    Friend CommandTableFour As Byte() = {
+    Friend ReaderConfigBlock4 As Byte() = {
         &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0
     }
 
