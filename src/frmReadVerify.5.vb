@@ -150,8 +150,8 @@ Partial Public Class frmReadVerify
             Do
                 ' CUShort throws if timeout is negative or above 65535 milliseconds.
                 If _mercuryReader.ReadTag(_currentTag, CUShort(timeout)) Then
-                    _defaultValue = _currentTag.epcString
-                    Me.TagIdLabel.Text = EmbeddedStrings.ReadString(10239) & _defaultValue
+                    _tagId = _currentTag.epcString
+                    Me.TagIdLabel.Text = EmbeddedStrings.ReadString(10239) & _tagId
                     Return EmbeddedData.ReadInt32(22416) <> 0
                 End If
             Loop While DateTime.Now.CompareTo(_deadline) <= EmbeddedData.ReadInt32(22420)
@@ -161,8 +161,8 @@ Partial Public Class frmReadVerify
                 If _feigReader.Inventory(_transponderList) Then
                     ' Only one entry from the inventory result is used, even when several
                     ' transponders respond.
-                    _defaultValue = _transponderList(EmbeddedData.ReadInt32(22424)).UID
-                    Me.TagIdLabel.Text = EmbeddedStrings.ReadString(10239) & _defaultValue
+                    _tagId = _transponderList(EmbeddedData.ReadInt32(22424)).UID
+                    Me.TagIdLabel.Text = EmbeddedStrings.ReadString(10239) & _tagId
                     Return EmbeddedData.ReadInt32(22428) <> 0
                 End If
             Loop While DateTime.Now.CompareTo(_deadline) <= EmbeddedData.ReadInt32(22432)
@@ -172,16 +172,16 @@ Partial Public Class frmReadVerify
 
     ''' <summary>
     ''' Reads label after label until Stop, the roll quantity or MaxSequential labels in a row without
-    ''' a new tag. WaitForTag leaves the ID it read in _defaultValue, so an ID other than the last one
+    ''' a new tag. WaitForTag leaves the ID it read in _tagId, so an ID other than the last one
     ''' is a verified tag.
     ''' </summary>
     Private Sub RunVerification()
         Dim verified As Boolean
         Do
             WaitForTag(CInt(ScanTimeOutLabel.Text))
-            verified = _defaultValue <> _lastValue
+            verified = _tagId <> _lastTagId
             If verified Then
-                _lastValue = _defaultValue
+                _lastTagId = _tagId
                 IncrementVerifiedCount()
             Else
                 IncrementFailedCount()

@@ -69,7 +69,7 @@ Partial Public Class frmReadVerify
     Dim _readPower As UShort = CUShort(Singletons.EmbeddedData.ReadInt32(22572))
     Dim _currentTag As NorthernApex.RFID.ThingMagic.C1G2.RFIDTag
     Dim _isMercuryMode As Boolean = (Singletons.EmbeddedData.ReadInt32(22576) <> 0)
-    Dim _defaultValue As String = Nothing
+    Dim _tagId As String = Nothing
     Dim _feigReader As New NorthernApex.RFID.FEIG.CPRComm
     ''' <summary>
     ''' VB array bounds are upper indices, so subtracting one gives a buffer of exactly the stored
@@ -87,7 +87,7 @@ Partial Public Class frmReadVerify
     Dim _cancelRequested As Boolean = (Singletons.EmbeddedData.ReadInt32(22584) <> 0)
     Dim _finished As Boolean = (Singletons.EmbeddedData.ReadInt32(22588) <> 0)
     Dim _isComplete As Boolean = (Singletons.EmbeddedData.ReadInt32(22592) <> 0)
-    Dim _lastValue As String
+    Dim _lastTagId As String
     ''' <summary>
     ''' The wait form is built by a field initializer, so it exists before Sub New runs.
     ''' </summary>
