@@ -41,28 +41,28 @@ Partial Public Class frmInitialize
             Return EmbeddedData.ReadInt32(8440) <> 0
         End If
 
-        Dim bShowMsgBox As Boolean = (EmbeddedData.ReadInt32(8444) And &HFF) <> 0
+        Dim labelWritten As Boolean = (EmbeddedData.ReadInt32(8444) And &HFF) <> 0
 
         While iIteration < _scanRetries
 
             ' The first attached device in this order handles the write, and the others are
             ' ignored.
             If _avedroDevice IsNot Nothing Then
-                bShowMsgBox = WriteTreatmentData()
+                labelWritten = WriteTreatmentData()
             ElseIf _aspTag IsNot Nothing Then
-                bShowMsgBox = InitializeLabel(_tagId)
+                labelWritten = InitializeLabel(_tagId)
             ElseIf _zalbeNexTag IsNot Nothing Then
-                bShowMsgBox = VerifySystemInfo()
+                labelWritten = VerifySystemInfo()
             ElseIf Not String.IsNullOrEmpty(_jobName) Then
-                bShowMsgBox = ProcessLabelResult()
+                labelWritten = ProcessLabelResult()
                 ' Forces the loop to end, so this path gets exactly one attempt even when it
                 ' fails.
                 iIteration = _scanRetries
             Else
-                bShowMsgBox = ValidateTag()
+                labelWritten = ValidateTag()
             End If
 
-            If bShowMsgBox Then
+            If labelWritten Then
                 _database.InsertTagActivity(_profileName, SearchBox.Text, NameBox.Text, _tagId, CodeBox.Text, _serialData)
 
                 StatusLabel.Text = EmbeddedStrings.ReadString(10883) & Date.Now.ToLongTimeString()
